@@ -1,0 +1,12 @@
+Option Strict Off
+Option Explicit On
+
+
+Partial Public Class MainForm
+    Inherits System.Windows.Forms.Form
+#Region " Windows フォーム デザイナで生成されたコード "
+
+#End Region
+
+
+End Class
