@@ -265,7 +265,7 @@ Public Class ListForm
             If g_ScrnTitleSize = 0 Then 'タイトル表示文字数0なら、ファイルパス表示
                 ListFormToolTip.SetToolTip(TextList, g_FName(TextList.SelectedIndex + 1))  'ツールチップ
             Else
-                ListFormToolTip.SetToolTip(TextList, "⇒" & Right(g_FName(TextList.SelectedIndex + 1), g_ScrnTitleSize))  'ツールチップ
+                ListFormToolTip.SetToolTip(TextList, "⇒" & Microsoft.VisualBasic.Right(g_FName(TextList.SelectedIndex + 1), g_ScrnTitleSize))  'ツールチップ
             End If
         End If
 

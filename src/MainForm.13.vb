@@ -631,7 +631,7 @@ Partial Public Class MainForm
         End If
         Call VBCommon.MemoBoxUpdate(C, 1)
         Call VBCommon.EffectDecide()
-        MainStatusBar.Text = Microsoft.VisualBasic.Right(VBCommon.PastTimeGet, 125)
+        MainStatusBar.Text = Microsoft.VisualBasic.Right(VBCommon.PastTimeGet(False), 125)
     End Sub
 
     Private Sub DecodeMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DecodeMenu.Click
@@ -665,7 +665,7 @@ Partial Public Class MainForm
             VBCommon.CriticalMsgOut("【例外】復号化" & vbCrLf & vbCrLf & "<例外ＭＳＧ>" & ex.Message, "例外処理")
         End Try
         Call VBCommon.EffectDecide()
-        MainStatusBar.Text = Microsoft.VisualBasic.Right(VBCommon.PastTimeGet, 125)
+        MainStatusBar.Text = Microsoft.VisualBasic.Right(VBCommon.PastTimeGet(False), 125)
     End Sub
 #End Region
 #End Region

@@ -108,6 +108,8 @@ Module Start
     Public Const c_GrepDelimiter As String = " >> "
     Public Const c_MaskChar As String = "*"   'マスク文字
     Public Const c_MaxIntVal As String = "2,147,483,647"
+    Public Const FLG_ON As Integer = 1
+    Public Const FLG_OFF As Integer = 0
     Public Const c_OmitMark As String = "⇒"            '省略記号
 
     Public Const c_KeySendFile As String = ".mkey"    'キー送信ファイルの拡張子"."付き
