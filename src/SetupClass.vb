@@ -105,9 +105,8 @@ Public Class SetupClass
         ' time. A missing file leaves File_A empty and is always written.
         If File_A <> String_A.ToString Then
             'プロフィールファイルを更新する
-            FileOpen(1, SetupFile, OpenMode.Output)
-            Print(1, String_A.ToString())
-            FileClose(1)
+            ' Written in the system code page, as FileOpen/Print do on Windows (Mono's Print writes UTF-8).
+            File.WriteAllText(SetupFile, String_A.ToString(), Encoding.Default)
         End If
         'プロフィールタイムスタンプ取り込み
         Start.MainForm1.f_SetupFileTimeStamp = System.IO.File.GetLastWriteTime(g_CurrntDir + c_SetupFileN).ToString("yyyy/MM/dd HH:mm:ss")
