@@ -6,7 +6,7 @@ Partial Public Class MainForm
 	
 	Public f_SetupFileTimeStamp As String : '環境設定ファイルタイムスタンプ
 	
-    Private Sub FileDivideMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub FileDivideMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FileDivideMenu.Click
         Dim com As New CommonClass
         Dim fl As New FileIOClass
         Dim s_BinaryString As String
@@ -97,7 +97,7 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub FileUniteMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub FileUniteMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FileUniteMenu.Click
         Dim com As New CommonClass
         Dim fl As New FileIOClass
         Dim r_FLG As Boolean
@@ -179,7 +179,7 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub FileCopyMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub FileCopyMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FileCopyMenu.Click
         Dim com As New CommonClass
         Dim st As New StringClass
         Dim fl As New FileIOClass
@@ -278,7 +278,7 @@ skip:
         com.EffectDecide()
     End Sub
 
-    Private Sub FileDeleteMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub FileDeleteMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FileDeleteMenu.Click
         Dim com As New CommonClass
         Dim st As New StringClass
         Dim i As Integer
@@ -319,7 +319,7 @@ skip:
         com.EffectDecide()
     End Sub
 
-    Private Sub SendKeyMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SendKeyMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SendKeyMenu.Click
         Dim com As New CommonClass
         Dim st As New StringClass
         Dim i As Integer
@@ -445,7 +445,7 @@ skip:
         End Try
     End Sub
 
-    Private Sub HelpMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HelpMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HelpMenu.Click
         Dim com As New CommonClass
         Dim fn As String
 
@@ -458,7 +458,7 @@ skip:
         End Try
     End Sub
 
-    Private Sub OptionMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OptionMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OptionMenu.Click
         Dim optForm As New OptionForm
         Dim com As New CommonClass
         Dim L_Setup As New SetupClass
@@ -481,7 +481,7 @@ skip:
         End Try
     End Sub
 
-    Private Sub LockMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub LockMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LockMenu.Click
         Dim Tracer As New CommonClass
 
         If NoCloseMenu.Checked = True Then
@@ -496,7 +496,7 @@ skip:
         SecurityLock(0)
     End Sub
 
-    Private Sub NoCloseMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub NoCloseMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NoCloseMenu.Click
         Dim Tracer As New CommonClass
 
         If LockMenu.Checked = True Then
@@ -506,7 +506,7 @@ skip:
         SecurityLock(1)
     End Sub
 
-    Private Sub NoSaveMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub NoSaveMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NoSaveMenu.Click
         Dim Tracer As New CommonClass
 
         If LockMenu.Checked = True Then
@@ -529,7 +529,7 @@ skip:
         End If
     End Sub
 
-    Private Sub NoEditHistoryMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub NoEditHistoryMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NoEditHistoryMenu.Click
         Dim Tracer As New CommonClass
 
         NoEditHistoryMenu.Checked = Not NoEditHistoryMenu.Checked
@@ -541,83 +541,87 @@ skip:
         End If
     End Sub
 
-    Private Sub EditHistoryClearMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub EditHistoryClearMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EditHistoryClearMenu.Click
         Dim com As New CommonClass
         com.HistoryClearGetFreeMemory()
     End Sub
 
-    Private Sub UpWindowMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub UpWindowMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UpWindowMenu.Click
         Dim L_Common As New CommonClass
 
         L_Common.WindowAutoAdjust(1, Nothing)
     End Sub
 
-    Private Sub DownWindowMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DownWindowMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DownWindowMenu.Click
         Dim L_Common As New CommonClass
 
         L_Common.WindowAutoAdjust(2, Nothing)
     End Sub
 
-    Private Sub LeftWindowMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub LeftWindowMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LeftWindowMenu.Click
         Dim L_Common As New CommonClass
 
         L_Common.WindowAutoAdjust(3, Nothing)
     End Sub
 
-    Private Sub RightWindowMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RightWindowMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RightWindowMenu.Click
         Dim L_Common As New CommonClass
 
         L_Common.WindowAutoAdjust(4, Nothing)
     End Sub
 
-    Private Sub AverageWindowMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub AverageWindowMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AverageWindowMenu.Click
         Dim L_Common As New CommonClass
 
         L_Common.WindowAutoAdjust(5, Nothing)
     End Sub
 
-    Private Sub IconMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub IconMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles IconMenu.Click
         Me.Visible = False
         NotifyIcon.Visible = True
         NotifyIcon.Text = "⇒" & Microsoft.VisualBasic.Right(Me.Text, 60)
     End Sub
 
-    Private Sub VerMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub VerMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles VerMenu.Click, CMVerMenu.Click
         Dim com As New CommonClass
 
         com.InfoMsgOut("Ver 0.8.0　", "めもめも４")
     End Sub
 
-    Private Sub MainToolBar_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
-
+    Private Sub MainToolBar_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MainToolBar.MouseMove
+        For Each l_Button As ToolBarButton In MainToolBar.Buttons
+            If l_Button.Rectangle.Contains(e.Location) Then MainStatusBar.Text = l_Button.ToolTipText
+        Next
     End Sub
 
-    Private Sub SubToolBar1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
-
+    Private Sub SubToolBar1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles SubToolBar1.MouseMove
+        For Each l_Button As ToolBarButton In SubToolBar1.Buttons
+            If l_Button.Rectangle.Contains(e.Location) Then MainStatusBar.Text = l_Button.ToolTipText
+        Next
     End Sub
 
-    Private Sub MemoBox_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub MemoBox_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles MemoBox.MouseLeave
         MainStatusBar.Text = ""
     End Sub
 
-    Private Sub MemoBox_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub MemoBox_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MemoBox.MouseUp
         Dim com As New CommonClass
 
         MainStatusBar.Text = ""
         com.EffectDecide()
     End Sub
 
-    Private Sub MemoBox_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub MemoBox_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MemoBox.KeyDown
         MainStatusBar.Text = ""
     End Sub
 
-    Private Sub MemoBox_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub MemoBox_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MemoBox.KeyUp
         Dim com As New CommonClass
 
         com.EffectDecide()
     End Sub
 
-    Private Sub MemoBox_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub MemoBox_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MemoBox.TextChanged
         Dim com As New CommonClass
         Dim st As New StringClass
 

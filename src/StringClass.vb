@@ -373,7 +373,7 @@ Public Class StringClass
         Rtn_str = ""
         idx = 0
 
-        idx = p_FileName.LastIndexOf("\")
+        idx = p_FileName.LastIndexOfAny({"\"c, IO.Path.DirectorySeparatorChar})
         If idx >= 0 Then
             ' The trailing backslash is kept. A name without a backslash gives "".
             Rtn_str = p_FileName.Substring(0, idx + "\".Length)
@@ -403,7 +403,7 @@ Public Class StringClass
         Rtn_str = ""
         idx = 0
 
-        idx = p_FileName.LastIndexOf("\")
+        idx = p_FileName.LastIndexOfAny({"\"c, IO.Path.DirectorySeparatorChar})
         ' A bare name such as "bar.txt" has no backslash and gives "", not the name itself.
         If idx >= 0 Then
             Rtn_str = p_FileName.Substring(idx + "\".Length)
