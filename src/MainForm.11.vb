@@ -632,8 +632,9 @@ Partial Public Class MainForm
         Dim l_CmnClass As New CommonClass
         Dim l_CharLen As String
         Dim l_StrClass As New StringClass
-		' SelectionLength counts UTF-16 units, so a character outside the BMP counts as 2.
-		l_CharLen = Format(MemoBox.SelectionLength, "#,0") & " 文字"
+		' SelectedText.Length counts UTF-16 units, so a character outside the BMP counts as 2 (Mono's
+		' SelectionLength counts a selected CRLF as more than two).
+		l_CharLen = Format(MemoBox.SelectedText.Length, "#,0") & " 文字"
 		l_CmnClass.InfoMsgOut(l_CharLen, "めもめも４")
 		l_StrClass.TextHistoryControl(l_CharLen, g_InputHistory)
 		l_CmnClass.EffectDecide()
