@@ -22,20 +22,23 @@ Public Class ViewWindowTests
         "テキスト(*.txt)|*.txt", 1, 0, 0, 0, 2, 8}
 
     Private m_Ini As Byte()
+    Private m_IniTime As Date
     Private m_Stamp As String
     Private m_Options As Object()
-    Private m_Input, m_Format, m_Search As String()
+    Private m_Input, m_Format, m_Search, m_Undo, m_UndoPage As String()
     Private m_Font As Font
     Private m_Fore, m_Back As Color
     Private m_SubBar, m_Tabs As Boolean
 
     Public Sub New()
         m_Ini = If(File.Exists(IniFile), File.ReadAllBytes(IniFile), Nothing)
+        m_IniTime = File.GetLastWriteTime(IniFile)
         Run(Sub()
                 m_Stamp = Main.f_SetupFileTimeStamp
                 m_Options = Options()
                 m_Input = CType(g_InputHistory.Clone(), String()) : m_Format = CType(g_FormatHistory.Clone(), String())
                 m_Search = CType(g_ShText.Clone(), String())
+                m_Undo = CType(g_UndoText.Clone(), String()) : m_UndoPage = CType(g_UndoPage.Clone(), String())
                 m_Font = Main.MemoBox.Font : m_Fore = Main.MemoBox.ForeColor : m_Back = Main.MemoBox.BackColor
                 m_SubBar = Main.SubToolBar1.Visible : m_Tabs = Main.MemoTabControl.Visible
             End Sub)
@@ -52,12 +55,19 @@ Public Class ViewWindowTests
                 Main.MemoBox.Font = m_Font : Main.MemoBox.ForeColor = m_Fore : Main.MemoBox.BackColor = m_Back
                 Array.Copy(m_Input, g_InputHistory, m_Input.Length) : Array.Copy(m_Format, g_FormatHistory, m_Format.Length)
                 Array.Copy(m_Search, g_ShText, m_Search.Length)
+                Array.Copy(m_Undo, g_UndoText, m_Undo.Length) : Array.Copy(m_UndoPage, g_UndoPage, m_UndoPage.Length)
                 SetOptions(m_Options)
                 g_SetupSaveFLG = True
                 Main.f_SetupFileTimeStamp = m_Stamp
                 Main.MainStatusBar.Text = ""
             End Sub)
-        If m_Ini Is Nothing Then File.Delete(IniFile) Else File.WriteAllBytes(IniFile, m_Ini)
+        ' The file goes back with its time, or the next Options asks whether to reread a changed file.
+        If m_Ini Is Nothing Then
+            File.Delete(IniFile)
+        Else
+            File.WriteAllBytes(IniFile, m_Ini)
+            File.SetLastWriteTime(IniFile, m_IniTime)
+        End If
     End Sub
 
 #Region "helpers"
@@ -215,7 +225,7 @@ Public Class ViewWindowTests
     End Sub
 
     <Fact>
-    Public Sub CharacterCountShowsTheSelectionLength()
+    Public Sub CharacterCountCountsASelectedLineBreakAsTwo()
         Type("xあa" & vbCrLf & "z", 1, 4)
         RunWith(Sub() Main.WdNumMenu.PerformClick(), Says("4 文字", "OK"))
     End Sub
@@ -387,7 +397,7 @@ Public Class ViewWindowTests
         g_FName(1) = "/tmp/one.txt"
         RunWith(Sub() Main.WindowSwapMenu.PerformClick(), Sub(f)
                                                               Assert.EndsWith("≪+１*≫[ 2 ][ 3 ][+4 ][ 5 ][ 6 ][ 7 ][ 8 ][ 9 ][ 10 ]", CType(f, InputForm).InputLabel.Text)
-                                                              Enter("4")(f)
+                                                              Enter("４")(f)
                                                           End Sub)
         Assert.Equal(Tuple.Create(1, "four", 3, "めもめも４ [ 1 ] (/tmp/four.txt)"),
                      Run(Function() Tuple.Create(g_Index, Main.MemoBox.Text, Main.MemoBox.SelectionStart, Main.Text)))
