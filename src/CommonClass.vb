@@ -1017,20 +1017,22 @@ Public Class CommonClass
                 Case 1
                     ' Cases 1 to 4 maximize first only to read the usable screen size from Size.
                     ' The form is then restored and given half of it. For example, a maximized
-                    ' height of 1040 gives top 520 and height 520 for case 2.
-                    .WindowState = FormWindowState.Maximized
+                    ' height of 1040 gives top 520 and height 520 for case 2. Mono on X11 reads no
+                    ' maximized state back, so it could not restore the window: it takes the
+                    ' working area instead.
+                    If Type.GetType("Mono.Runtime") Is Nothing Then .WindowState = FormWindowState.Maximized Else .Bounds = Screen.GetWorkingArea(MainForm1)
                     NewLeft = 0 : NewTop = 0
                     NewWidth = .Size.Width : NewHeight = Int(.Size.Height / 2)
                 Case 2
-                    .WindowState = FormWindowState.Maximized
+                    If Type.GetType("Mono.Runtime") Is Nothing Then .WindowState = FormWindowState.Maximized Else .Bounds = Screen.GetWorkingArea(MainForm1)
                     NewLeft = 0 : NewTop = Int(.Size.Height / 2)
                     NewWidth = .Size.Width : NewHeight = Int(.Size.Height / 2)
                 Case 3
-                    .WindowState = FormWindowState.Maximized
+                    If Type.GetType("Mono.Runtime") Is Nothing Then .WindowState = FormWindowState.Maximized Else .Bounds = Screen.GetWorkingArea(MainForm1)
                     NewLeft = 0 : NewTop = 0
                     NewWidth = Int(.Size.Width / 2) : NewHeight = .Size.Height
                 Case 4
-                    .WindowState = FormWindowState.Maximized
+                    If Type.GetType("Mono.Runtime") Is Nothing Then .WindowState = FormWindowState.Maximized Else .Bounds = Screen.GetWorkingArea(MainForm1)
                     NewLeft = Int(.Size.Width / 2) : NewTop = 0
                     NewWidth = Int(.Size.Width / 2) : NewHeight = .Size.Height
                 Case 5

@@ -90,7 +90,8 @@ Partial Public Class MainForm
             End If
 
             com.InfoMsgOut("ファイル分割が完了しました" & ControlChars.CrLf & ControlChars.CrLf & "※分割ファイル名　→　元ファイル名_MM4_000000から連番", "めもめも４")
-            Diagnostics.Process.Start(st.FolderPathGet(s_Input))
+            ' Mono's shell start throws on a folder: there xdg-open stands in for the Windows shell.
+            If Type.GetType("Mono.Runtime") Is Nothing Then Diagnostics.Process.Start(st.FolderPathGet(s_Input)) Else Diagnostics.Process.Start("xdg-open", Chr(34) & st.FolderPathGet(s_Input) & Chr(34))
         Else
             com.ErrorMsgOut("存在しないファイルです", "めもめも４")
             Exit Sub
@@ -172,7 +173,8 @@ Partial Public Class MainForm
             End If
 
             com.InfoMsgOut("ファイル結合が完了しました" & ControlChars.CrLf & ControlChars.CrLf & "※結合ファイル名　→　" & st.FileNameGet(s_NewFileName), "めもめも４")
-            Diagnostics.Process.Start(st.FolderPathGet(s_Input))
+            ' Mono's shell start throws on a folder: there xdg-open stands in for the Windows shell.
+            If Type.GetType("Mono.Runtime") Is Nothing Then Diagnostics.Process.Start(st.FolderPathGet(s_Input)) Else Diagnostics.Process.Start("xdg-open", Chr(34) & st.FolderPathGet(s_Input) & Chr(34))
         Else
             com.ErrorMsgOut("存在しないファイルです", "めもめも４")
             Exit Sub
@@ -216,8 +218,8 @@ Partial Public Class MainForm
         Else
             re = g_WideUseCheck
             If IO.Directory.Exists(bs) = True Then
-                If bs.Substring(bs.Length - 1, 1) <> "\" Then
-                    bs = bs & "\"
+                If bs.Substring(bs.Length - 1, 1) <> IO.Path.DirectorySeparatorChar Then
+                    bs = bs & IO.Path.DirectorySeparatorChar
                 End If
             Else
                 com.ErrorMsgOut("存在しないフォルダです", "めもめも４")

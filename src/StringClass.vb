@@ -320,7 +320,7 @@ Public Class StringClass
             IDataObject = Clipboard.GetDataObject()
             Rtn_Str = ""
 
-            If IDataObject.GetDataPresent(DataFormats.Text) Then
+            If IDataObject IsNot Nothing AndAlso IDataObject.GetDataPresent(DataFormats.Text) Then
 
                 ' Every CRLF is removed, so a path copied with a trailing line break still matches
                 ' the existence checks.
