@@ -349,4 +349,21 @@ Public Class OtherMenuTests
             Clean()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub OpeningAnMkeyFileSendsItsKeys()
+        Dim mkey = Path.Combine(NewDir(), "keys.mkey")
+        File.WriteAllText(mkey, "/ キー送信" & vbCrLf & ";" & vbCrLf & "ok{ENTER}" & vbCrLf, Encoding.GetEncoding("Shift-JIS"))
+        Try
+            Run(Sub() g_FName(g_Index) = mkey)
+            ' Loading the file focuses the memo, so the memo is the window in front that gets the keys.
+            RunWith(Sub() Main.ReDefaultOpenMenu.PerformClick(), Says("キー送信を開始しますか？", "Yes"))
+            Pump()
+            Dim text = Run(Function() Main.MemoBox.Text)
+            Assert.StartsWith("ok", text)
+            Assert.EndsWith("/ キー送信" & vbCrLf & ";" & vbCrLf & "ok{ENTER}" & vbCrLf, text)
+        Finally
+            Clean()
+        End Try
+    End Sub
 End Class
