@@ -265,6 +265,10 @@ Public Class OtherMenuTests
         Dim src = Path.Combine(d, "data.bin")
         Dim bytes = Enumerable.Range(0, 250).Select(Function(i) CByte((i * 7) Mod 256)).ToArray()
         File.WriteAllBytes(src, bytes)
+        ' The program then opens the folder through xdg-open, which finds no folder viewer here and
+        ' falls back to a text browser writing into the test log: "true" stands in for the viewer.
+        Dim browser = Environment.GetEnvironmentVariable("BROWSER")
+        Environment.SetEnvironmentVariable("BROWSER", "true")
         Try
             RunWith(Sub() Main.FileDivideMenu.PerformClick(), Input(src), Input("100"), Says("ファイル分割が完了しました", "OK"))
             Assert.Equal(100, File.ReadAllBytes(src & "_MM4_000000").Length)
@@ -273,6 +277,7 @@ Public Class OtherMenuTests
             RunWith(Sub() Main.FileUniteMenu.PerformClick(), Input(src & "_MM4_000000"), Says("data.bin_MM4_Unite", "OK"))
             Assert.Equal(bytes, File.ReadAllBytes(src & "_MM4_Unite"))
         Finally
+            Environment.SetEnvironmentVariable("BROWSER", browser)
             Clean()
         End Try
     End Sub
@@ -353,15 +358,16 @@ Public Class OtherMenuTests
     <Fact>
     Public Sub OpeningAnMkeyFileSendsItsKeys()
         Dim mkey = Path.Combine(NewDir(), "keys.mkey")
-        File.WriteAllText(mkey, "/ キー送信" & vbCrLf & ";" & vbCrLf & "ok{ENTER}" & vbCrLf, Encoding.GetEncoding("Shift-JIS"))
+        File.WriteAllText(mkey, "/ キー送信" & vbCrLf & ":300" & vbCrLf & ";" & vbCrLf & "ok{ENTER}" & vbCrLf, Encoding.GetEncoding("Shift-JIS"))
         Try
             Run(Sub() g_FName(g_Index) = mkey)
-            ' Loading the file focuses the memo, so the memo is the window in front that gets the keys.
+            ' The memo is the window in front that gets the keys; the wait lets it come back after the question.
+            Front(Main)
             RunWith(Sub() Main.ReDefaultOpenMenu.PerformClick(), Says("キー送信を開始しますか？", "Yes"))
             Pump()
             Dim text = Run(Function() Main.MemoBox.Text)
             Assert.StartsWith("ok", text)
-            Assert.EndsWith("/ キー送信" & vbCrLf & ";" & vbCrLf & "ok{ENTER}" & vbCrLf, text)
+            Assert.EndsWith("/ キー送信" & vbCrLf & ":300" & vbCrLf & ";" & vbCrLf & "ok{ENTER}" & vbCrLf, text)
         Finally
             Clean()
         End Try
