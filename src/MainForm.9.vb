@@ -660,10 +660,11 @@ Partial Public Class MainForm
     Private Sub RePartReadBeforeMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RePartReadBeforeMenu.Click
         Dim cls_Com As New CommonClass
         Dim strFName As String = ""	'2016.02.01
+        Dim intFrom As Integer = 0, intTo As Integer = 0
 
         ' Mode 1 returns the file name held in the part-read information. An empty result means
         ' there is nothing to read.
-        strFName = cls_Com.TextPartReadInfoSet(1, g_PartReadFileName, Nothing, Nothing)
+        strFName = cls_Com.TextPartReadInfoSet(1, g_PartReadFileName, intFrom, intTo)
 
         If strFName <> "" Then
             ' If the recorded file no longer exists, the part-read information is cleared so the
@@ -675,7 +676,7 @@ Partial Public Class MainForm
                 g_FName(g_Index) = strFName
                 ' Mode 2 moves the part-read information to the preceding part. The after-read
                 ' uses mode 3.
-                g_PartReadFileName = cls_Com.TextPartReadInfoSet(2, strFName, 0, 0)
+                g_PartReadFileName = cls_Com.TextPartReadInfoSet(2, strFName, intFrom, intTo)
                 TextFileOpen("Shift-JIS")
             Else    ' 2016.02.01
                 g_PartReadFileName = ""
@@ -687,15 +688,16 @@ Partial Public Class MainForm
     Private Sub RePartReadAfterMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RePartReadAfterMenu.Click
         Dim cls_Com As New CommonClass
         Dim strFName As String = ""	'2016.02.01
+        Dim intFrom As Integer = 0, intTo As Integer = 0
 
-        strFName = cls_Com.TextPartReadInfoSet(1, g_PartReadFileName, Nothing, Nothing)	'2015.09.01
+        strFName = cls_Com.TextPartReadInfoSet(1, g_PartReadFileName, intFrom, intTo)	'2015.09.01
 
         If strFName <> "" Then
             If (System.IO.File.Exists(strFName) = True) Then	'2016.02.01
                 g_FNameBK = g_FName(g_Index) & vbNullChar
                 g_FName(g_Index) = strFName
                 ' Mode 3 moves the part-read information to the following part.
-                g_PartReadFileName = cls_Com.TextPartReadInfoSet(3, strFName, 0, 0)
+                g_PartReadFileName = cls_Com.TextPartReadInfoSet(3, strFName, intFrom, intTo)
                 TextFileOpen("Shift-JIS")
             Else    ' 2016.02.01
                 g_PartReadFileName = ""
