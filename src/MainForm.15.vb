@@ -89,7 +89,7 @@ Partial Public Class MainForm
         If g_FName(g_Index) = "" Then
           l_PrintLine = l_PageMessage(0) & g_PrintPage & l_PageMessage(1) & "（無題）" & l_PageMessage(2)
         Else
-          l_NameSta = g_FName(g_Index).LastIndexOf("\")
+          l_NameSta = g_FName(g_Index).LastIndexOfAny({"\"c, IO.Path.DirectorySeparatorChar})
           If l_NameSta >= 0 Then
             ' Steps past the backslash itself. Example: "C:\a\b.txt" has it at index 4, so the
             ' header shows "b.txt" from index 5.

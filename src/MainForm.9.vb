@@ -889,6 +889,9 @@ Partial Public Class MainForm
         Dim subForm As Windows.Forms.DialogResult = Windows.Forms.DialogResult.None
         Dim cls_Str As New StringClass
         Dim frmPreView As New PreviewForm
+        ' Mono's preview leaves its own controller in the document; it is put back after each
+        ' preview, as Windows does, so that the next preview and Print use theirs.
+        Dim l_PrintController As System.Drawing.Printing.PrintController = PrintDocument.PrintController
         Try
             ' The preview loop repeats only on Retry, which reopens page setup and then the
             ' preview. OK prints and ends the loop. Any other result just ends it.
@@ -905,6 +908,7 @@ Partial Public Class MainForm
 
                 ' 印刷プレビューダイアログの表示
                 subForm = frmPreView.ShowDialog(Me)
+                PrintDocument.PrintController = l_PrintController
 
                 Select Case subForm
 

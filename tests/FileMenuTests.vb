@@ -10,7 +10,7 @@ Public Class FileMenuTests
     Private Const Memo As String = "日本語のメモ" & vbCrLf & "二行目 abc" & vbCrLf
 
     Private Shared Function CreateDir() As String
-        Dim d = Path.Combine(Path.GetTempPath(), "memo4-filemenu")
+        Dim d = Path.Combine(Path.GetTempPath(), "memo4-menu4")
         Directory.CreateDirectory(d)
         Return d
     End Function
@@ -144,6 +144,182 @@ Public Class FileMenuTests
         Finally
             g_MaxTextSize = size
             Array.Copy(hist, g_InputHistory, hist.Length)
+            Clean()
+        End Try
+    End Sub
+    <Fact>
+    Public Sub HistoryOpenOpensTheFileChosenInTheList()
+        Try
+            Dim p = NewFile("履歴.txt", Memo)
+            RunWith(Sub() Main.OpenMenu.PerformClick(), FileAnswer(p))
+            Run(Sub() Main.NewMenu.PerformClick())
+            RunWith(Sub() Main.HistoryOpenMenu.PerformClick(),
+                    Sub(f)
+                        Dim list = CType(f, ListForm)
+                        list.TextList.SelectedIndex = Array.IndexOf(g_ListText, p) - 1
+                        list.OKButton.PerformClick()
+                    End Sub)
+            Assert.Equal(Memo, Run(Function() Main.MemoBox.Text))
+            Assert.Equal(p, g_FName(1))
+        Finally
+            Clean()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub OverwriteAndSaveAsWriteShiftJis()
+        Try
+            Dim p = NewFile("上書き.txt", Memo)
+            Run(Sub() g_FName(g_Index) = p)
+            Run(Sub() Main.ReDefaultOpenMenu.PerformClick())
+            Run(Sub() Main.MemoBox.Text = "上書きした")
+            Run(Sub() Main.OverwriteMenu.PerformClick())
+            Assert.Equal(Sjis.GetBytes("上書きした"), File.ReadAllBytes(p))
+            Assert.Equal(0, g_TxtChg(1))
+            Run(Sub() Main.MemoBox.Text = "ボタンで上書き")
+            Run(Sub() ToolBarClick(2))
+            Assert.Equal(Sjis.GetBytes("ボタンで上書き"), File.ReadAllBytes(p))
+
+            Dim q = Path.Combine(Dir, "別名.txt")
+            File.Delete(q)
+            RunWith(Sub() Main.SaveMenu.PerformClick(), FileAnswer(q))
+            Assert.Equal(Sjis.GetBytes("ボタンで上書き"), File.ReadAllBytes(q))
+            Assert.Equal(q, g_FName(1))
+            Assert.Equal("めもめも４ [ 1 ] (" & q & ")", Run(Function() Main.Text))
+        Finally
+            Clean()
+        End Try
+    End Sub
+
+    ''' <summary>Code mode opens and saves in each code; the bytes on disk are that code's, with the
+    ''' byte order mark .NET's StreamWriter writes for UTF-8 and UTF-16.</summary>
+    <Fact>
+    Public Sub CodeModeOpensAndSavesEachCode()
+        Dim modes = {
+            ("ISO-2022-JP", Function() Main.JISOpenMenu, Function() Main.JISSaveMenu, "1B 24 42 24 22 1B 28 42 0D 0A"),
+            ("UTF-7", Function() Main.UTF7OpenMenu, Function() Main.UTF7SaveMenu, "2B 4D 45 49 2D 0D 0A"),
+            ("UTF-8", Function() Main.UTF8OpenMenu, Function() Main.UTF8SaveMenu, "EF BB BF E3 81 82 0D 0A"),
+            ("EUC-JP", Function() Main.EUCOpenMenu, Function() Main.EUCSaveMenu, "A4 A2 0D 0A"),
+            ("UTF-16", Function() Main.UTF16OpenMenu, Function() Main.UTF16SaveMenu, "FF FE 42 30 0D 00 0A 00")}
+        Try
+            For Each m In modes
+                Dim p = NewFile("文字コード.txt", Memo, Encoding.GetEncoding(m.Item1))
+                RunWith(Sub() m.Item2.Invoke().PerformClick(), FileAnswer(p))
+                Assert.Equal(Memo, Run(Function() Main.MemoBox.Text))
+                Run(Sub() Main.MemoBox.Text = "あ" & vbCrLf)
+                Dim q = Path.Combine(Dir, m.Item1 & ".txt")
+                File.Delete(q)
+                RunWith(Sub() m.Item3.Invoke().PerformClick(), FileAnswer(q))
+                Assert.Equal(m.Item4, BitConverter.ToString(File.ReadAllBytes(q)).Replace("-", " "))
+                Assert.Equal(0, g_TxtChg(1))
+            Next
+        Finally
+            Clean()
+        End Try
+    End Sub
+
+    ''' <summary>Binary mode shows every byte as a hex pair, 16 to a line, and saves the dump back to
+    ''' the same bytes.</summary>
+    <Fact>
+    Public Sub BinaryModeDumpsAFileAndSavesTheDumpBackToTheSameBytes()
+        Try
+            Dim bytes = Enumerable.Range(0, 261).Select(Function(i) CByte(i Mod 256)).ToArray()
+            Dim p = Path.Combine(Dir, "バイナリ.bin")
+            File.WriteAllBytes(p, bytes)
+            RunWith(Sub() Main.BinOpenMenu.PerformClick(), FileAnswer(p))
+            Dim dump = Run(Function() Main.MemoBox.Text)
+            Assert.StartsWith("00 01 02 03 04 05 06 07 08 09 0A 0B 0C 0D 0E 0F " & vbCrLf & "10 11 ", dump)
+            Assert.EndsWith("FF " & vbCrLf & "00 01 02 03 04 ", dump)
+            Dim q = Path.Combine(Dir, "バイナリ2.bin")
+            File.Delete(q)
+            RunWith(Sub() Main.BinSaveMenu.PerformClick(), FileAnswer(q))
+            Assert.Equal(bytes, File.ReadAllBytes(q))
+            Assert.Equal(0, g_TxtChg(1))
+        Finally
+            Clean()
+        End Try
+    End Sub
+    ''' <summary>The text of the PDF that cups-pdf leaves after the given time holding the given
+    ''' line (other runs may print at the same time), or "".</summary>
+    Private Shared Function PrintedText(after As Date, line As String) As String
+        Dim pdfDir = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
+        Dim limit = Date.Now.AddSeconds(60)
+        Do
+            Thread.Sleep(1000)
+            For Each pdf In If(Directory.Exists(pdfDir), Directory.GetFiles(pdfDir, "*.pdf"), {})
+                If File.GetLastWriteTime(pdf) < after Then Continue For
+                Dim txt = Path.Combine(Dir, "printed.txt")
+                Process.Start("pdftotext", "-enc UTF-8 """ & pdf & """ """ & txt & """").WaitForExit()
+                Dim text = If(File.Exists(txt), File.ReadAllText(txt, Encoding.UTF8), "")
+                If text.Contains(line) Then Return text
+            Next
+        Loop Until Date.Now > limit
+        Return ""
+    End Function
+
+    <Fact>
+    Public Sub PrintLeavesAPdfWithTheHeaderAndTheText()
+        Dim header = Run(Function() g_HeaderFLG)
+        Try
+            Dim line = "印刷するメモ " & Guid.NewGuid().ToString("N").Substring(0, 8)
+            Dim p = NewFile("印刷.txt", line & vbCrLf & "second line" & vbCrLf)
+            Run(Sub() g_FName(g_Index) = p)
+            Run(Sub() Main.ReDefaultOpenMenu.PerformClick())
+            Run(Sub() g_HeaderFLG = 1)
+            Dim before = Date.Now.AddSeconds(-1)
+            RunWith(Sub() Main.PrintMenu.PerformClick(), Click("Yes"))
+            Dim printed = PrintedText(before, line)
+            Assert.StartsWith("━ 1 ページ , 印刷.txt ━", printed)
+            Assert.Contains(line & vbLf & "second line", printed)
+        Finally
+            g_HeaderFLG = header
+            Clean()
+        End Try
+    End Sub
+    ''' <summary>Answers Mono's page setup dialog: picks the orientation and presses OK.</summary>
+    Private Shared Function PageSetupAnswer(landscape As Boolean) As Action(Of Form)
+        Return Sub(f)
+                   AllControls(f).OfType(Of RadioButton)().First(Function(r) r.Name = If(landscape, "radio_landscape", "radio_portrait")).Checked = True
+                   Click("OK")(f)
+               End Sub
+    End Function
+
+    ''' <summary>Page setup turns the page; the preview shows the pages (a white page on grey) and
+    ''' counts them, goes back to page setup on 設定, and prints on 印刷.</summary>
+    <Fact>
+    Public Sub PageSetupAndPreviewShowThePagesThenPrint()
+        Try
+            Dim line = "プレビュー " & Guid.NewGuid().ToString("N").Substring(0, 8)
+            Run(Sub() Main.MemoBox.Text = line & vbCrLf & String.Join(vbCrLf, Enumerable.Range(1, 150).Select(Function(i) "行" & i)))
+            RunWith(Sub() Main.PageSetMenu.PerformClick(), PageSetupAnswer(True))
+            Assert.True(Run(Function() Main.PrintDocument.DefaultPageSettings.Landscape))
+
+            Dim pages As New List(Of Integer)
+            Dim preview = Sub(f As Form)
+                              Dim view = CType(f, PreviewForm).PrintPreviewControl
+                              Using shot As New System.Drawing.Bitmap(view.Width, view.Height)
+                                  view.DrawToBitmap(shot, New System.Drawing.Rectangle(0, 0, view.Width, view.Height))
+                                  pages.Add(If(shot.GetPixel(20, 20).ToArgb() = System.Drawing.Color.White.ToArgb(), g_PrintPage, 0))
+                              End Using
+                          End Sub
+            Dim before = Date.Now.AddSeconds(-1)
+            RunWith(Sub() ToolBarClick(4),
+                    Sub(f)
+                        preview(f)
+                        CType(f, PreviewForm).PageSetupButton.PerformClick()
+                    End Sub,
+                    PageSetupAnswer(False),
+                    Sub(f)
+                        preview(f)
+                        CType(f, PreviewForm).PrintButton.PerformClick()
+                    End Sub,
+                    Click("Yes"))
+            Assert.False(Run(Function() Main.PrintDocument.DefaultPageSettings.Landscape))
+            Assert.Equal(2, pages.Count)
+            Assert.True(pages(0) > pages(1) AndAlso pages(1) > 1, String.Join(" ", pages))
+            Assert.Contains(line & vbLf & "行1" & vbLf, PrintedText(before, line))
+        Finally
+            Run(Sub() Main.PrintDocument.DefaultPageSettings.Landscape = False)
             Clean()
         End Try
     End Sub
