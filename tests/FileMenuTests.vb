@@ -93,6 +93,7 @@ Public Class FileMenuTests
             Clean()
         End Try
     End Sub
+
     <Fact>
     Public Sub ReopenReadsThePageFileInEachCodeAndAsBinary()
         Try
@@ -116,10 +117,11 @@ Public Class FileMenuTests
             Clean()
         End Try
     End Sub
+
     <Fact>
     Public Sub PartReadShowsTheChosenRangeThenThePreviousAndNextParts()
         Dim size = Run(Function() g_MaxTextSize)
-        Dim hist = CType(g_InputHistory.Clone(), String())
+        Dim hist = Run(Function() CType(g_InputHistory.Clone(), String()))
         Try
             ' Ten lines of 100 bytes: bytes 101-200 are the B line, 201-300 the C line.
             Dim text = String.Concat(Enumerable.Range(0, 10).Select(Function(i) New String(ChrW(65 + i), 98) & vbCrLf))
@@ -147,11 +149,30 @@ Public Class FileMenuTests
             Clean()
         End Try
     End Sub
+
+    ''' <summary>A file whose Shift-JIS reading does not give back its size (here UTF-8 with a byte order
+    ''' mark) is not taken as text: the user is asked, and No shows it as a hex dump.</summary>
+    <Fact>
+    Public Sub OpenAsksBeforeTakingAFileThatIsNotShiftJisText()
+        Try
+            Dim p = Path.Combine(Dir, "UTF-8の.txt")
+            File.WriteAllText(p, "あ", New UTF8Encoding(True))
+            Run(Sub() g_FName(g_Index) = p)
+            Dim asked As String = Nothing
+            RunWith(Sub() Main.ReDefaultOpenMenu.PerformClick(), Click("No", Sub(f) asked = Message(f)))
+            Assert.StartsWith("テキストファイルではありませんが、開きますか？", asked)
+            Assert.Equal("EF BB BF E3 81 82 ", Run(Function() Main.MemoBox.Text))
+            Assert.Equal(0, g_TxtChg(1))
+        Finally
+            Clean()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub HistoryOpenOpensTheFileChosenInTheList()
         Try
             Dim p = NewFile("履歴.txt", Memo)
-            RunWith(Sub() Main.OpenMenu.PerformClick(), FileAnswer(p))
+            RunWith(Sub() ToolBarClick(1), FileAnswer(p))
             Run(Sub() Main.NewMenu.PerformClick())
             RunWith(Sub() Main.HistoryOpenMenu.PerformClick(),
                     Sub(f)
@@ -239,6 +260,7 @@ Public Class FileMenuTests
             Clean()
         End Try
     End Sub
+
     ''' <summary>The text of the PDF that cups-pdf leaves after the given time holding the given
     ''' line (other runs may print at the same time), or "".</summary>
     Private Shared Function PrintedText(after As Date, line As String) As String
@@ -276,6 +298,7 @@ Public Class FileMenuTests
             Clean()
         End Try
     End Sub
+
     ''' <summary>Answers Mono's page setup dialog: picks the orientation and presses OK.</summary>
     Private Shared Function PageSetupAnswer(landscape As Boolean) As Action(Of Form)
         Return Sub(f)
@@ -321,6 +344,193 @@ Public Class FileMenuTests
         Finally
             Run(Sub() Main.PrintDocument.DefaultPageSettings.Landscape = False)
             Clean()
+        End Try
+    End Sub
+
+    ''' <summary>Starts a second copy of the built program with these arguments, as the program
+    ''' starts its own copies, in the given working folder (where it keeps its settings file).</summary>
+    Private Shared Function StartCopy(workDir As String, args As String) As Process
+        Dim exe = GetType(MainForm).Assembly.Location
+        Return Process.Start(New ProcessStartInfo(exe, args) With {.WorkingDirectory = workDir})
+    End Function
+
+    ''' <summary>Runs xdotool on this display and returns its output.</summary>
+    Private Shared Function XDoTool(args As String) As String
+        Dim start As New ProcessStartInfo("xdotool", args) With {.UseShellExecute = False, .RedirectStandardOutput = True}
+        Dim x = Process.Start(start)
+        Dim out = x.StandardOutput.ReadToEnd()
+        x.WaitForExit()
+        Return out.Trim()
+    End Function
+
+    ''' <summary>The X window whose title matches the pattern (xdotool matches no Japanese here),
+    ''' waiting for it to show.</summary>
+    Private Shared Function WindowOf(pattern As String) As String
+        Dim limit = Date.Now.AddSeconds(60)
+        Do
+            Dim w = XDoTool("search --name """ & pattern & """").Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).LastOrDefault()
+            If w IsNot Nothing Then Return w
+            Thread.Sleep(300)
+        Loop Until Date.Now > limit
+        Throw New TimeoutException("no window " & pattern)
+    End Function
+
+    ''' <summary>A window's client rectangle on the screen, as xdotool gives it.</summary>
+    Private Shared Function ClientRect(w As String) As System.Drawing.Rectangle
+        Dim v = XDoTool("getwindowgeometry --shell " & w).Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).
+            Select(Function(l) l.Split("="c)).ToDictionary(Function(l) l(0), Function(l) CInt(l(1)))
+        Return New System.Drawing.Rectangle(v("X"), v("Y"), v("WIDTH"), v("HEIGHT"))
+    End Function
+
+    <Fact>
+    Public Sub CommandLineOpensTheFileSelectsTheLineAndPlacesTheWindow()
+        Dim p = NewFile("コマンド行.txt", "一行目" & vbCrLf & "二行目の行" & vbCrLf & "三行目" & vbCrLf)
+        ' The frame around a client area is the same for every MainForm: measure it on this one.
+        Dim bounds = Run(Function() Main.Bounds)
+        Dim mine = ClientRect(WindowOf(" \[ 1 \]$"))
+        Dim copy = StartCopy(Dir, """" & p & """ 2 100 120 500 400")
+        Try
+            Dim w = WindowOf(" \(" & Dir & "/")
+            Assert.Equal(New System.Drawing.Rectangle(100 + mine.X - bounds.X, 120 + mine.Y - bounds.Y,
+                                                      500 + mine.Width - bounds.Width, 400 + mine.Height - bounds.Height), ClientRect(w))
+            ' The copy's selection, copied with its Ctrl+C, is line 2.
+            XDoTool("windowactivate --sync " & w & " key ctrl+c")
+            Dim limit = Date.Now.AddSeconds(20)
+            Do Until Run(Function() Clipboard.GetText()) = "二行目の行" OrElse Date.Now > limit
+                Thread.Sleep(300)
+            Loop
+            Assert.Equal("二行目の行", Run(Function() Clipboard.GetText()))
+        Finally
+            copy.Kill()
+            copy.WaitForExit()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CloseAsksAboutUnsavedPagesAndStaysOnNo()
+        Try
+            Run(Sub() Main.MemoBox.Text = "未保存")
+            Dim asked As New List(Of String)
+            Dim no = Click("No", Sub(f) asked.Add(Message(f)))
+            RunWith(Sub() Main.CloseMenu.PerformClick(), no)
+            RunWith(Sub() Main.Close(), no)  ' as the window's close box does
+            Assert.Equal(Enumerable.Repeat("編集中のテキストがありますが、" & vbCrLf & "終了して宜しいですか？", 2), asked)
+            Assert.True(Run(Function() Main.Visible))
+            Assert.Equal(0, g_StsCtrl)
+        Finally
+            Clean()
+        End Try
+    End Sub
+
+    ''' <summary>A second copy closed by 終了 (Alt+F, X) and another by its close box (Alt+F4, which
+    ''' the window manager turns into a close) each write their settings file in their folder, in
+    ''' Shift-JIS, and end.</summary>
+    <Fact>
+    Public Sub CloseSavesTheSettingsAndEndsTheProgram()
+        For Each keys In {"alt+f x", "alt+F4"}
+            Dim folder = Path.Combine(Dir, keys.Replace(" ", "").Replace("+", ""))
+            Directory.CreateDirectory(folder)
+            Dim ini = Path.Combine(folder, "めもめも４.ini")
+            File.Delete(ini)
+            Dim p = Path.Combine(folder, "設定.txt")
+            File.WriteAllBytes(p, Sjis.GetBytes(Memo))
+            Dim copy = StartCopy(folder, """" & p & """")
+            Try
+                XDoTool("windowactivate --sync " & WindowOf(" \(" & folder & "/") & " key --delay 300 " & keys)
+                Assert.True(copy.WaitForExit(30000), keys)
+            Finally
+                If Not copy.HasExited Then copy.Kill()
+            End Try
+            Assert.Contains("," & p & ",", Sjis.GetString(File.ReadAllBytes(ini)))
+        Next
+    End Sub
+
+    ''' <summary>Drops files on the memo box, as a drag from a file manager does.</summary>
+    Private Shared Function Drop(ParamArray files() As String) As Action
+        Return Sub()
+                   Dim e As New DragEventArgs(New DataObject(DataFormats.FileDrop, files), 0, 0, 0, DragDropEffects.All, DragDropEffects.None)
+                   For Each handler In {"OnDragEnter", "OnDragDrop"}
+                       GetType(Control).GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Main.MemoBox, {e})
+                   Next
+                   Assert.Equal(DragDropEffects.Copy, e.Effect)
+               End Sub
+    End Function
+
+    <Fact>
+    Public Sub DropOpensOneFileOrFillsTheFreePages()
+        Try
+            Dim a = NewFile("ドロップA.txt", "A" & Memo)
+            Dim b = NewFile("ドロップB.txt", "B" & Memo)
+            Dim c = NewFile("ドロップC.txt", "C" & Memo)
+            Run(Drop(a))
+            Assert.Equal("A" & Memo, Run(Function() Main.MemoBox.Text))
+            Assert.Equal(a, g_FName(1))
+
+            Run(Drop(b, c))
+            Assert.Equal({a, b, c}, g_FName.Skip(1).Take(3))
+            Assert.Equal(3, g_Index)
+            Assert.Equal("C" & Memo, Run(Function() Main.MemoBox.Text))
+
+            ' Pages 4 to 9 in use leave one free page for two files.
+            Run(Sub()
+                    For i = 4 To 9
+                        g_TxtChg(i) = 1
+                    Next
+                End Sub)
+            Dim said As String = Nothing
+            RunWith(Drop(a, b), Click("OK", Sub(f) said = Message(f)))
+            Assert.Equal("空き面が足りません", said)
+            Assert.Equal("", g_FName(10))
+        Finally
+            Clean()
+        End Try
+    End Sub
+
+    ''' <summary>The range a part read moves to: 前頁 and 次頁 step by the range's own length and stop
+    ''' at the ends of the file.</summary>
+    <Fact>
+    Public Sub PartReadRangesStepByTheirLengthAndStopAtTheEnds()
+        Dim p = NewFile("範囲.txt", New String("x"c, 1000))
+        Dim com As New CommonClass
+        Dim range = Function(mode As Integer, from As Integer, upTo As Integer)
+                        com.TextPartReadInfoSet(mode, p, from, upTo)
+                        Return from & "-" & upTo
+                    End Function
+        Assert.Equal("201-300", range(3, 101, 200))
+        Assert.Equal("1-100", range(2, 101, 200))
+        Assert.Equal("1-150", range(2, 51, 200))
+        Assert.Equal("851-1000", range(3, 801, 950))
+        Assert.Equal("1-1000", range(3, 1, 5000))
+        Assert.Equal("", com.TextPartReadInfoSet(2, p, 300, 200))
+    End Sub
+
+    ''' <summary>The settings file keeps Japanese text (the history, the file filter) through a save
+    ''' and a load, as Shift-JIS bytes.</summary>
+    <Fact>
+    Public Sub SettingsFileKeepsJapaneseTextThroughSaveAndLoad()
+        Dim folder = Path.Combine(Dir, "設定") & "/"
+        Directory.CreateDirectory(folder)
+        Dim entry = "履歴の日本語,カンマ入り"
+        Dim saved = Run(Function() Tuple.Create(g_CurrntDir, g_InputHistory(300), g_FileExtension, Main.f_SetupFileTimeStamp))
+        Try
+            Run(Sub()
+                    g_CurrntDir = folder
+                    g_InputHistory(300) = entry
+                    Call New SetupClass().SetUpSave()
+                    g_InputHistory(300) = ""
+                    Call New SetupClass().SetUpLoad()
+                End Sub)
+            Assert.Equal(entry, g_InputHistory(300))
+            Assert.Equal(saved.Item3, g_FileExtension)
+            Dim bytes = File.ReadAllBytes(folder & "めもめも４.ini")
+            Assert.Contains(entry.Replace(",", vbNullChar), Sjis.GetString(bytes))
+            Assert.Equal(bytes, Sjis.GetBytes(Sjis.GetString(bytes)))
+        Finally
+            Run(Sub()
+                    g_CurrntDir = saved.Item1
+                    g_InputHistory(300) = saved.Item2
+                    Main.f_SetupFileTimeStamp = saved.Item4
+                End Sub)
         End Try
     End Sub
 End Class
