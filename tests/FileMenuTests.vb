@@ -262,7 +262,8 @@ Public Class FileMenuTests
     End Sub
 
     ''' <summary>The text of the PDF that cups-pdf leaves after the given time holding the given
-    ''' line (other runs may print at the same time), or "".</summary>
+    ''' line (other runs may print at the same time), or "". The line is kept to digits and
+    ''' Japanese: pdftotext gives letter pairs such as "ff" back as one ligature.</summary>
     Private Shared Function PrintedText(after As Date, line As String) As String
         Dim pdfDir = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
         Dim limit = Date.Now.AddSeconds(60)
@@ -283,7 +284,7 @@ Public Class FileMenuTests
     Public Sub PrintLeavesAPdfWithTheHeaderAndTheText()
         Dim header = Run(Function() g_HeaderFLG)
         Try
-            Dim line = "印刷するメモ " & Guid.NewGuid().ToString("N").Substring(0, 8)
+            Dim line = "印刷するメモ " & Date.Now.Ticks.ToString().Substring(8)
             Dim p = NewFile("印刷.txt", line & vbCrLf & "second line" & vbCrLf)
             Run(Sub() g_FName(g_Index) = p)
             Run(Sub() Main.ReDefaultOpenMenu.PerformClick())
@@ -312,7 +313,7 @@ Public Class FileMenuTests
     <Fact>
     Public Sub PageSetupAndPreviewShowThePagesThenPrint()
         Try
-            Dim line = "プレビュー " & Guid.NewGuid().ToString("N").Substring(0, 8)
+            Dim line = "プレビュー " & Date.Now.Ticks.ToString().Substring(8)
             Run(Sub() Main.MemoBox.Text = line & vbCrLf & String.Join(vbCrLf, Enumerable.Range(1, 150).Select(Function(i) "行" & i)))
             RunWith(Sub() Main.PageSetMenu.PerformClick(), PageSetupAnswer(True))
             Assert.True(Run(Function() Main.PrintDocument.DefaultPageSettings.Landscape))
@@ -422,9 +423,9 @@ Public Class FileMenuTests
         End Try
     End Sub
 
-    ''' <summary>A second copy closed by 終了 (Alt+F, X) and another by its close box (Alt+F4, which
-    ''' the window manager turns into a close) each write their settings file in their folder, in
-    ''' Shift-JIS, and end.</summary>
+    ''' <summary>A second copy closed by 終了 (Alt+F, X), and another with a typed change by its close
+    ''' box (Alt+F4, which the window manager turns into a close) after it asks and is answered Yes
+    ''' (Shift+Tab, Enter), each write their settings file in their folder, in Shift-JIS, and end.</summary>
     <Fact>
     Public Sub CloseSavesTheSettingsAndEndsTheProgram()
         For Each keys In {"alt+f x", "alt+F4"}
@@ -436,7 +437,12 @@ Public Class FileMenuTests
             File.WriteAllBytes(p, Sjis.GetBytes(Memo))
             Dim copy = StartCopy(folder, """" & p & """")
             Try
-                XDoTool("windowactivate --sync " & WindowOf(" \(" & folder & "/") & " key --delay 300 " & keys)
+                XDoTool("windowactivate --sync " & WindowOf(" \(" & folder & "/") & If(keys = "alt+F4", " type abc", ""))
+                XDoTool("key --delay 300 " & keys)
+                If keys = "alt+F4" Then
+                    Assert.False(copy.WaitForExit(3000), "closed without asking")
+                    XDoTool("key shift+Tab Return")
+                End If
                 Assert.True(copy.WaitForExit(30000), keys)
             Finally
                 If Not copy.HasExited Then copy.Kill()
