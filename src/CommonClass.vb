@@ -565,7 +565,8 @@ Public Class CommonClass
                     ' When the selection already is a match, the next search starts after it, so
                     ' pressing again does not find the same text.
                     If .SelectionLength > 0 And (SelectText(0) = FindText(0) Or SelectText(1) = FindText(1)) Then
-                        IndexNoBK = .SelectionStart + .SelectionLength
+                        ' SelectedText.Length, as Mono's SelectionLength adds two for each line break in the selection.
+                        IndexNoBK = .SelectionStart + .SelectedText.Length
                     Else
                         IndexNoBK = .SelectionStart
                     End If

@@ -354,7 +354,7 @@ Public Class FileIOClass
                     ByVal p_FirstHitFLG As Boolean) As Boolean
 
         Dim _file As CommonClass
-        Dim _Handle As Integer
+        Dim _Handle As System.IO.StreamReader
         Dim _hit As Boolean
         Dim _LineCnt As Integer
         Dim _Text As String
@@ -366,7 +366,7 @@ Public Class FileIOClass
         _file = New CommonClass
         _sstring = New StringClass
         _hit = False
-        _Handle = FreeFile()
+        _Handle = Nothing
         _LineCnt = 0
         _Text = ""
         _orlist = Nothing
@@ -382,19 +382,20 @@ Public Class FileIOClass
             '----------------------------------------------------------------------
 
             'ファイルをオープンする共有オプションの設定
+            ' Read in the system code page, as FileOpen/LineInput do on Windows (Mono's read UTF-8).
             If g_OtherProcessOpenFLG = 0 Then
                 '共有する
-                FileOpen(_Handle, p_FileName, OpenMode.Input)
+                _Handle = New System.IO.StreamReader(New System.IO.FileStream(p_FileName, System.IO.FileMode.Open, System.IO.FileAccess.Read, System.IO.FileShare.None), System.Text.Encoding.Default)
             Else
                 '一部共有する
-                FileOpen(_Handle, p_FileName, OpenMode.Input, OpenAccess.Read, OpenShare.Shared)
+                _Handle = New System.IO.StreamReader(New System.IO.FileStream(p_FileName, System.IO.FileMode.Open, System.IO.FileAccess.Read, System.IO.FileShare.ReadWrite), System.Text.Encoding.Default)
             End If
 
-            Do While EOF(_Handle) = False
+            Do While _Handle.Peek() >= 0
                 _LineCnt = _LineCnt + 1
 
                 'ファイルをＬｉｎｅ単位で読み込みます。
-                _Text = LineInput(_Handle)
+                _Text = _Handle.ReadLine()
 
                 'キーワードの有無を判断
                 If _Text.Length >= p_StartPos + 1 Then
@@ -443,7 +444,7 @@ Public Class FileIOClass
                                      "例外処理")
             End If
         Finally
-            FileClose(_Handle)
+            If _Handle IsNot Nothing Then _Handle.Close()
         End Try
 ' Reached both after the loop and by the GoTo on a first hit. Leaving the Try by GoTo still runs
 ' Finally, so the file is closed either way.

@@ -713,6 +713,9 @@ Partial Public Class MainForm
 								
 								' 再表示
 								Call comm.MemoBoxUpdate(sLineBuf.ToString, 0)
+								' The text change above cleared the flag in MemoBox_TextChanged; set it again so that the
+								' toggle at the end ends the mode.
+								g_RectangleFLG = True
 								
 								System.Windows.Forms.Clipboard.SetDataObject(sTmpA)
 								Call strObj.TextHistoryControl(sTmpA, g_InputHistory)

@@ -133,7 +133,7 @@ Partial Public Class MainForm
 
 									'明示的にフォルダを指定・移動した場合
 									If IO.Directory.Exists(l_SaveDir(0)) Then
-										If l_SaveDir(0).Substring(l_SaveDir.Length - 1, 1) <> "\" Then
+										If l_SaveDir(0).Substring(l_SaveDir(0).Length - 1, 1) <> "\" Then
 											l_SaveDir(0) = l_SaveDir(0) & "\"
 											l_SaveDir(1) = l_SaveDir(0)
 										End If
@@ -141,9 +141,8 @@ Partial Public Class MainForm
 										l_ResultFileIndex += 1
 
 										'文字列をファイル出力する
-										FileOpen(1, l_SaveDir(0) & g_SearchTypeName(1) & "結果_" & l_ResultFileIndex, OpenMode.Output)
-										Print(1, l_HitFileInfo.ToString)
-										FileClose(1)
+										' Written in the system code page, as FileOpen/Print do on Windows (Mono's Print writes UTF-8).
+										IO.File.WriteAllText(l_SaveDir(0) & g_SearchTypeName(1) & "結果_" & l_ResultFileIndex, l_HitFileInfo.ToString, Encoding.Default)
 										' Saved text is dropped from memory, so the result window
 										' shows only what came after the last saved file.
 										l_HitFileInfo = New System.Text.StringBuilder
@@ -364,7 +363,7 @@ Partial Public Class MainForm
 
 										'明示的にフォルダを指定・移動した場合
 										If IO.Directory.Exists(l_SaveDir(0)) Then
-											If l_SaveDir(0).Substring(l_SaveDir.Length - 1, 1) <> "\" Then
+											If l_SaveDir(0).Substring(l_SaveDir(0).Length - 1, 1) <> "\" Then
 												l_SaveDir(0) = l_SaveDir(0) & "\"
 												l_SaveDir(1) = l_SaveDir(0)
 											End If
@@ -372,9 +371,8 @@ Partial Public Class MainForm
 											l_ResultFileIndex += 1
 
 											'文字列をファイル出力する
-											FileOpen(1, l_SaveDir(0) & g_SearchTypeName(0) & "結果_" & l_ResultFileIndex, OpenMode.Output)
-											Print(1, l_HitFileInfo.ToString)
-											FileClose(1)
+											' Written in the system code page, as FileOpen/Print do on Windows (Mono's Print writes UTF-8).
+											IO.File.WriteAllText(l_SaveDir(0) & g_SearchTypeName(0) & "結果_" & l_ResultFileIndex, l_HitFileInfo.ToString, Encoding.Default)
 											l_HitFileInfo = New System.Text.StringBuilder
 										Else
 											l_CmnClass.ErrorMsgOut("存在しないフォルダです", "めもめも４")

@@ -756,9 +756,9 @@ Partial Public Class MainForm
       l_LR = Nothing
 
       'クリップボードにテキストデータがある場合
-      If l_iData.GetDataPresent(DataFormats.Text) Then
+      If l_iData IsNot Nothing AndAlso l_iData.GetDataPresent(DataFormats.Text) Then
         '文字列の取得
-        l_CBText = CType(l_iData.GetData(DataFormats.Text), String)
+        l_CBText = CType(l_iData.GetData(DataFormats.UnicodeText), String)
         l_LastLength = l_StringClass.TextLineSeparate(l_CBText)
         ReDim l_readText(l_LastLength)
         ' l_readText takes the clipboard lines from g_TextLine right after TextLineSeparate.

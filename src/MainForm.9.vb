@@ -250,7 +250,7 @@ Partial Public Class MainForm
             '---------- クリップボードに格納されているデータがテキストだった場合
             str = ""
             If ClipData.GetDataPresent(DataFormats.Text) = True Then
-                str = CStr(ClipData.GetData(DataFormats.Text))
+                str = CStr(ClipData.GetData(DataFormats.UnicodeText))
 
                 '---------- 前回と違っていれば、更新する
                 If str <> f_ClipDataTextBk Then

@@ -320,11 +320,11 @@ Public Class StringClass
             IDataObject = Clipboard.GetDataObject()
             Rtn_Str = ""
 
-            If IDataObject.GetDataPresent(DataFormats.Text) Then
+            If IDataObject IsNot Nothing AndAlso IDataObject.GetDataPresent(DataFormats.Text) Then
 
                 ' Every CRLF is removed, so a path copied with a trailing line break still matches
                 ' the existence checks.
-                Rtn_Str = CStr(IDataObject.GetData(DataFormats.Text)).Replace(vbCrLf, "")
+                Rtn_Str = CStr(IDataObject.GetData(DataFormats.UnicodeText)).Replace(vbCrLf, "")
 
                 '「File」「Dir」の場合の制御を加える
                 Select Case p_Unit
