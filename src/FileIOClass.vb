@@ -382,7 +382,7 @@ Public Class FileIOClass
             '----------------------------------------------------------------------
 
             'ファイルをオープンする共有オプションの設定
-            ' Read in the system code page, as FileOpen/LineInput do on Windows (Mono's read UTF-8).
+            ' Read in the system code page, as FileOpen/LineInput do on Windows (Mono's LineInput reads UTF-8).
             If g_OtherProcessOpenFLG = 0 Then
                 '共有する
                 _Handle = New System.IO.StreamReader(New System.IO.FileStream(p_FileName, System.IO.FileMode.Open, System.IO.FileAccess.Read, System.IO.FileShare.None), System.Text.Encoding.Default)
