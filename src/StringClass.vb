@@ -324,7 +324,7 @@ Public Class StringClass
 
                 ' Every CRLF is removed, so a path copied with a trailing line break still matches
                 ' the existence checks.
-                Rtn_Str = CStr(IDataObject.GetData(DataFormats.Text)).Replace(vbCrLf, "")
+                Rtn_Str = CStr(IDataObject.GetData(DataFormats.UnicodeText)).Replace(vbCrLf, "")
 
                 '「File」「Dir」の場合の制御を加える
                 Select Case p_Unit
