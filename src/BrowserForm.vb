@@ -34,6 +34,8 @@ Public Class BrowserForm
         '
         'サイズ変更中フラグ
         f_ResizeFLG = True
+        ' Joined here, not by Handles: adding the control to the hidden form in InitializeComponent raises VisibleChanged with Visible False.
+        AddHandler WebBrowser.VisibleChanged, AddressOf WebBrowser_VisibleChanged
         '
         'タイトル
         Me.WebTabControl.SelectedTab.Text = fc_TabName & f_TabCount + 1        'Selectedタブをあわせて書き換える
@@ -121,7 +123,7 @@ Public Class BrowserForm
         '更新ボタン
         Try
             WebBrowser.Refresh()
-            l_StringClass.TextHistoryControl(WebBrowser.Url.ToString, g_InputHistory)
+            l_StringClass.TextHistoryControl(WebBrowserUrlGet(), g_InputHistory)
         Catch ex As Exception
             l_CommonClass.CriticalMsgOut("【例外】更新ボタン押下" & vbCrLf & vbCrLf & "<例外ＭＳＧ>" & ex.Message, "例外処理")
         End Try
@@ -165,7 +167,7 @@ Public Class BrowserForm
         Dim l_ViewURL As String = ""
         '
         'タブに表示されているＵＲＬで読込
-        If l_CommonClass.StrInputBox("現在のタブで開きたいＵＲＬを入力して下さい", "ＵＲＬ編集・履歴選択", l_ViewURL, WebBrowser.Url.ToString, False, True, False, "", Me) Then
+        If l_CommonClass.StrInputBox("現在のタブで開きたいＵＲＬを入力して下さい", "ＵＲＬ編集・履歴選択", l_ViewURL, WebBrowserUrlGet(), False, True, False, "", Me) Then
             WebBrowser.Navigate(l_ViewURL)
         End If
     End Sub
@@ -359,17 +361,17 @@ Public Class BrowserForm
         '
         'タイトル表示
         If g_ScrnTitleSize = 0 Then
-            Me.Text = WebBrowser.Url.ToString
+            Me.Text = WebBrowserUrlGet()
         Else
-            Me.Text = "⇒" & Microsoft.VisualBasic.Right(WebBrowser.Url.ToString, g_ScrnTitleSize)
+            Me.Text = "⇒" & Microsoft.VisualBasic.Right(WebBrowserUrlGet(), g_ScrnTitleSize)
         End If
         'タブの方にもツールチップ
         WebTabControl.SelectedTab.ToolTipText = Me.Text
         'タブの方にも記録しておき（戻る進む等に仕えるから）
-        f_TabUrlInfo(WebTabControl.SelectedIndex) = WebBrowser.Url.ToString
+        f_TabUrlInfo(WebTabControl.SelectedIndex) = WebBrowserUrlGet()
 
         '履歴登録
-        l_StringClass.TextHistoryControl(WebBrowser.Url.ToString, g_InputHistory)
+        l_StringClass.TextHistoryControl(WebBrowserUrlGet(), g_InputHistory)
         '
         '文字サイズインデント表示変更
         Select Case g_WebStrSize
@@ -394,7 +396,7 @@ Public Class BrowserForm
         f_ResizeFLG = True                          'サイズ変更可
     End Sub
 
-    Private Sub WebBrowser_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub WebBrowser_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles WebBrowser.Resize
         '
         'インデント変更してる最中は戻す
         If f_ResizeFLG Then
@@ -508,6 +510,15 @@ Public Class BrowserForm
         End With
         '
     End Sub
+
+    ''' <summary>
+    ''' The page's address. Mono's WebBrowser has no page engine and its Url stays Nothing, so the
+    ''' address recorded for the tab is used there.
+    ''' </summary>
+    Private Function WebBrowserUrlGet() As String
+        If WebBrowser.Url Is Nothing Then Return f_TabUrlInfo(WebTabControl.SelectedIndex)
+        Return WebBrowser.Url.ToString
+    End Function
 
 #End Region
 

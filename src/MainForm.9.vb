@@ -249,8 +249,9 @@ Partial Public Class MainForm
 
             '---------- クリップボードに格納されているデータがテキストだった場合
             str = ""
-            If ClipData.GetDataPresent(DataFormats.Text) = True Then
-                str = CStr(ClipData.GetData(DataFormats.Text))
+            ' Read as Unicode text: Mono's Text format loses Japanese ("??"), which Windows' keeps.
+            If ClipData.GetDataPresent(DataFormats.UnicodeText) = True Then
+                str = CStr(ClipData.GetData(DataFormats.UnicodeText))
 
                 '---------- 前回と違っていれば、更新する
                 If str <> f_ClipDataTextBk Then

@@ -945,6 +945,8 @@ Public Class StringClass
         Next
 
 
+        ' The numbers are read in half-width, as .NET Framework's CDec reads full-width digits under a Japanese culture (Mono's does not).
+        p_Str = StrConv(p_Str, VbStrConv.Narrow)
         Try
 
             If Ret_Int >= 0 Then
