@@ -131,7 +131,8 @@ Partial Public Class MainForm
 #Region "「数値の進数変換」サブメニュー"
     Private Sub NumberChgMenu_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles NumberChgMenu.Click, CMNumberChgMenu.Click
         Dim VBCommon As New CommonClass
-        Dim A As String = MemoBox.SelectedText
+        ' Read half-width, as .NET Framework's Int and CDec read full-width digits under a Japanese culture (Mono's do not).
+        Dim A As String = StrConv(MemoBox.SelectedText, VbStrConv.Narrow)
         Dim Sha As Integer = 0
 
         If VBCommon.IntInputBox("進数変換の内容は？（番号を入力して下さい）" & vbCrLf & vbCrLf _

@@ -218,16 +218,16 @@ Public Class FunctionMenuTests
         RunWith(Sub() Main.WebHomeMenu.PerformClick())
         Dim b = Browsers().Single()
         ' Back, forward, stop and home hand over to the page engine, which renders nothing here.
-        Run(Sub()
-                b.BackButton.PerformClick() : b.GoButton.PerformClick() : b.StopButton.PerformClick() : b.WebHomeButton.PerformClick()
-                b.UpdateButton.PerformClick()
-            End Sub)
+        RunWith(Sub()
+                    b.BackButton.PerformClick() : b.GoButton.PerformClick() : b.StopButton.PerformClick() : b.WebHomeButton.PerformClick()
+                    b.UpdateButton.PerformClick()
+                End Sub)
         Assert.Equal(home, Run(Function() g_InputHistory(1)))
         RunWith(Sub() b.UrlButton.PerformClick(), Enter("http://example.invalid/url", Sub(f) Assert.Equal(home, f.InputBox.Text)))
         RunWith(Sub() b.NewWindowButton.PerformClick(), Enter("http://example.invalid/tab"))
         Dim tabs = Function() Run(Function() String.Join(" ", b.WebTabControl.TabPages.Cast(Of TabPage)().Select(Function(t) t.Text)))
         Assert.Equal("Web1 Ｗｅｂ２", tabs())
-        Run(Sub() b.WebTabControl.SelectedIndex = 0)
+        RunWith(Sub() b.WebTabControl.SelectedIndex = 0)
         Assert.Equal("Ｗｅｂ１ Web2", tabs())
         ' The text size goes to the page engine (ActiveXInstance.ExecWB), which Mono does not have.
         Dim size = Run(Function() g_WebStrSize)
@@ -239,14 +239,14 @@ Public Class FunctionMenuTests
         RunWith(Sub() b.TabCloseButton.PerformClick(), Enter("1"))
         Assert.Equal("Ｗｅｂ１", tabs())
         RunWith(Sub() b.UrlButton.PerformClick(), Click("Cancel", Sub(f) Assert.Equal("http://example.invalid/tab", CType(f, InputForm).InputBox.Text)))
-        Run(Sub() b.ChangeButton.PerformClick())
+        RunWith(Sub() b.ChangeButton.PerformClick())
         Dim limit = Date.Now.AddSeconds(10)
         Do Until Run(Function() b.WindowState) = FormWindowState.Minimized OrElse Date.Now > limit
             Threading.Thread.Sleep(100)
         Loop
         Assert.Equal(FormWindowState.Minimized, Run(Function() b.WindowState))
         ' A page that closes its window hides the browser control, and the form closes with it.
-        Run(Sub() b.WebBrowser.Visible = False)
+        RunWith(Sub() b.WebBrowser.Visible = False)
         Assert.True(Run(Function() b.IsDisposed))
     End Sub
 
@@ -298,7 +298,8 @@ Public Class FunctionMenuTests
         Assert.Equal("a   b", Apply(Main.TabSpaceMenu, "a" & vbTab & "b"))
         Assert.Equal("a" & vbCrLf & "b" & vbCrLf & "c", Apply(Main.ReturnSameMenu, "a" & vbLf & "b" & vbCr & "c", Enter("3")))
         Assert.Equal("FF", Apply(Main.NumberChgMenu, "255", Enter("1")))
-        Assert.Equal("255", Apply(Main.CMNumberChgMenu, "ff", Enter("2")))
+        Assert.Equal("255", Apply(Main.CMNumberChgMenu, "ｆｆ", Enter("2")))
+        Assert.Equal("1000", Apply(Main.NumberChgMenu, "４０９６", Enter("1")))
         Assert.Equal("x", Apply(Main.ReturnSameMenu, "x", Enter("4"), Says("１～３", "OK")))
     End Sub
 
