@@ -1021,19 +1021,19 @@ Public Class CommonClass
                     ' height of 1040 gives top 520 and height 520 for case 2. Mono on X11 reads no
                     ' maximized state back, so it could not restore the window: it takes the
                     ' working area instead.
-                    If Type.GetType("Mono.Runtime") Is Nothing Then .WindowState = FormWindowState.Maximized Else .Bounds = Screen.GetWorkingArea(MainForm1)
+                    If Environment.OSVersion.Platform = PlatformID.Unix Then .Bounds = Screen.GetWorkingArea(MainForm1) Else .WindowState = FormWindowState.Maximized
                     NewLeft = 0 : NewTop = 0
                     NewWidth = .Size.Width : NewHeight = Int(.Size.Height / 2)
                 Case 2
-                    If Type.GetType("Mono.Runtime") Is Nothing Then .WindowState = FormWindowState.Maximized Else .Bounds = Screen.GetWorkingArea(MainForm1)
+                    If Environment.OSVersion.Platform = PlatformID.Unix Then .Bounds = Screen.GetWorkingArea(MainForm1) Else .WindowState = FormWindowState.Maximized
                     NewLeft = 0 : NewTop = Int(.Size.Height / 2)
                     NewWidth = .Size.Width : NewHeight = Int(.Size.Height / 2)
                 Case 3
-                    If Type.GetType("Mono.Runtime") Is Nothing Then .WindowState = FormWindowState.Maximized Else .Bounds = Screen.GetWorkingArea(MainForm1)
+                    If Environment.OSVersion.Platform = PlatformID.Unix Then .Bounds = Screen.GetWorkingArea(MainForm1) Else .WindowState = FormWindowState.Maximized
                     NewLeft = 0 : NewTop = 0
                     NewWidth = Int(.Size.Width / 2) : NewHeight = .Size.Height
                 Case 4
-                    If Type.GetType("Mono.Runtime") Is Nothing Then .WindowState = FormWindowState.Maximized Else .Bounds = Screen.GetWorkingArea(MainForm1)
+                    If Environment.OSVersion.Platform = PlatformID.Unix Then .Bounds = Screen.GetWorkingArea(MainForm1) Else .WindowState = FormWindowState.Maximized
                     NewLeft = Int(.Size.Width / 2) : NewTop = 0
                     NewWidth = Int(.Size.Width / 2) : NewHeight = .Size.Height
                 Case 5
