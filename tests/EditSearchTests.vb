@@ -67,16 +67,6 @@ Namespace EditSearch
             Return Run(Function() CStr(Clipboard.GetDataObject().GetData(DataFormats.UnicodeText)))
         End Function
 
-        ''' <summary>Answers an InputForm: types the text, lets setup set its options, presses OK.</summary>
-        Public Function Enter(text As String, Optional setup As Action(Of InputForm) = Nothing) As Action(Of Form)
-            Return Sub(f)
-                       Dim d = DirectCast(f, InputForm)
-                       d.InputBox.Text = text
-                       If setup IsNot Nothing Then setup(d)
-                       d.OKButton.PerformClick()
-                   End Sub
-        End Function
-
         ''' <summary>Answers a ListForm: chooses the row and presses OK.</summary>
         Public Function Pick(row As Integer) As Action(Of Form)
             Return Sub(f)

@@ -77,21 +77,6 @@ Public Class FunctionMenuTests
                     Invoke(Main.SubToolBar1, {New ToolBarButtonClickEventArgs(button)}), answers)
     End Sub
 
-    ''' <summary>An answer that types into the input dialog (after the check) and presses OK.</summary>
-    Private Shared Function Enter(value As String, Optional check As Action(Of InputForm) = Nothing) As Action(Of Form)
-        Return Sub(f)
-                   Dim input = CType(f, InputForm)
-                   If check IsNot Nothing Then check(input)
-                   input.InputBox.Text = value
-                   input.OKButton.PerformClick()
-               End Sub
-    End Function
-
-    ''' <summary>An answer that checks a message box's text and presses its button.</summary>
-    Private Shared Function Says(part As String, button As String) As Action(Of Form)
-        Return Click(button, Sub(f) Assert.Contains(part, Message(f)))
-    End Function
-
     ''' <summary>An answer that picks the list entry and presses OK.</summary>
     Private Shared Function Pick(index As Integer) As Action(Of Form)
         Return Sub(f)

@@ -5,17 +5,6 @@ Imports System.Text
 Public Class OtherMenuTests
     Private Shared ReadOnly Dir As String = Path.Combine(Path.GetTempPath(), "memo4-other")
 
-    Private Shared Function Input(text As String) As Action(Of Form)
-        Return Sub(f)
-                   DirectCast(f, InputForm).InputBox.Text = text
-                   Click("OK")(f)
-               End Sub
-    End Function
-
-    Private Shared Function Says(text As String, button As String) As Action(Of Form)
-        Return Click(button, Sub(f) Assert.Contains(text, Message(f)))
-    End Function
-
     ''' <summary>Back to a clean page 1 (pages used by result output cleared too).</summary>
     Private Shared Sub Clean()
         Run(Sub()
@@ -137,13 +126,13 @@ Public Class OtherMenuTests
     Public Sub LockHidesTheTextAndOnlyTheSamePasswordUnlocks()
         Try
             Run(Sub() Main.MemoBox.Text = "secret")
-            RunWith(Sub() Main.LockMenu.PerformClick(), Input("pw1"), Input("pw1"), Says("パスワードを設定しました", "OK"))
+            RunWith(Sub() Main.LockMenu.PerformClick(), Enter("pw1"), Enter("pw1"), Says("パスワードを設定しました", "OK"))
             Dim locked = Run(Function() Tuple.Create(Main.LockMenu.Checked, Main.MemoBox.Visible, Main.FileMenu.Enabled, Main.OptionMenu.Enabled, Main.Main1ToolBarButton.Enabled))
             Assert.Equal(Tuple.Create(True, False, False, False, False), locked)
-            RunWith(Sub() Main.LockMenu.PerformClick(), Input("wrong"), Says("パスワードが違います", "OK"))
+            RunWith(Sub() Main.LockMenu.PerformClick(), Enter("wrong"), Says("パスワードが違います", "OK"))
             Assert.True(Run(Function() Main.LockMenu.Checked AndAlso Not Main.MemoBox.Visible))
             RunWith(Sub() Main.CloseMenu.PerformClick(), Says("セキュリティの解除が必要です", "OK"))
-            RunWith(Sub() Main.LockMenu.PerformClick(), Input("pw1"), Says("パスワードを解除しました", "OK"))
+            RunWith(Sub() Main.LockMenu.PerformClick(), Enter("pw1"), Says("パスワードを解除しました", "OK"))
             Dim open = Run(Function() Tuple.Create(Main.LockMenu.Checked, Main.MemoBox.Visible, Main.FileMenu.Enabled, Main.OptionMenu.Enabled, Main.MemoBox.Text))
             Assert.Equal(Tuple.Create(False, True, True, True, "secret"), open)
         Finally
@@ -154,19 +143,19 @@ Public Class OtherMenuTests
 
     <Fact>
     Public Sub ASecondPasswordThatDiffersSetsNoLock()
-        RunWith(Sub() Main.LockMenu.PerformClick(), Input("one"), Input("two"), Says("パスワードが違います", "OK"))
+        RunWith(Sub() Main.LockMenu.PerformClick(), Enter("one"), Enter("two"), Says("パスワードが違います", "OK"))
         Assert.False(Run(Function() Main.LockMenu.Checked OrElse g_LockPassWord <> "" OrElse Not Main.MemoBox.Visible))
     End Sub
 
     <Fact>
     Public Sub NoCloseRefusesToCloseUntilReleased()
         Try
-            RunWith(Sub() Main.NoCloseMenu.PerformClick(), Input("nc"), Input("nc"), Says("パスワードを設定しました", "OK"))
+            RunWith(Sub() Main.NoCloseMenu.PerformClick(), Enter("nc"), Enter("nc"), Says("パスワードを設定しました", "OK"))
             Assert.True(Run(Function() Main.NoCloseMenu.Checked AndAlso Not Main.Main15ToolBarButton.Enabled))
             RunWith(Sub() Main.LockMenu.PerformClick(), Says("終了不可の解除を行って下さい", "OK"))
             RunWith(Sub() Main.CMFinMenu.PerformClick(), Says("セキュリティの解除が必要です", "OK"))
             Assert.True(Run(Function() Main.Visible AndAlso Not Main.IsDisposed))
-            RunWith(Sub() Main.NoCloseMenu.PerformClick(), Input("nc"), Says("パスワードを解除しました", "OK"))
+            RunWith(Sub() Main.NoCloseMenu.PerformClick(), Enter("nc"), Says("パスワードを解除しました", "OK"))
             Assert.True(Run(Function() Not Main.NoCloseMenu.Checked AndAlso Main.Main15ToolBarButton.Enabled))
         Finally
             Run(Sub()
@@ -270,11 +259,11 @@ Public Class OtherMenuTests
         Dim browser = Environment.GetEnvironmentVariable("BROWSER")
         Environment.SetEnvironmentVariable("BROWSER", "true")
         Try
-            RunWith(Sub() Main.FileDivideMenu.PerformClick(), Input(src), Input("100"), Says("ファイル分割が完了しました", "OK"))
+            RunWith(Sub() Main.FileDivideMenu.PerformClick(), Enter(src), Enter("100"), Says("ファイル分割が完了しました", "OK"))
             Assert.Equal(100, File.ReadAllBytes(src & "_MM4_000000").Length)
             Assert.Equal(50, File.ReadAllBytes(src & "_MM4_000002").Length)
             Assert.False(File.Exists(src & "_MM4_000003"))
-            RunWith(Sub() Main.FileUniteMenu.PerformClick(), Input(src & "_MM4_000000"), Says("data.bin_MM4_Unite", "OK"))
+            RunWith(Sub() Main.FileUniteMenu.PerformClick(), Enter(src & "_MM4_000000"), Says("data.bin_MM4_Unite", "OK"))
             Assert.Equal(bytes, File.ReadAllBytes(src & "_MM4_Unite"))
         Finally
             Environment.SetEnvironmentVariable("BROWSER", browser)
@@ -286,7 +275,7 @@ Public Class OtherMenuTests
     Public Sub UniteRefusesAFileThatIsNotTheFirstPart()
         Dim d = NewDir()
         File.WriteAllText(Path.Combine(d, "x_MM4_000001"), "x")
-        RunWith(Sub() Main.FileUniteMenu.PerformClick(), Input(Path.Combine(d, "x_MM4_000001")), Says("ファイル分割した先頭ファイルではありません", "OK"))
+        RunWith(Sub() Main.FileUniteMenu.PerformClick(), Enter(Path.Combine(d, "x_MM4_000001")), Says("ファイル分割した先頭ファイルではありません", "OK"))
         Assert.False(File.Exists(Path.Combine(d, "x_MM4_Unite")))
     End Sub
 
@@ -305,14 +294,14 @@ Public Class OtherMenuTests
         Try
             Run(Sub() Main.MemoBox.Text = a & vbCrLf & b & vbCrLf & Path.Combine(d, "none.txt"))
             Run(Sub() Main.SelectMenu.PerformClick())
-            RunWith(Sub() Main.FileCopyMenu.PerformClick(), Input(dst), Click("Cancel"), Says("［ＯＫ］ 2 ファイル" & vbCrLf & "［ＮＧ］ 1 ファイル", "OK"), Input("2"))
+            RunWith(Sub() Main.FileCopyMenu.PerformClick(), Enter(dst), Click("Cancel"), Says("［ＯＫ］ 2 ファイル" & vbCrLf & "［ＮＧ］ 1 ファイル", "OK"), Enter("2"))
             Assert.Equal("A", File.ReadAllText(Path.Combine(dst, "a.txt")))
             Assert.Equal("B", File.ReadAllText(Path.Combine(dst, "b.txt")))
             Assert.Equal(2, Run(Function() g_Index))
             Assert.Contains("［ＯＫ］ " & vbTab & a, Run(Function() Main.MemoBox.Text))
             Run(Sub() Main.No1Menu.PerformClick())
             Run(Sub() Main.SelectMenu.PerformClick())
-            RunWith(Sub() Main.FileDeleteMenu.PerformClick(), Click("Yes"), Says("［ＯＫ］ 2 ファイル", "OK"), Input("3"))
+            RunWith(Sub() Main.FileDeleteMenu.PerformClick(), Click("Yes"), Says("［ＯＫ］ 2 ファイル", "OK"), Enter("3"))
             Assert.False(File.Exists(a) OrElse File.Exists(b))
         Finally
             Clean()
@@ -327,7 +316,7 @@ Public Class OtherMenuTests
         Try
             Run(Sub() Main.MemoBox.Text = a)
             Run(Sub() Main.SelectMenu.PerformClick())
-            RunWith(Sub() Main.FileCopyMenu.PerformClick(), Input(d), Click("Cancel"), Says("［ＮＧ］ 1 ファイル", "OK"), Input("2"))
+            RunWith(Sub() Main.FileCopyMenu.PerformClick(), Enter(d), Click("Cancel"), Says("［ＮＧ］ 1 ファイル", "OK"), Enter("2"))
             Assert.Equal("A", File.ReadAllText(a))
         Finally
             Clean()

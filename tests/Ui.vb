@@ -92,6 +92,21 @@ Public Module Ui
                End Sub
     End Function
 
+    ''' <summary>An answer to an InputForm: lets setup check or set it, types the text, presses OK.</summary>
+    Public Function Enter(text As String, Optional setup As Action(Of InputForm) = Nothing) As Action(Of Form)
+        Return Sub(f)
+                   Dim d = DirectCast(f, InputForm)
+                   If setup IsNot Nothing Then setup(d)
+                   d.InputBox.Text = text
+                   d.OKButton.PerformClick()
+               End Sub
+    End Function
+
+    ''' <summary>An answer that checks that a message box's text holds the part, then presses the button.</summary>
+    Public Function Says(part As String, button As String) As Action(Of Form)
+        Return Click(button, Sub(f) Assert.Contains(part, Message(f)))
+    End Function
+
     ''' <summary>The text a message box shows, or a form's title.</summary>
     Public Function Message(f As Form) As String
         Dim fi = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)

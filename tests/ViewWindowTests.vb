@@ -114,14 +114,6 @@ Public Class ViewWindowTests
             If(o.YesKeySendRadio.Checked, 1, 0), CInt(o.FromTargetLineBox.Text), CInt(o.ToTargetLineBox.Text)}
     End Function
 
-    ''' <summary>An answer that types the value into an InputForm and presses OK.</summary>
-    Private Shared Function Enter(value As String) As Action(Of Form)
-        Return Sub(f)
-                   CType(f, InputForm).InputBox.Text = value
-                   Click("OK")(f)
-               End Sub
-    End Function
-
     ''' <summary>An answer that checks a message box's text and presses the button.</summary>
     Private Shared Function Says(text As String, button As String) As Action(Of Form)
         Return Sub(f)
