@@ -992,6 +992,18 @@ Public Class CommonClass
         MsgBox(p_MsgStr, MsgBoxStyle.Information, p_MsgTitle)
     End Sub
 
+    ''' <summary>
+    ''' Opens a file, folder or address with its associated program. On Linux Mono's Process.Start
+    ''' does not hand these to the desktop, so xdg-open, the stand-in for the Windows shell, is started.
+    ''' </summary>
+    Sub ShellStart(ByVal p_Target As String)
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            Diagnostics.Process.Start("xdg-open", Chr(34) & p_Target & Chr(34))
+        Else
+            Diagnostics.Process.Start(p_Target)
+        End If
+    End Sub
+
     Sub CriticalMsgOut(ByVal p_MsgStr As String, _
             Optional ByVal p_MsgTitle As String = "めもめも４")
         'Fatalな異常メッセージ表示用メッセージボックス作成

@@ -335,20 +335,19 @@ Partial Public Class MainForm
                 ' Split is only on CRLF. A single line with no break goes to Process.Start
                 ' unchecked, so it may be a URL or anything the shell can open; once the selection
                 ' spans a break, even a trailing one, each line is opened only if it exists as a
-                ' file or directory. On Linux Mono's Process.Start does not hand a file, folder or
-                ' address to the desktop, so xdg-open, the stand-in for the Windows shell, is started.
+                ' file or directory.
                 strArray = Split(MemoBox.SelectedText, vbCrLf)
                 If UBound(strArray) > 0 Then
                     For intI = 0 To UBound(strArray)
                         StrTmp = strArray(intI)
                         If StrTmp <> "" Then
                             If IO.File.Exists(StrTmp) = True Or IO.Directory.Exists(StrTmp) = True Then
-                                If Environment.OSVersion.Platform = PlatformID.Unix Then Process.Start("xdg-open", """" & StrTmp & """") Else System.Diagnostics.Process.Start(StrTmp)
+                                ClsA.ShellStart(StrTmp)
                             End If
                         End If
                     Next
                 Else
-                    If Environment.OSVersion.Platform = PlatformID.Unix Then Process.Start("xdg-open", """" & MemoBox.SelectedText & """") Else System.Diagnostics.Process.Start(MemoBox.SelectedText)
+                    ClsA.ShellStart(MemoBox.SelectedText)
                 End If
             End If
         Catch exp As Exception
@@ -369,9 +368,9 @@ Partial Public Class MainForm
 
         Try
             ' g_TextLine is indexed by the value CursorPositionGet writes into CharOfLine, and the
-            ' trimmed line is passed on without an existence check (on Linux to xdg-open, as above).
+            ' trimmed line is passed on without an existence check.
             If Trim(g_TextLine(CharOfLine)) <> "" Then
-                If Environment.OSVersion.Platform = PlatformID.Unix Then Process.Start("xdg-open", """" & Trim(g_TextLine(CharOfLine)) & """") Else System.Diagnostics.Process.Start(Trim(g_TextLine(CharOfLine)))
+                ClsA.ShellStart(Trim(g_TextLine(CharOfLine)))
             End If
         Catch exp As Exception
             ClsA.CriticalMsgOut("【例外】関連付け起動" & vbCrLf & vbCrLf & "<例外ＭＳＧ>" & exp.Message, "例外処理")

@@ -90,8 +90,7 @@ Partial Public Class MainForm
             End If
 
             com.InfoMsgOut("ファイル分割が完了しました" & ControlChars.CrLf & ControlChars.CrLf & "※分割ファイル名　→　元ファイル名_MM4_000000から連番", "めもめも４")
-            ' Mono's shell start throws on a folder: there xdg-open stands in for the Windows shell.
-            If Environment.OSVersion.Platform = PlatformID.Unix Then Diagnostics.Process.Start("xdg-open", Chr(34) & st.FolderPathGet(s_Input) & Chr(34)) Else Diagnostics.Process.Start(st.FolderPathGet(s_Input))
+            com.ShellStart(st.FolderPathGet(s_Input))
         Else
             com.ErrorMsgOut("存在しないファイルです", "めもめも４")
             Exit Sub
@@ -173,8 +172,7 @@ Partial Public Class MainForm
             End If
 
             com.InfoMsgOut("ファイル結合が完了しました" & ControlChars.CrLf & ControlChars.CrLf & "※結合ファイル名　→　" & st.FileNameGet(s_NewFileName), "めもめも４")
-            ' Mono's shell start throws on a folder: there xdg-open stands in for the Windows shell.
-            If Environment.OSVersion.Platform = PlatformID.Unix Then Diagnostics.Process.Start("xdg-open", Chr(34) & st.FolderPathGet(s_Input) & Chr(34)) Else Diagnostics.Process.Start(st.FolderPathGet(s_Input))
+            com.ShellStart(st.FolderPathGet(s_Input))
         Else
             com.ErrorMsgOut("存在しないファイルです", "めもめも４")
             Exit Sub
