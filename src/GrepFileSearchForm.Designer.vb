@@ -417,6 +417,7 @@ Partial Class GrepFileSearchForm
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 12.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.CancelButton = Me.CloseButton
+        Me.Text = "検索条件入力"
         Me.ClientSize = New System.Drawing.Size(490, 344)
         Me.ControlBox = False
         Me.Controls.Add(Me.FolderDelimiterButton)
@@ -447,7 +448,6 @@ Partial Class GrepFileSearchForm
         Me.Name = "GrepFileSearchForm"
         Me.ShowInTaskbar = False
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
-        Me.Text = "検索条件入力"
         Me.SearchOptionGroup1.ResumeLayout(False)
         Me.SearchOptionGroup1.PerformLayout()
         Me.SearchOptionGroup2.ResumeLayout(False)

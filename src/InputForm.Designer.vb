@@ -254,6 +254,7 @@ Partial Class InputForm
         Me.AcceptButton = Me.OKButton
         Me.AutoScaleBaseSize = New System.Drawing.Size(6, 12)
         Me.CancelButton = Me.CanButton
+        Me.Text = "Input Box"
         Me.ClientSize = New System.Drawing.Size(594, 233)
         Me.ControlBox = False
         Me.Controls.Add(Me.WideUseCheck)
@@ -281,7 +282,6 @@ Partial Class InputForm
         Me.Name = "InputForm"
         Me.ShowInTaskbar = False
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
-        Me.Text = "Input Box"
         Me.ResumeLayout(False)
         Me.PerformLayout()
 

@@ -305,6 +305,7 @@ Partial Class ListForm
         Me.AcceptButton = Me.OKButton
         Me.AutoScaleBaseSize = New System.Drawing.Size(6, 12)
         Me.CancelButton = Me.CanButton
+        Me.Text = "List Box"
         Me.ClientSize = New System.Drawing.Size(594, 368)
         Me.ControlBox = False
         Me.Controls.Add(Me.TextWrapButton)
@@ -326,7 +327,6 @@ Partial Class ListForm
         Me.Name = "ListForm"
         Me.ShowInTaskbar = False
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
-        Me.Text = "List Box"
         Me.ListCheckPanel.ResumeLayout(False)
         Me.ResumeLayout(False)
         Me.PerformLayout()

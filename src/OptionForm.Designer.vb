@@ -1167,6 +1167,7 @@ Partial Class OptionForm
         Me.AcceptButton = Me.DecideButton
         Me.AutoScaleBaseSize = New System.Drawing.Size(6, 12)
         Me.CancelButton = Me.CanButton
+        Me.Text = "オプション設定"
         Me.ClientSize = New System.Drawing.Size(419, 323)
         Me.ControlBox = False
         Me.Controls.Add(Me.CanButton)
@@ -1181,7 +1182,6 @@ Partial Class OptionForm
         Me.Name = "OptionForm"
         Me.ShowInTaskbar = False
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
-        Me.Text = "オプション設定"
         Me.PrintSetGroup.ResumeLayout(False)
         Me.EnDecodeGroup.ResumeLayout(False)
         Me.JumpGroup.ResumeLayout(False)

@@ -306,6 +306,7 @@ Partial Class SearchForm
         Me.AcceptButton = Me.SearchButton
         Me.AutoScaleBaseSize = New System.Drawing.Size(6, 12)
         Me.CancelButton = Me.CloseButton
+        Me.Text = "検索"
         Me.ClientSize = New System.Drawing.Size(491, 206)
         Me.ControlBox = False
         Me.Controls.Add(Me.SearchNoHoldButton)
@@ -336,7 +337,6 @@ Partial Class SearchForm
         Me.Name = "SearchForm"
         Me.ShowInTaskbar = False
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
-        Me.Text = "検索"
         Me.DirectGroup.ResumeLayout(False)
         Me.ResumeLayout(False)
         Me.PerformLayout()

@@ -285,14 +285,17 @@ Public Class FileMenuTests
         Dim header = Run(Function() g_HeaderFLG)
         Try
             Dim line = "印刷するメモ " & Date.Now.Ticks.ToString().Substring(8)
-            Dim p = NewFile("印刷.txt", line & vbCrLf & "second line" & vbCrLf)
+            Dim p = NewFile("印刷.txt", line & vbCrLf & "second line" & vbCrLf & String.Join(vbCrLf, Enumerable.Range(1, 100)))
             Run(Sub() g_FName(g_Index) = p)
             Run(Sub() Main.ReDefaultOpenMenu.PerformClick())
             Run(Sub() g_HeaderFLG = 1)
             Dim before = Date.Now.AddSeconds(-1)
             RunWith(Sub() Main.PrintMenu.PerformClick(), Click("Yes"))
             Dim printed = PrintedText(before, line)
-            Assert.StartsWith("━ 1 ページ , 印刷.txt ━", printed)
+            ' With IPAGothic, pdftotext can't read the half-width glyphs of the first line drawn in a document
+            ' (cups-pdf keeps them as a Type 3 font), so the header is read on page 2.
+            Assert.StartsWith("━ ", printed)
+            Assert.Contains("━ 2 ページ , 印刷.txt ━", printed)
             Assert.Contains(line & vbLf & "second line", printed)
         Finally
             g_HeaderFLG = header

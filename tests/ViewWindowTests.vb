@@ -544,4 +544,24 @@ Public Class ViewWindowTests
         Run(Sub() Main.FrontMenu.PerformSelect())
         Assert.Equal("ウィンドウを常に最前面に表示", Run(Function() Main.MainStatusBar.Text))
     End Sub
+
+    ''' <summary>Issue 11: each dialog opens with its OK (AcceptButton) and Cancel buttons inside its client area.</summary>
+    <Fact>
+    Public Sub DialogsShowTheirOkAndCancelButtonsWhole()
+        g_FormatHistory(1) = "ＭＳ ゴシック,9,0,000000,FFFFFF,"
+        Dim inside = Sub(f As Form)
+                         For Each b In {f.AcceptButton, f.CancelButton}.Cast(Of Control)()
+                             Assert.True(f.ClientRectangle.Contains(f.RectangleToClient(b.RectangleToScreen(b.ClientRectangle))), f.Text & ": " & b.Text)
+                         Next
+                     End Sub
+        For Each item In Run(Function() {Main.ViewPercentMenu, Main.FormatHistoryMenu, Main.AllWindowMenu, Main.OptionMenu, Main.GrepSearchMenu})
+            RunWith(Sub() item.PerformClick(), Sub(f)
+                                                   inside(f)
+                                                   CType(f.CancelButton, Button).PerformClick()
+                                               End Sub)
+        Next
+        Run(Sub() Main.LookMenu.PerformClick())
+        Run(Sub() inside(SearchForm1))
+        Run(Sub() SearchForm1.Visible = False)
+    End Sub
 End Class
