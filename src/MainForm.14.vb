@@ -350,6 +350,7 @@ skip:
             If com.TwoSelectBox("キー送信を開始しますか？", "めもめも４") = False Then
                 Exit Sub
             End If
+            KeySendActiveWait()
         End If
         g_TranCancelFLG = False
 
@@ -412,6 +413,7 @@ skip:
                                     End If
                             End Select
                         End If
+                        KeySendActiveWait()
 
                     Case "!"
                         SendKeys.SendWait(send(i).Substring(1))
@@ -428,6 +430,7 @@ skip:
                         Exit Sub
                     Else
                         g_TranCancelFLG = False
+                        KeySendActiveWait()
                     End If
                 End If
             Next
@@ -443,6 +446,14 @@ skip:
             g_DoEventsFLG = True
             MemoBox.ImeMode = ime
         End Try
+    End Sub
+
+    Private Sub KeySendActiveWait()
+        'After a question, Mono gives the activation back to the window in front only once events are pumped (Windows at once)
+        Dim limit As Date = Now.AddSeconds(1)
+        Do While Environment.OSVersion.Platform = PlatformID.Unix AndAlso Form.ActiveForm Is Nothing AndAlso Now < limit
+            Windows.Forms.Application.DoEvents()
+        Loop
     End Sub
 
     Private Sub HelpMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HelpMenu.Click

@@ -344,19 +344,53 @@ Public Class OtherMenuTests
         End Try
     End Sub
 
+    ''' <summary>Issue 10: after a question of the key sending, the keys that follow reach the window in front.</summary>
+    <Fact>
+    Public Sub KeySendingTypesAPlainScriptAfterTheStartQuestion()
+        Try
+            Dim text = Send("hello" & vbCrLf & "{ENTER}" & vbCrLf & "+(xyz)", Says("キー送信を開始しますか？", "Yes"))
+            Assert.Equal("hello" & vbLf & "{ENTER}" & vbLf & "+(xyz)hello" & vbLf & "XYZ", text)
+        Finally
+            Clean()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub KeySendingGoesOnAfterAScriptQuestionAnsweredNoAndSendsNothingWhenNotStarted()
+        Try
+            Assert.Equal("@確認" & vbLf & "bb", Send("@確認" & vbCrLf & "b", Says("キー送信を開始しますか？", "Yes"), Says("確認", "No")))
+            Assert.Equal("c", Send("c", Says("キー送信を開始しますか？", "No")))
+        Finally
+            Clean()
+        End Try
+    End Sub
+
+    ''' <summary>Runs the script in the memo by 機能 > キー送信, the cursor at its end; gives back the memo, LF for each line break.</summary>
+    Private Shared Function Send(script As String, ParamArray answers As Action(Of Form)()) As String
+        Run(Sub() Main.MemoBox.Text = script)
+        Front(Main)
+        Run(Sub()
+                Main.MemoBox.Focus()
+                Main.MemoBox.Select(script.Length, 0)
+            End Sub)
+        RunWith(Sub() Main.SendKeyMenu.PerformClick(), answers)
+        Pump()
+        Return Run(Function() Main.MemoBox.Text).Replace(vbCr, "")
+    End Function
+
     <Fact>
     Public Sub OpeningAnMkeyFileSendsItsKeys()
         Dim mkey = Path.Combine(NewDir(), "keys.mkey")
-        File.WriteAllText(mkey, "/ キー送信" & vbCrLf & ":300" & vbCrLf & ";" & vbCrLf & "ok{ENTER}" & vbCrLf, Encoding.GetEncoding("Shift-JIS"))
+        File.WriteAllText(mkey, "/ キー送信" & vbCrLf & "ok{ENTER}" & vbCrLf, Encoding.GetEncoding("Shift-JIS"))
         Try
             Run(Sub() g_FName(g_Index) = mkey)
-            ' The memo is the window in front that gets the keys; the wait lets it come back after the question.
+            ' The memo is the window in front that gets the keys.
             Front(Main)
             RunWith(Sub() Main.ReDefaultOpenMenu.PerformClick(), Says("キー送信を開始しますか？", "Yes"))
             Pump()
             Dim text = Run(Function() Main.MemoBox.Text)
             Assert.StartsWith("ok", text)
-            Assert.EndsWith("/ キー送信" & vbCrLf & ":300" & vbCrLf & ";" & vbCrLf & "ok{ENTER}" & vbCrLf, text)
+            Assert.EndsWith("/ キー送信" & vbCrLf & "ok{ENTER}" & vbCrLf, text)
         Finally
             Clean()
         End Try
