@@ -449,9 +449,9 @@ skip:
     End Sub
 
     Private Sub KeySendActiveWait()
-        'After a question, Mono gives the activation back to the window in front only once events are pumped (Windows at once)
+        'After a question, Mono gives the focus back to the window in front only once events are pumped (Windows at once)
         Dim limit As Date = Now.AddSeconds(1)
-        Do While Environment.OSVersion.Platform = PlatformID.Unix AndAlso Form.ActiveForm Is Nothing AndAlso Now < limit
+        Do While Environment.OSVersion.Platform = PlatformID.Unix AndAlso (Form.ActiveForm Is Nothing OrElse Not Form.ActiveForm.ContainsFocus) AndAlso Now < limit
             Windows.Forms.Application.DoEvents()
         Loop
     End Sub
