@@ -449,11 +449,13 @@ skip:
     End Sub
 
     Private Sub KeySendActiveWait()
-        'After a question, Mono gives the focus back to the window in front only once events are pumped (Windows at once)
-        Dim limit As Date = Now.AddSeconds(1)
-        Do While Environment.OSVersion.Platform = PlatformID.Unix AndAlso (Form.ActiveForm Is Nothing OrElse Not Form.ActiveForm.ContainsFocus) AndAlso Now < limit
-            Windows.Forms.Application.DoEvents()
-        Loop
+        'After a question, Mono gives the focus back to the window in front only once the window manager's events are pumped (Windows at once)
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            For i As Integer = 1 To 10
+                Windows.Forms.Application.DoEvents()
+                Threading.Thread.Sleep(20)
+            Next
+        End If
     End Sub
 
     Private Sub HelpMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HelpMenu.Click
