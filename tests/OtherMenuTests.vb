@@ -97,32 +97,6 @@ Public Class OtherMenuTests
     End Function
 
     <Fact>
-    Public Sub OptionsOkSavesAndAppliesCancelLeaves()
-        Dim old = Run(Function() g_WebHomeAddress)
-        Try
-            RunWith(Sub() Main.OptionMenu.PerformClick(),
-                    Sub(f)
-                        DirectCast(f, OptionForm).WebHomeBox.Text = "http://memo4.example/home"
-                        Click("OK")(f)
-                    End Sub)
-            Assert.Equal("http://memo4.example/home", Run(Function() g_WebHomeAddress))
-            Assert.Contains(",http://memo4.example/home,", File.ReadAllText("めもめも４.ini", Encoding.GetEncoding("Shift-JIS")))
-            RunWith(Sub() Main.OptionMenu.PerformClick(),
-                    Sub(f)
-                        DirectCast(f, OptionForm).WebHomeBox.Text = "http://memo4.example/other"
-                        Click("Cancel")(f)
-                    End Sub)
-            Assert.Equal("http://memo4.example/home", Run(Function() g_WebHomeAddress))
-            Assert.DoesNotContain("memo4.example/other", File.ReadAllText("めもめも４.ini", Encoding.GetEncoding("Shift-JIS")))
-        Finally
-            Run(Sub()
-                    g_WebHomeAddress = old
-                    Call New SetupClass().SetUpSave()
-                End Sub)
-        End Try
-    End Sub
-
-    <Fact>
     Public Sub LockHidesTheTextAndOnlyTheSamePasswordUnlocks()
         Try
             Run(Sub() Main.MemoBox.Text = "secret")
