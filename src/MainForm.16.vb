@@ -257,9 +257,10 @@ Partial Public Class MainForm
                 g_UndoIndex = g_UndoIndex + 1
             End If
             ' With l_Pos 4, the index may reach 4, an empty slot that loads nothing. The next
-            ' step, to 5, is clamped back to 4 and returns.
-            If g_UndoIndex > l_Pos Then
-                g_UndoIndex = l_Pos
+            ' step, to 5, is clamped back to 4 and returns. With every slot filled, l_Pos is one
+            ' past the last slot, and the index stops at the last slot.
+            If g_UndoIndex > l_Pos Or g_UndoIndex > UBound(g_UndoPage) Then
+                g_UndoIndex = Math.Min(l_Pos, UBound(g_UndoPage))
                 Exit Sub
             End If
         Else                                        '取り消し
