@@ -626,8 +626,10 @@ Public Class CommonClass
             findText = StrConv(findText, VbStrConv.Narrow)
             JudgeText = JudgeText.Replace("ﾟ", "ﾟ" & Chr(0)) : JudgeText = JudgeText.Replace("ﾞ", "ﾞ" & Chr(0))
             findText = findText.Replace("ﾟ", "ﾟ" & Chr(0)) : findText = findText.Replace("ﾞ", "ﾞ" & Chr(0))
-            JudgeText = StrConv(JudgeText, VbStrConv.Wide)
-            findText = StrConv(findText, VbStrConv.Wide)
+            ' A mark joined to its kana keeps its null, a mark left on its own drops it, so
+            ' positions still match the memo text.
+            JudgeText = System.Text.RegularExpressions.Regex.Replace(StrConv(JudgeText, VbStrConv.Wide), "([\u3099-\u309C])\x00", "$1")
+            findText = System.Text.RegularExpressions.Regex.Replace(StrConv(findText, VbStrConv.Wide), "([\u3099-\u309C])\x00", "$1")
         End If
 
         ' FindIndex(0) searches with the Chr(0) markers kept and FindIndex(1) with them removed.
@@ -689,8 +691,10 @@ Public Class CommonClass
             findText = StrConv(findText, VbStrConv.Narrow)
             JudgeText = JudgeText.Replace("ﾟ", "ﾟ" & Chr(0)) : JudgeText = JudgeText.Replace("ﾞ", "ﾞ" & Chr(0))
             findText = findText.Replace("ﾟ", "ﾟ" & Chr(0)) : findText = findText.Replace("ﾞ", "ﾞ" & Chr(0))
-            JudgeText = StrConv(JudgeText, VbStrConv.Wide)
-            findText = StrConv(findText, VbStrConv.Wide)
+            ' A mark joined to its kana keeps its null, a mark left on its own drops it, so
+            ' positions still match the memo text.
+            JudgeText = System.Text.RegularExpressions.Regex.Replace(StrConv(JudgeText, VbStrConv.Wide), "([\u3099-\u309C])\x00", "$1")
+            findText = System.Text.RegularExpressions.Regex.Replace(StrConv(findText, VbStrConv.Wide), "([\u3099-\u309C])\x00", "$1")
         End If
 
         ' A negative start is never passed to LastIndexOf, which throws for a negative startIndex.

@@ -287,104 +287,109 @@ Public Class SearchForm
                     p_SearchText = StrConv(p_SearchText, VbStrConv.Narrow)
 
                     ' Each half-width voiced or semi-voiced mark gets a null after it in both the
-                    ' text and the pattern before widening.
+                    ' text and the pattern before widening. Widening joins a mark to the kana
+                    ' before it, and the null keeps the length; a mark that stays a mark drops its
+                    ' null again, so positions still match the memo text.
                     p_IrekaeText = p_IrekaeText.Replace("ﾟ", "ﾟ" & vbNullChar)
                     p_IrekaeText = p_IrekaeText.Replace("ﾞ", "ﾞ" & vbNullChar)
 
                     p_SearchText = p_SearchText.Replace("ﾟ", "ﾟ" & vbNullChar)
                     p_SearchText = p_SearchText.Replace("ﾞ", "ﾞ" & vbNullChar)
 
-                    p_IrekaeText = StrConv(p_IrekaeText, VbStrConv.Wide)
-                    p_SearchText = StrConv(p_SearchText, VbStrConv.Wide)
+                    p_IrekaeText = System.Text.RegularExpressions.Regex.Replace(StrConv(p_IrekaeText, VbStrConv.Wide), "([\u3099-\u309C])\x00", "$1")
+                    p_SearchText = System.Text.RegularExpressions.Regex.Replace(StrConv(p_SearchText, VbStrConv.Wide), "([\u3099-\u309C])\x00", "$1")
                 End If
 
                 p_CommonClass.MainFormLockOnOff(True)
+                Try
 
-                ' Both positions start at 0 so the loop runs at least once. It ends only when
-                ' neither pattern form is found, after the tail has been appended.
-                While p_POS(0) >= 0 Or p_POS(1) >= 0
+                    ' Both positions start at 0 so the loop runs at least once. It ends only when
+                    ' neither pattern form is found, after the tail has been appended.
+                    While p_POS(0) >= 0 Or p_POS(1) >= 0
 
-                    ' p_POS(2) is the read position in the memo text. p_POS(0) searches for the
-                    ' pattern with the null markers, and p_POS(1) searches for it without them.
-                    p_POS(0) = p_IrekaeText.IndexOf(p_SearchText, p_POS(2))
-                    p_POS(1) = p_IrekaeText.IndexOf(p_SearchText.Replace(vbNullChar, ""), p_POS(2))
+                        ' p_POS(2) is the read position in the memo text. p_POS(0) searches for the
+                        ' pattern with the null markers, and p_POS(1) searches for it without them.
+                        p_POS(0) = p_IrekaeText.IndexOf(p_SearchText, p_POS(2))
+                        p_POS(1) = p_IrekaeText.IndexOf(p_SearchText.Replace(vbNullChar, ""), p_POS(2))
 
-                    If p_POS(0) >= 0 And p_POS(1) >= 0 Then
-                        p_Count += 1
-
-                        ' On a tie the marked form wins, and the read position moves past its
-                        ' longer length.
-                        If p_POS(0) <= p_POS(1) Then
-                            ' Indexes found in p_IrekaeText are used to cut MemoBox.Text, so this
-                            ' relies on the two strings lining up character for character.
-                            p_Sb.Append(Start.MainForm1.MemoBox.Text.Substring(p_POS(2), p_POS(0) - p_POS(2)))
-                            p_Sb.Append(ReplaceBox.Text)
-                            p_POS(2) = p_POS(0) + p_SearchText.Length
-
-                            p_SeekPos = p_POS(0)
-
-                        Else
-                            p_Sb.Append(Start.MainForm1.MemoBox.Text.Substring(p_POS(2), p_POS(1) - p_POS(2)))
-                            p_Sb.Append(ReplaceBox.Text)
-                            p_POS(2) = p_POS(1) + p_SearchText.Replace(vbNullChar, "").Length
-
-                            p_SeekPos = p_POS(1)
-
-                        End If
-
-                    Else
-
-                        If p_POS(0) >= 0 And p_POS(1) < 0 Then
+                        If p_POS(0) >= 0 And p_POS(1) >= 0 Then
                             p_Count += 1
-                            p_Sb.Append(Start.MainForm1.MemoBox.Text.Substring(p_POS(2), p_POS(0) - p_POS(2)))
-                            p_Sb.Append(ReplaceBox.Text)
-                            p_POS(2) = p_POS(0) + p_SearchText.Length
 
-                            p_SeekPos = p_POS(0)
+                            ' On a tie the marked form wins, and the read position moves past its
+                            ' longer length.
+                            If p_POS(0) <= p_POS(1) Then
+                                ' Indexes found in p_IrekaeText are used to cut MemoBox.Text, so this
+                                ' relies on the two strings lining up character for character.
+                                p_Sb.Append(Start.MainForm1.MemoBox.Text.Substring(p_POS(2), p_POS(0) - p_POS(2)))
+                                p_Sb.Append(ReplaceBox.Text)
+                                p_POS(2) = p_POS(0) + p_SearchText.Length
 
-                        Else
-                            If p_POS(0) < 0 And p_POS(1) >= 0 Then
-                                p_Count += 1
+                                p_SeekPos = p_POS(0)
+
+                            Else
                                 p_Sb.Append(Start.MainForm1.MemoBox.Text.Substring(p_POS(2), p_POS(1) - p_POS(2)))
                                 p_Sb.Append(ReplaceBox.Text)
                                 p_POS(2) = p_POS(1) + p_SearchText.Replace(vbNullChar, "").Length
 
                                 p_SeekPos = p_POS(1)
 
+                            End If
+
+                        Else
+
+                            If p_POS(0) >= 0 And p_POS(1) < 0 Then
+                                p_Count += 1
+                                p_Sb.Append(Start.MainForm1.MemoBox.Text.Substring(p_POS(2), p_POS(0) - p_POS(2)))
+                                p_Sb.Append(ReplaceBox.Text)
+                                p_POS(2) = p_POS(0) + p_SearchText.Length
+
+                                p_SeekPos = p_POS(0)
+
                             Else
+                                If p_POS(0) < 0 And p_POS(1) >= 0 Then
+                                    p_Count += 1
+                                    p_Sb.Append(Start.MainForm1.MemoBox.Text.Substring(p_POS(2), p_POS(1) - p_POS(2)))
+                                    p_Sb.Append(ReplaceBox.Text)
+                                    p_POS(2) = p_POS(1) + p_SearchText.Replace(vbNullChar, "").Length
 
-                                If p_POS(0) < 0 And p_POS(1) < 0 Then
-                                    ' No match is left, so the rest of the text is copied and both
-                                    ' positions are now negative, which ends the loop.
-                                    p_Sb.Append(Start.MainForm1.MemoBox.Text.Substring(p_POS(2)))
+                                    p_SeekPos = p_POS(1)
 
-                                    p_SeekPos = Start.MainForm1.MemoBox.Text.Length
+                                Else
+
+                                    If p_POS(0) < 0 And p_POS(1) < 0 Then
+                                        ' No match is left, so the rest of the text is copied and both
+                                        ' positions are now negative, which ends the loop.
+                                        p_Sb.Append(Start.MainForm1.MemoBox.Text.Substring(p_POS(2)))
+
+                                        p_SeekPos = Start.MainForm1.MemoBox.Text.Length
+                                    End If
+
                                 End If
 
                             End If
-
-                        End If
-                    End If
-
-                    Start.g_MainStatusBarMSG(0) = "｛文字列一括置換中｝" & p_CommonClass.ProgressStateDisp(p_SeekPos, Start.MainForm1.MemoBox.Text.Length)
-                    p_CommonClass.InterruptProc(5000)
-
-                    If Start.g_TranCancelFLG = True Then
-
-                        ' Answering no clears the flag and the replace carries on from p_POS(2).
-                        If p_CommonClass.TwoSelectBox("文字列一括置換を中断しますか？", "めもめも４") = True Then
-                            p_InterruptFLG = True
-                            Exit While
                         End If
 
-                        Start.g_TranCancelFLG = False
-                    End If
+                        Start.g_MainStatusBarMSG(0) = "｛文字列一括置換中｝" & p_CommonClass.ProgressStateDisp(p_SeekPos, Start.MainForm1.MemoBox.Text.Length)
+                        p_CommonClass.InterruptProc(5000)
 
-                End While
+                        If Start.g_TranCancelFLG = True Then
 
-                ' The main form is unlocked before the interrupt exit, so a cancelled run never
-                ' leaves it locked. On interrupt the memo text is not changed.
-                p_CommonClass.MainFormLockOnOff(False)
+                            ' Answering no clears the flag and the replace carries on from p_POS(2).
+                            If p_CommonClass.TwoSelectBox("文字列一括置換を中断しますか？", "めもめも４") = True Then
+                                p_InterruptFLG = True
+                                Exit While
+                            End If
+
+                            Start.g_TranCancelFLG = False
+                        End If
+
+                    End While
+                Finally
+                    ' The main form is unlocked on every way out of the loop, an error or an
+                    ' interrupt too, so it is never left locked. On interrupt the memo text is not
+                    ' changed.
+                    p_CommonClass.MainFormLockOnOff(False)
+                End Try
 
                 If p_InterruptFLG = True Then
                     Exit Sub
