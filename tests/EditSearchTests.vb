@@ -162,6 +162,21 @@ Namespace EditSearch
             Assert.Equal("ab", MemoText())
             RunWith(Sub() Press(Main.MainToolBar, "やり直し"))
             Assert.Equal("abc", MemoText())
+            ' With every history slot filled, undo stops at the oldest state and redo steps back.
+            Dim last = Run(Function() UBound(g_UndoPage))
+            Run(Sub()
+                    For i = 1 To last
+                        g_UndoPage(i) = "t" & i & ",0"
+                    Next
+                    g_UndoIndex = last - 1
+                End Sub)
+            RunWith(Sub() Main.UndoMenu.PerformClick())
+            Assert.Equal("t" & last, MemoText())
+            RunWith(Sub() Main.UndoMenu.PerformClick())
+            Assert.Equal("t" & last, MemoText())
+            RunWith(Sub() Main.RedoMenu.PerformClick())
+            Assert.Equal("t" & (last - 1), MemoText())
+            Run(Sub() Call New CommonClass().UndoHistoryClear())
         End Sub
 
         <Fact>
@@ -335,6 +350,15 @@ Namespace EditSearch
             RunWith(Sub() Main.BackMenu.PerformClick(), Note(said))
             Assert.Equal({"検索文字はありません", "検索文字はありません", "検索文字はありません"}, said)
             Assert.Equal("apple", Run(Function() g_ShText(1)))
+            ' A half-width voiced mark that stays a mark when widened keeps the positions of the memo.
+            Memo("ｱﾞq q")
+            Search(Main.LookMenu, "q", True, False)
+            RunWith(Sub() SearchForm1.SearchButton.PerformClick())
+            Assert.Equal(Tuple.Create(2, 1), Selection())
+            RunWith(Sub() Main.NextMenu.PerformClick())
+            Assert.Equal(Tuple.Create(4, 1), Selection())
+            RunWith(Sub() Main.BackMenu.PerformClick())
+            Assert.Equal(Tuple.Create(2, 1), Selection())
         End Sub
 
         <Fact>
@@ -377,7 +401,12 @@ Namespace EditSearch
             Run(Sub() SearchForm1.ReplaceBox.Text = "dog")
             RunWith(Sub() SearchForm1.RepFullButton.PerformClick(), Click("Yes"), Note(said))
             Assert.Equal("dog dog dog", MemoText())
-            Assert.Equal({"2 個　置換しました", "3 個　置換しました"}, said)
+            Memo("ｱﾞx ｶﾞx ガx")
+            Search(Main.ReplaceMenu, "X", False, False)
+            Run(Sub() SearchForm1.ReplaceBox.Text = "y")
+            RunWith(Sub() SearchForm1.RepFullButton.PerformClick(), Click("Yes"), Note(said))
+            Assert.Equal("ｱﾞy ｶﾞy ガy", MemoText())
+            Assert.Equal({"2 個　置換しました", "3 個　置換しました", "3 個　置換しました"}, said)
         End Sub
 
         Private Const Fruit As String = "apple pie" & vbCrLf & "banana" & vbCrLf & "Apple tart"
