@@ -859,72 +859,73 @@ Public Class CommonClass
             Optional ByVal p_BigSmallVisible As Boolean = False, Optional ByVal p_WideUseVisible As Boolean = False, _
             Optional ByVal p_WideUseCheckTitle As String = "", Optional ByVal p_WideUseChecked As Boolean = False) As Boolean
         Dim BZ_String As String = ""
-        Dim f_List As New InputForm
         Dim BKString As New StringClass
+        Using f_List As New InputForm
 
-        With f_List
-            .WideUseCheck.Text = p_WideUseCheckTitle : .WideUseCheck.Checked = p_WideUseChecked
-        End With
+            With f_List
+                .WideUseCheck.Text = p_WideUseCheckTitle : .WideUseCheck.Checked = p_WideUseChecked
+            End With
 
-        ' 0 gives lime, 1 gives aqua, and any other value gives white for the prompt label.
-        Select Case p_ColorIdx
-            Case 0
-                f_List.InputLabel.ForeColor = Color.Lime
-            Case 1
-                f_List.InputLabel.ForeColor = Color.Aqua
-            Case Else
-                f_List.InputLabel.ForeColor = Color.White
-        End Select
-
-        G_InputMsg = p_InputMsg : G_InputTitle = p_InputTitle : G_InputStr = p_InitStr
-        G_ReadOnlyFLG = p_ReadonlyFLG : G_OrBoxVisible = p_OrBoxVisible : G_OrChar = p_OrChar
-        G_AndBoxVisible = p_AndBoxVisible : G_AndChar = p_AndChar
-        G_BigSmallVisible = p_BigSmallVisible : G_WideUseVisible = p_WideUseVisible
-        If p_FormObj Is Nothing Then
-            Select Case f_List.ShowDialog(MainForm1)
-                Case DialogResult.OK
-                    BZ_String = G_InputStr
-                    G_InputStr = BKString.NotNumberExcept(G_InputStr)
-                    ' When MaxIntegerCheck is True the text becomes Int32.MaxValue written with
-                    ' commas. It then goes through NotNumberExcept again before IsNumeric.
-                    If BKString.MaxIntegerCheck(G_InputStr) = True Then
-                        G_InputStr = "2,147,483,647"
-                    End If
-                    G_InputStr = BKString.NotNumberExcept(G_InputStr)
-                    If IsNumeric(G_InputStr) Then
-                        p_OrChar = G_OrChar : p_AndChar = G_AndChar
-                        p_InputInt = Int(G_InputStr)
-                        If p_HistoryFLG = True Then BKString.TextHistoryControl(BZ_String, G_InputHistory)
-                        Return True
-                    Else
-                        ' After this message control falls out of the Select, and the function
-                        ' returns False.
-                        ErrorMsgOut("数値を入力して下さい")
-                    End If
+            ' 0 gives lime, 1 gives aqua, and any other value gives white for the prompt label.
+            Select Case p_ColorIdx
+                Case 0
+                    f_List.InputLabel.ForeColor = Color.Lime
+                Case 1
+                    f_List.InputLabel.ForeColor = Color.Aqua
                 Case Else
-                    Return False
+                    f_List.InputLabel.ForeColor = Color.White
             End Select
-        Else
-            Select Case f_List.ShowDialog(p_FormObj)
-                Case DialogResult.OK
-                    BZ_String = G_InputStr
-                    G_InputStr = BKString.NotNumberExcept(G_InputStr)
-                    If BKString.MaxIntegerCheck(G_InputStr) = True Then
-                        G_InputStr = "2,147,483,647"
-                    End If
-                    G_InputStr = BKString.NotNumberExcept(G_InputStr)
-                    If IsNumeric(G_InputStr) Then
-                        p_OrChar = G_OrChar : p_AndChar = G_AndChar
-                        p_InputInt = Int(G_InputStr)
-                        If p_HistoryFLG = True Then BKString.TextHistoryControl(BZ_String, G_InputHistory)
-                        Return True
-                    Else
-                        ErrorMsgOut("数値を入力して下さい")
-                    End If
-                Case Else
-                    Return False
-            End Select
-        End If
+
+            G_InputMsg = p_InputMsg : G_InputTitle = p_InputTitle : G_InputStr = p_InitStr
+            G_ReadOnlyFLG = p_ReadonlyFLG : G_OrBoxVisible = p_OrBoxVisible : G_OrChar = p_OrChar
+            G_AndBoxVisible = p_AndBoxVisible : G_AndChar = p_AndChar
+            G_BigSmallVisible = p_BigSmallVisible : G_WideUseVisible = p_WideUseVisible
+            If p_FormObj Is Nothing Then
+                Select Case f_List.ShowDialog(MainForm1)
+                    Case DialogResult.OK
+                        BZ_String = G_InputStr
+                        G_InputStr = BKString.NotNumberExcept(G_InputStr)
+                        ' When MaxIntegerCheck is True the text becomes Int32.MaxValue written with
+                        ' commas. It then goes through NotNumberExcept again before IsNumeric.
+                        If BKString.MaxIntegerCheck(G_InputStr) = True Then
+                            G_InputStr = "2,147,483,647"
+                        End If
+                        G_InputStr = BKString.NotNumberExcept(G_InputStr)
+                        If IsNumeric(G_InputStr) Then
+                            p_OrChar = G_OrChar : p_AndChar = G_AndChar
+                            p_InputInt = Int(G_InputStr)
+                            If p_HistoryFLG = True Then BKString.TextHistoryControl(BZ_String, G_InputHistory)
+                            Return True
+                        Else
+                            ' After this message control falls out of the Select, and the function
+                            ' returns False.
+                            ErrorMsgOut("数値を入力して下さい")
+                        End If
+                    Case Else
+                        Return False
+                End Select
+            Else
+                Select Case f_List.ShowDialog(p_FormObj)
+                    Case DialogResult.OK
+                        BZ_String = G_InputStr
+                        G_InputStr = BKString.NotNumberExcept(G_InputStr)
+                        If BKString.MaxIntegerCheck(G_InputStr) = True Then
+                            G_InputStr = "2,147,483,647"
+                        End If
+                        G_InputStr = BKString.NotNumberExcept(G_InputStr)
+                        If IsNumeric(G_InputStr) Then
+                            p_OrChar = G_OrChar : p_AndChar = G_AndChar
+                            p_InputInt = Int(G_InputStr)
+                            If p_HistoryFLG = True Then BKString.TextHistoryControl(BZ_String, G_InputHistory)
+                            Return True
+                        Else
+                            ErrorMsgOut("数値を入力して下さい")
+                        End If
+                    Case Else
+                        Return False
+                End Select
+            End If
+        End Using
 
     End Function
 
@@ -941,44 +942,45 @@ Public Class CommonClass
             Optional ByVal p_AndBoxVisible As Boolean = False, Optional ByRef p_AndChar As String = "", _
             Optional ByVal p_BigSmallVisible As Boolean = False, Optional ByVal p_WideUseVisible As Boolean = False, _
             Optional ByVal p_WideUseCheckTitle As String = "", Optional ByVal p_WideUseChecked As Boolean = False) As Boolean
-        Dim f_List As New InputForm
         Dim BKString As New StringClass
+        Using f_List As New InputForm
 
-        With f_List
-            .FolderButton.Visible = p_FolderVisible : .InputBox.PasswordChar = p_PWChar
-            .WideUseCheck.Text = p_WideUseCheckTitle : .WideUseCheck.Checked = p_WideUseChecked
-        End With
-        Select Case p_ColorIdx
-            Case 0
-                f_List.InputLabel.ForeColor = Color.Lime
-            Case 1
-                f_List.InputLabel.ForeColor = Color.Aqua
-            Case Else
-                f_List.InputLabel.ForeColor = Color.White
-        End Select
-        G_InputMsg = p_InputMsg : G_InputTitle = p_InputTitle : G_InputStr = p_InitStr
-        G_ReadOnlyFLG = p_ReadonlyFLG : G_OrBoxVisible = p_OrBoxVisible : G_OrChar = p_OrChar
-        G_AndBoxVisible = p_AndBoxVisible : G_AndChar = p_AndChar
-        G_BigSmallVisible = p_BigSmallVisible : G_WideUseVisible = p_WideUseVisible
-        If p_FormObj Is Nothing Then
-            Select Case f_List.ShowDialog(MainForm1)
-                Case DialogResult.OK
-                    p_OrChar = G_OrChar : p_AndChar = G_AndChar : p_InputStr = G_InputStr
-                    If p_HistoryFLG = True Then BKString.TextHistoryControl(G_InputStr, G_InputHistory)
-                    Return True
+            With f_List
+                .FolderButton.Visible = p_FolderVisible : .InputBox.PasswordChar = p_PWChar
+                .WideUseCheck.Text = p_WideUseCheckTitle : .WideUseCheck.Checked = p_WideUseChecked
+            End With
+            Select Case p_ColorIdx
+                Case 0
+                    f_List.InputLabel.ForeColor = Color.Lime
+                Case 1
+                    f_List.InputLabel.ForeColor = Color.Aqua
                 Case Else
-                    Return False
+                    f_List.InputLabel.ForeColor = Color.White
             End Select
-        Else
-            Select Case f_List.ShowDialog(p_FormObj)
-                Case DialogResult.OK
-                    p_OrChar = G_OrChar : p_AndChar = G_AndChar : p_InputStr = G_InputStr
-                    If p_HistoryFLG = True Then BKString.TextHistoryControl(G_InputStr, G_InputHistory)
-                    Return True
-                Case Else
-                    Return False
-            End Select
-        End If
+            G_InputMsg = p_InputMsg : G_InputTitle = p_InputTitle : G_InputStr = p_InitStr
+            G_ReadOnlyFLG = p_ReadonlyFLG : G_OrBoxVisible = p_OrBoxVisible : G_OrChar = p_OrChar
+            G_AndBoxVisible = p_AndBoxVisible : G_AndChar = p_AndChar
+            G_BigSmallVisible = p_BigSmallVisible : G_WideUseVisible = p_WideUseVisible
+            If p_FormObj Is Nothing Then
+                Select Case f_List.ShowDialog(MainForm1)
+                    Case DialogResult.OK
+                        p_OrChar = G_OrChar : p_AndChar = G_AndChar : p_InputStr = G_InputStr
+                        If p_HistoryFLG = True Then BKString.TextHistoryControl(G_InputStr, G_InputHistory)
+                        Return True
+                    Case Else
+                        Return False
+                End Select
+            Else
+                Select Case f_List.ShowDialog(p_FormObj)
+                    Case DialogResult.OK
+                        p_OrChar = G_OrChar : p_AndChar = G_AndChar : p_InputStr = G_InputStr
+                        If p_HistoryFLG = True Then BKString.TextHistoryControl(G_InputStr, G_InputHistory)
+                        Return True
+                    Case Else
+                        Return False
+                End Select
+            End If
+        End Using
 
     End Function
 

@@ -185,18 +185,18 @@ Public Class FileIOClass
                 _CShareFLG = System.IO.FileShare.ReadWrite
             End If
             'ファイルを開く
-            Dim ffs As New System.IO.FileStream( _
+            Using ffs As New System.IO.FileStream( _
                                               p_FName, _
                                               System.IO.FileMode.Open, _
                                               System.IO.FileAccess.Read, _
                                               _CShareFLG)
 
-            'ファイル全体をバイト配列に読み込む
-            ReDim _byteArr(ffs.Length - 1)
-            ' An empty file gives ReDim(-1), a zero-length array, so the result is "" with
-            ' p_ReadState True.
-            ffs.Read(_byteArr, 0, _byteArr.Length)
-            ffs.Close()
+                'ファイル全体をバイト配列に読み込む
+                ReDim _byteArr(ffs.Length - 1)
+                ' An empty file gives ReDim(-1), a zero-length array, so the result is "" with
+                ' p_ReadState True.
+                ffs.Read(_byteArr, 0, _byteArr.Length)
+            End Using
 
             'バイナリ情報に16バイト毎に改行コード\r\nを入れる
             For _LpPos = 0 To UBound(_byteArr, 1)
@@ -322,22 +322,25 @@ Public Class FileIOClass
 
         'メイン画面ロックオン処理
         _file.MainFormLockOnOff(True)
+        Try
 
-        'ファイルＯｐｅｎ中ステータスバーセット
-        _classString.NothingStrSet(g_MainStatusBarMSG(1), "⇒ ファイルＯｐｅｎ中")
+            'ファイルＯｐｅｎ中ステータスバーセット
+            _classString.NothingStrSet(g_MainStatusBarMSG(1), "⇒ ファイルＯｐｅｎ中")
 
-        'バイナリファイルを一時ファイルに書き込む
-        BinarySave(_TempFName, BinaryPartRead(p_FileName, p_FromByte, p_ToByte).Replace("00", "20"), False)
+            'バイナリファイルを一時ファイルに書き込む
+            BinarySave(_TempFName, BinaryPartRead(p_FileName, p_FromByte, p_ToByte).Replace("00", "20"), False)
 
-        '上記にて作成された一時ファイルを読み込む
-        _reader = New System.IO.StreamReader(_TempFName, System.Text.Encoding.GetEncoding("Shift-JIS"))
-        _Text = _reader.ReadToEnd
-        _reader.Close()
-        '一時ファイルの削除を行う
-        System.IO.File.Delete(_TempFName)
+            '上記にて作成された一時ファイルを読み込む
+            _reader = New System.IO.StreamReader(_TempFName, System.Text.Encoding.GetEncoding("Shift-JIS"))
+            _Text = _reader.ReadToEnd
+            _reader.Close()
+        Finally
+            '一時ファイルの削除を行う
+            System.IO.File.Delete(_TempFName)
 
-        'メイン画面ロック解除処理
-        _file.MainFormLockOnOff(False)
+            'メイン画面ロック解除処理
+            _file.MainFormLockOnOff(False)
+        End Try
 
         Return _Text
     End Function
@@ -657,13 +660,13 @@ FileSearchBreack:
                     End If
 
                     ' Only the last piece decides a hit. A trailing "*" accepts at once. A
-                    ' leading-only "*" needs the piece to end the name, e.g. "*.txt" hits "a.txt"
-                    ' but not "a.txt.bak". With no "*" the piece must end the name where it was
-                    ' found.
+                    ' leading or inner "*" needs the last piece to end the name, e.g. "*.txt" hits
+                    ' "a.txt" but not "a.txt.bak", and "a*c" hits "acbc". With no "*" the piece
+                    ' must end the name where it was found.
                     If _Cnt2 = UBound(_splitList) Then
                         If _BkChk Then
                             _Hit = True
-                        ElseIf _FwChk Then
+                        ElseIf _FwChk Or _Cnt2 > 0 Then
                             '前方一致かつ後方一致
                             If _FileSplitName.ToUpper.LastIndexOf(_splitList(_Cnt2).ToUpper) + _splitList(_Cnt2).Length = _
                                                  _FileSplitName.Length Then

@@ -739,8 +739,8 @@ Public Class GrepFileSearchForm
             End If
 
             If System.IO.Directory.Exists(g_GrepFileSearchFormInfo(3)) Then
-                ' The copy folder text may not equal the whole search folder text.
-                If g_GrepFileSearchFormInfo(3) = g_GrepFileSearchFormInfo(2) Then
+                ' The copy folder text may not equal any of the search folders.
+                If Array.IndexOf(p_MultiFolder, g_GrepFileSearchFormInfo(3)) >= 0 Then
                     p_ErrMSG = "検索フォルダと検索結果コピー先が同一です"
                     Return False
                 End If
@@ -868,6 +868,7 @@ Public Class GrepFileSearchForm
         p_ListForm.HistoryAddCheck.Checked = f_ListFormAddCheck
 
         p_DialogResult = p_ListForm.ShowDialog(Me)
+        p_ListForm.Dispose()
 
         ' The append choice made in the list dialog is read back from g_ListHistAddFLG and kept
         ' here. The global is then reset to False.

@@ -325,6 +325,7 @@ Public Class InputForm
 
         '一覧FORMを開く
         Dim f_DlgRslt As DialogResult = f_ListForm.ShowDialog(Me)
+        f_ListForm.Dispose()
 
         'チェック設定を記憶
         f_ListFormAddCheck = g_ListHistAddFLG

@@ -691,7 +691,7 @@ Public Class ListForm
             'テキスト表示のアイコンチェンジとツールチップ
             TextDispButton.ImageIndex = 0
             '折り返しボタンＯＮ
-            TextWrapButton.Visible = True
+            TextWrapButton.Visible = g_SourceForm <> "MainForm.FormatHistoryMenu"
             ' Image indexes follow the ListBoxImageList order: 0 and 1 for preview on and off, 2
             ' and 3 for wrap on and off.
             ListFormToolTip.SetToolTip(TextDispButton, "リスト内容の非表示")

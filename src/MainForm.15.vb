@@ -207,10 +207,10 @@ Partial Public Class MainForm
           CompareMenu_Click(sender, Nothing)
           Exit Select
         Case 19
-          HoldMenu_Click(sender, Nothing)
+          NoHoldMenu_Click(sender, Nothing)
           Exit Select
         Case 20
-          NoHoldMenu_Click(sender, Nothing)
+          HoldMenu_Click(sender, Nothing)
           Exit Select
       End Select
     End With
@@ -605,9 +605,9 @@ Partial Public Class MainForm
       l_StringClass.TextHistoryControl(g_FName(g_Index), g_InputHistory)
 
       ' False overwrites the whole file instead of appending.
-      Dim l_writer As New System.IO.StreamWriter(g_FName(g_Index), False, System.Text.Encoding.GetEncoding(p_Encoding))
-      l_writer.Write(MemoBox.Text)
-      l_writer.Close()
+      Using l_writer As New System.IO.StreamWriter(g_FName(g_Index), False, System.Text.Encoding.GetEncoding(p_Encoding))
+        l_writer.Write(MemoBox.Text)
+      End Using
       ' Only a completed write clears the change flag. Title and status refresh either way.
       g_TxtChg(g_Index) = 0
 

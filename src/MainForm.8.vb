@@ -2310,13 +2310,13 @@ Partial Public Class MainForm
         '
         'Main1AToolBarButton
         '
-        Me.Main1AToolBarButton.ImageIndex = 19
+        Me.Main1AToolBarButton.ImageIndex = 20
         Me.Main1AToolBarButton.Name = "Main1AToolBarButton"
         Me.Main1AToolBarButton.ToolTipText = "抽出（含む）"
         '
         'Main1BToolBarButton
         '
-        Me.Main1BToolBarButton.ImageIndex = 20
+        Me.Main1BToolBarButton.ImageIndex = 19
         Me.Main1BToolBarButton.Name = "Main1BToolBarButton"
         Me.Main1BToolBarButton.ToolTipText = "抽出（含まない）"
         '

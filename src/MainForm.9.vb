@@ -908,6 +908,7 @@ Partial Public Class MainForm
 
                 ' 印刷プレビューダイアログの表示
                 subForm = frmPreView.ShowDialog(Me)
+                frmPreView.Dispose()
                 PrintDocument.PrintController = l_PrintController
 
                 Select Case subForm

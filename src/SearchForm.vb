@@ -88,8 +88,9 @@ Public Class SearchForm
 
             p_CommonClass.SearchTextSave(SearchCombo.Text)
 
-            ' CInt rounds a fraction, so "2.5" becomes 2. A value beyond the Integer range throws.
-            p_POS = Int(CInt(SearchCombo.Text))
+            ' CInt rounds a fraction, so "2.5" becomes 2. A value beyond the Integer range is taken
+            ' as the nearest Integer, so a huge count jumps as far as the text goes.
+            p_POS = Int(CInt(Math.Max(Math.Min(CDbl(SearchCombo.Text), Integer.MaxValue), Integer.MinValue)))
 
             If HeadRadio.Checked Then
                 CursorJump(0, p_POS)
@@ -450,6 +451,7 @@ Public Class SearchForm
 
 
                 p_DialogResult = p_ListForm.ShowDialog(Me)
+                p_ListForm.Dispose()
                 If p_DialogResult = Windows.Forms.DialogResult.OK Then
 
                     If p_SelectTag = "Yes" Then
