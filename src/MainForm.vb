@@ -1,9 +1,11 @@
 Imports System.Math
+Imports VB = Microsoft.VisualBasic
 Imports Microsoft
 
 Partial Public Class MainForm
 	Inherits System.Windows.Forms.Form
 
+#Region "コントロール"
     Private components As System.ComponentModel.IContainer
     ''' <summary>
     ''' Fields declared WithEvents let methods attach to them with Handles. Assigning a new object
@@ -363,6 +365,7 @@ Partial Public Class MainForm
     Friend WithEvents RectangleMenu As System.Windows.Forms.MenuItem
     Friend WithEvents EditMenuLine4 As System.Windows.Forms.MenuItem
     Friend WithEvents FileCopyMenu As System.Windows.Forms.MenuItem
+#End Region
 
     ''' <summary>
     ''' Dim at class level makes this Private to MainForm. Until it is assigned it holds Nothing,
