@@ -5,14 +5,14 @@ Imports System.Drawing.Printing
 
 
 Public Class CommonClass
-    Private pp_Integer As Integer = 0
+    Private pp_StartTime As Integer = 0
 
     Public Property cp_StartTime() As Integer
         Get
-            Return pp_Integer
+            Return pp_StartTime
         End Get
         Set(ByVal Value As Integer)
-            pp_Integer = value
+            pp_StartTime = value
         End Set
     End Property
 
@@ -70,7 +70,7 @@ Public Class CommonClass
         g_CodePassFLG = 1 'テキスト文字コード保持(True/False)
         g_JumpFLG = 0 'メモボックスアンドゥ開始ジャンプ(True/False)
         g_WebHomeAddress = "http://www.google.co.jp/"
-        g_SubToolBarFLG = 1 '汎用スタンドツールバー表示(True/False)
+        g_SubToolBarFLG = FLG_ON '汎用スタンドツールバー表示(True/False)
         g_GrepFileSearchFLG = 0 '一括検索ファイル特定(True/False)
         g_DirectFixFLG = 0 '検索方向確定方法(True/False)
         g_Memo2DoOpenFLG = 0 '「メモ２」閉じる時常に保存
@@ -112,7 +112,7 @@ Public Class CommonClass
             ' only when that step is an exact multiple of p_mSecond. For example, with p_mSecond =
             ' 500 a tick of 12,345,678 becomes 12,345,600, and 12,345,600 Mod 500 = 100, so it is
             ' skipped. A value like 150 fires only on multiples of 300.
-            Dim Millisecond As Integer = Int(Math.Floor(Environment.TickCount / 100)) * 100
+            Dim Millisecond As Integer = Math.Floor(Environment.TickCount / 100) * 100
             If Millisecond Mod p_mSecond = 0 Then
                 'ステータス経過時間表示
                 If G_MainStatusBarMSG(0) = "" Then
@@ -147,10 +147,10 @@ Public Class CommonClass
                 End If
 
                 'ステータスバー変更時表示
-                If MainForm1.MainStatusBar.Text <> Microsoft.VisualBasic.Right(MsgSplit(0), 125) Then
+                If MainForm1.MainStatusBar.Text <> Microsoft.VisualBasic.Right(MsgSplit(0), c_StatusBarLength) Then
                     ' Shows only the last 125 characters. The text is assigned only when it
                     ' differs, so repeated calls with the same message do not repaint.
-                    MainForm1.MainStatusBar.Text = Microsoft.VisualBasic.Right(MsgSplit(0), 125)
+                    MainForm1.MainStatusBar.Text = Microsoft.VisualBasic.Right(MsgSplit(0), c_StatusBarLength)
                 End If
 
                 'DoEvents(画面描写とメッセージキュー処理を実行)
@@ -273,8 +273,8 @@ Public Class CommonClass
 
         ' Pages are 1 to 10; index 0 is not checked. A page counts as free only with no file name
         ' and no unsaved change.
-        For i = 1 To 10
-            If G_FName(i) = "" And G_TxtChg(i) = 0 Then
+        For i = 1 To c_MaxWndws
+            If G_FName(i) = "" And G_TxtChg(i) = FLG_OFF Then
                 JudgeFLG = True
                 Exit For
             End If
@@ -663,7 +663,7 @@ Public Class CommonClass
             ' With no hit and NextWndwCheck set, moves to the next page (10 wraps to 1) and calls
             ' FirstMenu_Click there.
             SearchLoop = g_Index + 1
-            If SearchLoop > 10 Then SearchLoop = 1
+            If SearchLoop > c_MaxWndws Then SearchLoop = 1
             WndwChange(SearchLoop)
             MainForm1.FirstMenu_Click(Nothing, Nothing)
         Else
@@ -729,7 +729,7 @@ Public Class CommonClass
         ElseIf SearchForm1.NextWndwCheck.Checked = True Then
             ' Moves to the previous page (1 wraps to 10) and calls LastMenu_Click there.
             SearchLoop = g_Index - 1
-            If SearchLoop < 1 Then SearchLoop = 10
+            If SearchLoop < 1 Then SearchLoop = c_MaxWndws
             WndwChange(SearchLoop)
             MainForm1.LastMenu_Click(Nothing, Nothing)
         Else
@@ -750,7 +750,7 @@ Public Class CommonClass
         ' The text is passed through the clipboard, so whatever the user had there is replaced. On
         ' an exception the code waits 5 seconds and shows no message.
         Try
-            Dim ClipData As IDataObject = Clipboard.GetDataObject()
+            Clipboard.GetDataObject()
             '非同期(スレッドロック)の可能性があるので待機する
             Thread.Sleep(100)
         Catch ex As Exception
@@ -858,22 +858,22 @@ Public Class CommonClass
             Optional ByVal p_AndBoxVisible As Boolean = False, Optional ByRef p_AndChar As String = "", _
             Optional ByVal p_BigSmallVisible As Boolean = False, Optional ByVal p_WideUseVisible As Boolean = False, _
             Optional ByVal p_WideUseCheckTitle As String = "", Optional ByVal p_WideUseChecked As Boolean = False) As Boolean
-        Dim BZ_String As String = ""
+        Dim InputStrBK As String = ""
         Dim BKString As New StringClass
-        Using f_List As New InputForm
+        Using f_InputForm As New InputForm
 
-            With f_List
+            With f_InputForm
                 .WideUseCheck.Text = p_WideUseCheckTitle : .WideUseCheck.Checked = p_WideUseChecked
             End With
 
             ' 0 gives lime, 1 gives aqua, and any other value gives white for the prompt label.
             Select Case p_ColorIdx
                 Case 0
-                    f_List.InputLabel.ForeColor = Color.Lime
+                    f_InputForm.InputLabel.ForeColor = Color.Lime
                 Case 1
-                    f_List.InputLabel.ForeColor = Color.Aqua
+                    f_InputForm.InputLabel.ForeColor = Color.Aqua
                 Case Else
-                    f_List.InputLabel.ForeColor = Color.White
+                    f_InputForm.InputLabel.ForeColor = Color.White
             End Select
 
             G_InputMsg = p_InputMsg : G_InputTitle = p_InputTitle : G_InputStr = p_InitStr
@@ -881,20 +881,20 @@ Public Class CommonClass
             G_AndBoxVisible = p_AndBoxVisible : G_AndChar = p_AndChar
             G_BigSmallVisible = p_BigSmallVisible : G_WideUseVisible = p_WideUseVisible
             If p_FormObj Is Nothing Then
-                Select Case f_List.ShowDialog(MainForm1)
+                Select Case f_InputForm.ShowDialog(MainForm1)
                     Case DialogResult.OK
-                        BZ_String = G_InputStr
+                        InputStrBK = G_InputStr
                         G_InputStr = BKString.NotNumberExcept(G_InputStr)
                         ' When MaxIntegerCheck is True the text becomes Int32.MaxValue written with
                         ' commas. It then goes through NotNumberExcept again before IsNumeric.
                         If BKString.MaxIntegerCheck(G_InputStr) = True Then
-                            G_InputStr = "2,147,483,647"
+                            G_InputStr = c_MaxIntVal
                         End If
                         G_InputStr = BKString.NotNumberExcept(G_InputStr)
                         If IsNumeric(G_InputStr) Then
                             p_OrChar = G_OrChar : p_AndChar = G_AndChar
                             p_InputInt = Int(G_InputStr)
-                            If p_HistoryFLG = True Then BKString.TextHistoryControl(BZ_String, G_InputHistory)
+                            If p_HistoryFLG = True Then BKString.TextHistoryControl(InputStrBK, G_InputHistory)
                             Return True
                         Else
                             ' After this message control falls out of the Select, and the function
@@ -905,18 +905,18 @@ Public Class CommonClass
                         Return False
                 End Select
             Else
-                Select Case f_List.ShowDialog(p_FormObj)
+                Select Case f_InputForm.ShowDialog(p_FormObj)
                     Case DialogResult.OK
-                        BZ_String = G_InputStr
+                        InputStrBK = G_InputStr
                         G_InputStr = BKString.NotNumberExcept(G_InputStr)
                         If BKString.MaxIntegerCheck(G_InputStr) = True Then
-                            G_InputStr = "2,147,483,647"
+                            G_InputStr = c_MaxIntVal
                         End If
                         G_InputStr = BKString.NotNumberExcept(G_InputStr)
                         If IsNumeric(G_InputStr) Then
                             p_OrChar = G_OrChar : p_AndChar = G_AndChar
                             p_InputInt = Int(G_InputStr)
-                            If p_HistoryFLG = True Then BKString.TextHistoryControl(BZ_String, G_InputHistory)
+                            If p_HistoryFLG = True Then BKString.TextHistoryControl(InputStrBK, G_InputHistory)
                             Return True
                         Else
                             ErrorMsgOut("数値を入力して下さい")
@@ -943,26 +943,26 @@ Public Class CommonClass
             Optional ByVal p_BigSmallVisible As Boolean = False, Optional ByVal p_WideUseVisible As Boolean = False, _
             Optional ByVal p_WideUseCheckTitle As String = "", Optional ByVal p_WideUseChecked As Boolean = False) As Boolean
         Dim BKString As New StringClass
-        Using f_List As New InputForm
+        Using f_InputForm As New InputForm
 
-            With f_List
+            With f_InputForm
                 .FolderButton.Visible = p_FolderVisible : .InputBox.PasswordChar = p_PWChar
                 .WideUseCheck.Text = p_WideUseCheckTitle : .WideUseCheck.Checked = p_WideUseChecked
             End With
             Select Case p_ColorIdx
                 Case 0
-                    f_List.InputLabel.ForeColor = Color.Lime
+                    f_InputForm.InputLabel.ForeColor = Color.Lime
                 Case 1
-                    f_List.InputLabel.ForeColor = Color.Aqua
+                    f_InputForm.InputLabel.ForeColor = Color.Aqua
                 Case Else
-                    f_List.InputLabel.ForeColor = Color.White
+                    f_InputForm.InputLabel.ForeColor = Color.White
             End Select
             G_InputMsg = p_InputMsg : G_InputTitle = p_InputTitle : G_InputStr = p_InitStr
             G_ReadOnlyFLG = p_ReadonlyFLG : G_OrBoxVisible = p_OrBoxVisible : G_OrChar = p_OrChar
             G_AndBoxVisible = p_AndBoxVisible : G_AndChar = p_AndChar
             G_BigSmallVisible = p_BigSmallVisible : G_WideUseVisible = p_WideUseVisible
             If p_FormObj Is Nothing Then
-                Select Case f_List.ShowDialog(MainForm1)
+                Select Case f_InputForm.ShowDialog(MainForm1)
                     Case DialogResult.OK
                         p_OrChar = G_OrChar : p_AndChar = G_AndChar : p_InputStr = G_InputStr
                         If p_HistoryFLG = True Then BKString.TextHistoryControl(G_InputStr, G_InputHistory)
@@ -971,7 +971,7 @@ Public Class CommonClass
                         Return False
                 End Select
             Else
-                Select Case f_List.ShowDialog(p_FormObj)
+                Select Case f_InputForm.ShowDialog(p_FormObj)
                     Case DialogResult.OK
                         p_OrChar = G_OrChar : p_AndChar = G_AndChar : p_InputStr = G_InputStr
                         If p_HistoryFLG = True Then BKString.TextHistoryControl(G_InputStr, G_InputHistory)
@@ -1057,7 +1057,7 @@ Public Class CommonClass
                 Case 5
                     NewLeft = .Location.X : NewTop = .Location.Y
                     ' Keeps the current position and sets a fixed size of 608 by 454.
-                    NewWidth = 608 : NewHeight = 454
+                    NewWidth = c_MainFormWidth : NewHeight = c_MainFormHeight
                 Case 6
                     ' p_FormSize must hold at least four values: left, top, width, height.
                     NewLeft = p_FormSize(0) : NewTop = p_FormSize(1)
@@ -1089,7 +1089,7 @@ Public Class CommonClass
     ''' </summary>
     Sub TextIn()
         'TextBoxの内容をg_Index面に反映
-        g_StsCtrl = 1
+        g_StsCtrl = FLG_ON
 
         With MainForm1
             g_Text(g_Index) = .MemoBox.Text
@@ -1160,7 +1160,7 @@ Public Class CommonClass
         End With
 
         MainFormTitle()
-        g_StsCtrl = 0
+        g_StsCtrl = FLG_OFF
     End Sub
 
     Sub MainFormTitle()
@@ -1174,7 +1174,7 @@ Public Class CommonClass
         End If
 
         '未保存状態印
-        If G_TxtChg(g_Index) = 1 Then
+        If G_TxtChg(g_Index) = FLG_ON Then
             ChangeMark = " *"
         End If
 
@@ -1192,7 +1192,7 @@ Public Class CommonClass
             End If
 
             '表示文字機能変換
-            For i = 0 To 9
+            For i = 0 To c_MaxWndws - 1
                 ' All ten tabs are set to narrow text first, and only the selected one is widened
                 ' below. This makes the current page stand out.
                 .MemoTabControl.TabPages(i).Text = StrConv(.MemoTabControl.TabPages(i).Text, VbStrConv.Narrow)
@@ -1221,10 +1221,10 @@ Public Class CommonClass
             .No1Menu.Checked = False : .No2Menu.Checked = False : .No3Menu.Checked = False : .No4Menu.Checked = False : .No5Menu.Checked = False
             .No6Menu.Checked = False : .No7Menu.Checked = False : .No8Menu.Checked = False : .No9Menu.Checked = False : .No10Menu.Checked = False
 
-            For WndwLoop = 1 To 10
+            For WndwLoop = 1 To c_MaxWndws
                 ' Same in-use rule as FreeWndwJudge: a page is checked when it has a file name or
                 ' unsaved change.
-                If G_FName(WndwLoop) <> "" Or G_TxtChg(WndwLoop) = 1 Then
+                If G_FName(WndwLoop) <> "" Or G_TxtChg(WndwLoop) = FLG_ON Then
                     Select Case WndwLoop
                         Case 1
                             .No1Menu.Checked = True
@@ -1255,23 +1255,23 @@ Public Class CommonClass
     Sub OtherWindowOut(ByVal p_OutStr As String, ByVal p_SameFLG As Boolean, ByVal p_InputMSG As String)
         '他面出力実行
         Dim NextFLG As Integer = 0
-        Dim g_IndexBK As Integer = 0
+        Dim OutIndex As Integer = 0
         Dim FreeStr As New StringClass
         Dim HeadString() As String = {"■", "#", "＿"}
 
-        NextFLG = 0 : g_IndexBK = 0
+        NextFLG = 0 : OutIndex = 0
         While NextFLG = 0
             ' Asks until the user gives a usable page or cancels. A number outside 1 to 10 just
             ' asks again.
-            If IntInputBox(p_InputMSG & "を何面に出力しますか？" & vbCrLf & vbCrLf & FreeStr.FreeWindowGet(g_Index), "出力確認", g_IndexBK, Nothing, False, False) = True Then
-                If g_IndexBK >= 1 And g_IndexBK <= 10 Then
+            If IntInputBox(p_InputMSG & "を何面に出力しますか？" & vbCrLf & vbCrLf & FreeStr.FreeWindowGet(g_Index), "出力確認", OutIndex, Nothing, False, False) = True Then
+                If OutIndex >= 1 And OutIndex <= c_MaxWndws Then
                     ' The target must be unused (no file name and no unsaved change). It may be
                     ' the current page only when p_SameFLG is True; its whole text is then
                     ' replaced.
-                    If (p_SameFLG = True Or g_IndexBK <> g_Index) And G_FName(g_IndexBK) = "" And G_TxtChg(g_IndexBK) = 0 Then
+                    If (p_SameFLG = True Or OutIndex <> g_Index) And G_FName(OutIndex) = "" And G_TxtChg(OutIndex) = FLG_OFF Then
                         NextFLG = 1
 
-                        WndwChange(g_IndexBK)
+                        WndwChange(OutIndex)
                         ' The header is "■", the message, "＿", the current time, "■", then 100 "#"
                         ' and a CRLF.
                         MemoBoxUpdate(HeadString(0) & p_InputMSG & HeadString(2) & Microsoft.VisualBasic.DateAndTime.Now.ToString() & _
@@ -1282,7 +1282,7 @@ Public Class CommonClass
                         ' asks for the page again.
                         NextFLG = 1
 
-                        WndwChange(g_IndexBK)
+                        WndwChange(OutIndex)
                         CursorMove(MainForm1.MemoBox.Text.Length, 0, True)
                         MemoBoxUpdate(vbCrLf & HeadString(0) & p_InputMSG & HeadString(2) & Microsoft.VisualBasic.DateAndTime.Now.ToString() & _
                                 HeadString(0) & New String(HeadString(1), 100) & vbCrLf & p_OutStr, 1)
@@ -1345,8 +1345,6 @@ Public Class CommonClass
         Dim LoopNo As Integer
         Dim StrByte As Long = 0
         Dim StrBK As New StringClass
-
-        StrByte = 0
 
         StrByte = 0
         For LoopNo = 0 To UBound(g_InputHistory)

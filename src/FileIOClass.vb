@@ -238,14 +238,14 @@ Public Class FileIOClass
         End If
 
         Dim _file As CommonClass
-        Dim _FileSize As Long
+        Dim _HexPos As Long
         Dim _BinaryData As Byte
         Dim _classString As StringClass
         '------------------------------------------
         Dim _Saved As Boolean
         _Saved = True
         '------------------------------------------
-        _FileSize = 0
+        _HexPos = 0
         _BinaryData = 0
         _classString = New StringClass
         _file = New CommonClass
@@ -264,22 +264,22 @@ Public Class FileIOClass
             ' end.
             If p_AppendFLG Then Seek(1, FileLen(p_FName) + 1)
 
-            Do While (_FileSize < p_SaveText.Length)
+            Do While (_HexPos < p_SaveText.Length)
                 'バイナリファイルを書き込む
-                _BinaryData = CByte(CDec("&H" + p_SaveText.Substring(_FileSize, 2)))
+                _BinaryData = CByte(CDec("&H" + p_SaveText.Substring(_HexPos, 2)))
 
                 ' File number 1 is fixed, so no other code may hold number 1 open during this
                 ' call. A pair that is not hex raises an exception; bytes already written stay in
                 ' the file and the result is False.
                 FilePut(1, _BinaryData)
 
-                _FileSize = _FileSize + 2
+                _HexPos = _HexPos + 2
 
                 'ファイル保存中ステータスバーセット
                 _classString.NothingStrSet(g_MainStatusBarMSG(1), "⇒ バイナリ保存中")
 
                 'ステータスバー描写
-                _file.InterruptProc(5000)
+                _file.InterruptProc(c_StandardWaitTime)
             Loop
 
         Catch ex As Exception
@@ -364,7 +364,7 @@ Public Class FileIOClass
         Dim _hitbuf As New System.Text.StringBuilder
         Dim _orlist As String()
         Dim _sstring As StringClass
-        Dim _CaseSCheck As Boolean
+        Dim _OrFLG As Boolean
         '----------------------------------------------------------------------
         _file = New CommonClass
         _sstring = New StringClass
@@ -373,7 +373,7 @@ Public Class FileIOClass
         _LineCnt = 0
         _Text = ""
         _orlist = Nothing
-        _CaseSCheck = True
+        _OrFLG = True
         '----------------------------------------------------------------------
 
         Try
@@ -381,7 +381,7 @@ Public Class FileIOClass
             If p_StartPos < 0 Then p_StartPos = 0
 
             'オア文、アンド文の取得
-            _orlist = _sstring.OrAndDelimiterSeparate(p_SearchWord, p_OrChar, p_AndChar, _CaseSCheck)
+            _orlist = _sstring.OrAndDelimiterSeparate(p_SearchWord, p_OrChar, p_AndChar, _OrFLG)
             '----------------------------------------------------------------------
 
             'ファイルをオープンする共有オプションの設定
@@ -408,7 +408,7 @@ Public Class FileIOClass
                     If _sstring.TextLineStrHitJudge(_Text, _
                                                     _orlist, _
                                                     True, _
-                                                    _CaseSCheck, _
+                                                    _OrFLG, _
                                                     p_StartPos, _
                                                     p_StartPosFixFLG) Then
                         _hit = True
@@ -428,7 +428,7 @@ Public Class FileIOClass
                 _sstring.NothingStrSet(g_MainStatusBarMSG(1), "⇒ ファイル内文字列検索中")
 
                 'ステータスバー描写
-                _file.InterruptProc(5000)
+                _file.InterruptProc(c_StandardWaitTime)
 
             Loop
 
@@ -467,14 +467,14 @@ FileSearchBreack:
         Dim _file As CommonClass
         Dim _Files As String()
         Dim _Dirs As String()
-        Dim _FileName As String
+        Dim _DirName As String
         Dim _classString As StringClass
         '-------------------------------------------------
         _file = New CommonClass
         _classString = New StringClass
         _Files = Nothing
         _Dirs = Nothing
-        _FileName = ""
+        _DirName = ""
         '-------------------------------------------------
 
         Try
@@ -486,16 +486,16 @@ FileSearchBreack:
             'ディレクトリにあるサブディレクトリの一覧を取得する
             If p_SubFolderGet = True Then
                 _Dirs = System.IO.Directory.GetDirectories(p_FolderName)
-                For Each _FileName In _Dirs
+                For Each _DirName In _Dirs
                     ' A folder's files are added before those of its subfolders, all into the one
                     ' p_FileList, which must already exist.
-                    GetAllFiles(_FileName, p_SearchFile, p_SubFolderGet, p_FileList)
+                    GetAllFiles(_DirName, p_SearchFile, p_SubFolderGet, p_FileList)
 
                     'ファイル一覧作成中ステータスバーセット
                     _classString.NothingStrSet(g_MainStatusBarMSG(1), "⇒ ファイル一覧作成中")
 
                     'ステータスバー描写
-                    _file.InterruptProc(5000)
+                    _file.InterruptProc(c_StandardWaitTime)
 
                     If g_TranCancelFLG Then
                         ' g_TranCancelFLGBK remembers a confirmed cancel, so each enclosing
@@ -688,7 +688,7 @@ FileSearchBreack:
             Next
 
             'ステータスバー描写
-            _file.InterruptProc(5000)
+            _file.InterruptProc(c_StandardWaitTime)
         Next
         Return _FileList
 
@@ -703,14 +703,14 @@ FileSearchBreack:
 
         Dim _FilePath As String
         Dim _FileName As String
-        Dim _A As Boolean
+        Dim _Hit As Boolean
         Dim _classString As StringClass
         '-------------------------------------------
         _file = New CommonClass
         _classString = New StringClass
         _FilePath = ""
         _FileName = ""
-        _A = False
+        _Hit = False
         '-------------------------------------------
 
         'ファイル一覧から対象拡張子以外を抽出ステータスバーセット
@@ -719,21 +719,21 @@ FileSearchBreack:
         _FileList = FileListAppointExtnsionGet(p_FileLists, p_FileTypes)
 
         For Each _FilePath In p_FileLists
-            _A = False
+            _Hit = False
             For Each _FileName In _FileList
                 '針の合わせ込み
                 If _FilePath = _FileName Then
-                    _A = True
+                    _Hit = True
                     Exit For
                 End If
             Next
-            If _A = False Then
+            If _Hit = False Then
                 '合わせ込みが無いものが除外部分として格納される
                 _FileList2.Add(_FilePath)
             End If
 
             'ステータスバー描写
-            _file.InterruptProc(5000)
+            _file.InterruptProc(c_StandardWaitTime)
         Next
         Return _FileList2
 

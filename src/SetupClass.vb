@@ -17,8 +17,8 @@ Public Class SetupClass
     Public Sub SetUpSave()
         Dim i As Integer = 0
         Dim SetupFile As String = g_CurrntDir + c_SetupFileN
-        Dim File_A As String = ""
-        Dim String_A As New StringBuilder
+        Dim FileText As String = ""
+        Dim SaveText As New StringBuilder
         i = 0 '初期化
 
         '======================================================================
@@ -35,24 +35,24 @@ Public Class SetupClass
         '      フォント名称,  フォントサイズ,フォントスタイル(太字 斜体 下線),前景色,背景色
         '         SJIS     文字数　単位：行  行:128文字まで   行:128文字まで      行:8文字まで       行:8文字まで
         '======================================================================
-        String_A.Append(Start.MainForm1.MemoBox.Font.Name + sc_Delimiter)  'デザインフォント名称
-        String_A.Append(CStr(Start.MainForm1.MemoBox.Font.Size) + sc_Delimiter) 'フォントサイズ
-        String_A.Append(CStr(Start.MainForm1.MemoBox.Font.Style) + sc_Delimiter) 'フォントスタイル、太文字、斜体、下線
+        SaveText.Append(Start.MainForm1.MemoBox.Font.Name + sc_Delimiter)  'デザインフォント名称
+        SaveText.Append(CStr(Start.MainForm1.MemoBox.Font.Size) + sc_Delimiter) 'フォントサイズ
+        SaveText.Append(CStr(Start.MainForm1.MemoBox.Font.Style) + sc_Delimiter) 'フォントスタイル、太文字、斜体、下線
         '***** 前景色を書き込み
-        String_A.Append(Hex(Start.MainForm1.MemoBox.ForeColor.B).PadLeft(2, "0"c) + Hex(Start.MainForm1.MemoBox.ForeColor.G).PadLeft(2, "0"c) + Hex(Start.MainForm1.MemoBox.ForeColor.R).PadLeft(2, "0"c) + sc_Delimiter)
+        SaveText.Append(Hex(Start.MainForm1.MemoBox.ForeColor.B).PadLeft(2, "0"c) + Hex(Start.MainForm1.MemoBox.ForeColor.G).PadLeft(2, "0"c) + Hex(Start.MainForm1.MemoBox.ForeColor.R).PadLeft(2, "0"c) + sc_Delimiter)
         '***** 背景色を書き込み
-        String_A.Append(Hex(Start.MainForm1.MemoBox.BackColor.B).PadLeft(2, "0"c) + Hex(Start.MainForm1.MemoBox.BackColor.G).PadLeft(2, "0"c) + Hex(Start.MainForm1.MemoBox.BackColor.R).PadLeft(2, "0"c) + sc_Delimiter)
+        SaveText.Append(Hex(Start.MainForm1.MemoBox.BackColor.B).PadLeft(2, "0"c) + Hex(Start.MainForm1.MemoBox.BackColor.G).PadLeft(2, "0"c) + Hex(Start.MainForm1.MemoBox.BackColor.R).PadLeft(2, "0"c) + sc_Delimiter)
 
-        String_A.Append(CStr(g_HeaderFLG) + sc_Delimiter) '印刷設定のヘッダープリントFLG
-        String_A.Append(CStr(g_CodePassFLG) + sc_Delimiter) '印刷設定の文字コードプリントFLG
-        String_A.Append(CStr(g_JumpFLG) + sc_Delimiter) '印刷設定の頁送りFLG
+        SaveText.Append(CStr(g_HeaderFLG) + sc_Delimiter) '印刷設定のヘッダープリントFLG
+        SaveText.Append(CStr(g_CodePassFLG) + sc_Delimiter) '印刷設定の文字コードプリントFLG
+        SaveText.Append(CStr(g_JumpFLG) + sc_Delimiter) '印刷設定の頁送りFLG
 
-        String_A.Append(g_WebHomeAddress + sc_Delimiter)      '印刷設定のアドレス
+        SaveText.Append(g_WebHomeAddress + sc_Delimiter)      '印刷設定のアドレス
 
-        String_A.Append(CStr(Start.MainForm1.PageSetupDialog.PageSettings.Margins.Top) + sc_Delimiter) '印刷余白
-        String_A.Append(CStr(Start.MainForm1.PageSetupDialog.PageSettings.Margins.Bottom) + sc_Delimiter) '印刷余白
-        String_A.Append(CStr(Start.MainForm1.PageSetupDialog.PageSettings.Margins.Left) + sc_Delimiter) '印刷余白
-        String_A.Append(CStr(Start.MainForm1.PageSetupDialog.PageSettings.Margins.Right) + sc_Delimiter) '印刷余白
+        SaveText.Append(CStr(Start.MainForm1.PageSetupDialog.PageSettings.Margins.Top) + sc_Delimiter) '印刷余白
+        SaveText.Append(CStr(Start.MainForm1.PageSetupDialog.PageSettings.Margins.Bottom) + sc_Delimiter) '印刷余白
+        SaveText.Append(CStr(Start.MainForm1.PageSetupDialog.PageSettings.Margins.Left) + sc_Delimiter) '印刷余白
+        SaveText.Append(CStr(Start.MainForm1.PageSetupDialog.PageSettings.Margins.Right) + sc_Delimiter) '印刷余白
 
         '書式
         For i = 1 To UBound(g_FormatHistory) '全ての第ｎ面ループ≪≪≪格納配列設定≫≫0-5:5=メニューデータ
@@ -60,53 +60,53 @@ Public Class SetupClass
             ' An empty page writes five empty fields so the positions after it stay fixed; a
             ' filled entry must itself hold five comma-terminated fields.
             If g_FormatHistory(i) = "" Then
-                String_A.Append(",,,,,")
+                SaveText.Append(",,,,,")
             Else
-                String_A.Append(g_FormatHistory(i)) '書式メニューデータ
+                SaveText.Append(g_FormatHistory(i)) '書式メニューデータ
             End If
         Next
 
-        String_A.Append(CStr(g_SubToolBarFLG) + sc_Delimiter) '印刷設定のファイル頭書FLG
-        String_A.Append(CStr(g_GrepFileSearchFLG) + sc_Delimiter) '印刷設定のＧｒｅｐファイル検索FLG
-        String_A.Append(CStr(g_DirectFixFLG) + sc_Delimiter) '印刷設定のダイレクト修正FLG
-        String_A.Append(CStr(g_Memo2DoOpenFLG) + sc_Delimiter) '印刷設定のメモ２＋オープンFLG
+        SaveText.Append(CStr(g_SubToolBarFLG) + sc_Delimiter) '印刷設定のファイル頭書FLG
+        SaveText.Append(CStr(g_GrepFileSearchFLG) + sc_Delimiter) '印刷設定のＧｒｅｐファイル検索FLG
+        SaveText.Append(CStr(g_DirectFixFLG) + sc_Delimiter) '印刷設定のダイレクト修正FLG
+        SaveText.Append(CStr(g_Memo2DoOpenFLG) + sc_Delimiter) '印刷設定のメモ２＋オープンFLG
 
-        String_A.Append(CStr(g_RCDCrlfFLG) + sc_Delimiter) '印刷設定の末尾改行コードFLG
-        String_A.Append(CStr(g_MaxTextSize) + sc_Delimiter) '印刷設定の最大文字数
-        String_A.Append(CStr(g_SubFolderFLG) + sc_Delimiter) '印刷設定のサブフォルダー検索FLG
-        String_A.Append(CStr(g_ScrnTitleSize) + sc_Delimiter) '印刷設定の画面タイトルサイズ
-        String_A.Append(g_FileExtension + sc_Delimiter) '印刷設定のメモ２＋オープンFLGファイルの拡張子
-        String_A.Append(CStr(g_SearchResultCopyFLG) + sc_Delimiter) '印刷設定の一括検索結果複写FLG
+        SaveText.Append(CStr(g_RCDCrlfFLG) + sc_Delimiter) '印刷設定の末尾改行コードFLG
+        SaveText.Append(CStr(g_MaxTextSize) + sc_Delimiter) '印刷設定の最大文字数
+        SaveText.Append(CStr(g_SubFolderFLG) + sc_Delimiter) '印刷設定のサブフォルダー検索FLG
+        SaveText.Append(CStr(g_ScrnTitleSize) + sc_Delimiter) '印刷設定の画面タイトルサイズ
+        SaveText.Append(g_FileExtension + sc_Delimiter) '印刷設定のメモ２＋オープンFLGファイルの拡張子
+        SaveText.Append(CStr(g_SearchResultCopyFLG) + sc_Delimiter) '印刷設定の一括検索結果複写FLG
         For i = 0 To UBound(g_TargetLineNo)
-            String_A.Append(CStr(g_TargetLineNo(i)) + sc_Delimiter) '印刷設定キー種別
+            SaveText.Append(CStr(g_TargetLineNo(i)) + sc_Delimiter) '印刷設定キー種別
         Next
 
         'GREP検索ヒストリー
         For i = 1 To UBound(Start.g_ShText) '第ｎ面ループ≪≪≪格納配列設定≫≫
 
-            String_A.Append(Replace(Start.g_ShText(i), sc_Delimiter, c_NullDelimiter) + sc_Delimiter)     'GREP検索ヒストリーデータ≫≫パス付き エラー回避
+            SaveText.Append(Replace(Start.g_ShText(i), sc_Delimiter, c_NullDelimiter) + sc_Delimiter)     'GREP検索ヒストリーデータ≫≫パス付き エラー回避
         Next
         '入力ヒストリー
         For i = 1 To UBound(g_InputHistory) '第ｎ面ループ≪≪≪格納配列設定≫≫
 
-            String_A.Append(Replace(g_InputHistory(i), sc_Delimiter, c_NullDelimiter) + sc_Delimiter) '入力ヒストリーMENUデータ
+            SaveText.Append(Replace(g_InputHistory(i), sc_Delimiter, c_NullDelimiter) + sc_Delimiter) '入力ヒストリーMENUデータ
         Next
-        String_A.Append(CStr(g_TextPartReadFLG) + sc_Delimiter) '印刷設定の部分読込FLG
-        String_A.Append(CStr(g_OtherProcessOpenFLG) + sc_Delimiter) '印刷設定の別プロセス起動FLG
-        String_A.Append(CStr(g_KeySendPreCheckFLG) + sc_Delimiter) '印刷設定の事前チェックON時のみキー送信FLG 
+        SaveText.Append(CStr(g_TextPartReadFLG) + sc_Delimiter) '印刷設定の部分読込FLG
+        SaveText.Append(CStr(g_OtherProcessOpenFLG) + sc_Delimiter) '印刷設定の別プロセス起動FLG
+        SaveText.Append(CStr(g_KeySendPreCheckFLG) + sc_Delimiter) '印刷設定の事前チェックON時のみキー送信FLG 
 
         If File.Exists(SetupFile) Then
             Dim objReader As New StreamReader(SetupFile, Encoding.GetEncoding("Shift-JIS"))
-            File_A = objReader.ReadToEnd()
+            FileText = objReader.ReadToEnd()
             objReader.Close()
         End If
 
         ' Rewrites only when the text differs, so unchanged settings keep the file's last-write
-        ' time. A missing file leaves File_A empty and is always written.
-        If File_A <> String_A.ToString Then
+        ' time. A missing file leaves FileText empty and is always written.
+        If FileText <> SaveText.ToString Then
             'プロフィールファイルを更新する
             ' Written in the system code page, as FileOpen/Print do on Windows (Mono's Print writes UTF-8).
-            File.WriteAllText(SetupFile, String_A.ToString(), Encoding.Default)
+            File.WriteAllText(SetupFile, SaveText.ToString(), Encoding.Default)
         End If
         'プロフィールタイムスタンプ取り込み
         Start.MainForm1.f_SetupFileTimeStamp = System.IO.File.GetLastWriteTime(g_CurrntDir + c_SetupFileN).ToString("yyyy/MM/dd HH:mm:ss")
@@ -164,7 +164,7 @@ Public Class SetupClass
             g_HeaderFLG = CType(strSet(5), Integer)
             g_CodePassFLG = CType(strSet(6), Integer)
             g_JumpFLG = CType(strSet(7), Integer)
-            g_WebHomeAddress = CType(strSet(8), String)
+            g_WebHomeAddress = strSet(8)
 
 
             With Start.MainForm1.PageSetupDialog.PageSettings.Margins       '印刷余白
@@ -196,7 +196,7 @@ Public Class SetupClass
             g_MaxTextSize = CType(strSet(68), Integer)
             g_SubFolderFLG = CType(strSet(69), Integer)
             g_ScrnTitleSize = CType(strSet(70), Integer)
-            g_FileExtension = CType(strSet(71), String)
+            g_FileExtension = strSet(71)
             g_SearchResultCopyFLG = CType(strSet(72), Integer)
 
             For i = 0 To UBound(g_TargetLineNo)

@@ -68,7 +68,7 @@ Public Class StringClass
         Dim Rtn_sb As New System.Text.StringBuilder
 
         'フォーム毎にファイル名・選択状態・変更状態を取る
-        For i = 1 To 10
+        For i = 1 To c_MaxWndws
 
             If i = p_Index Then
                 Rtn_sb.Append("≪")
@@ -88,7 +88,7 @@ Public Class StringClass
                 Rtn_sb.Append(CStr(i))
             End If
 
-            If g_TxtChg(i) = 0 Then
+            If g_TxtChg(i) = FLG_OFF Then
                 Rtn_sb.Append(Space(1))
             Else
                 Rtn_sb.Append(LTrim(" *"))
@@ -163,7 +163,7 @@ Public Class StringClass
         If p_InVal = "" Then p_InVal = CStr(0)
 
         'p_InVal の長さが "2,147,483,647".Length より大きい場合は即 True をかえす
-        If p_InVal.Replace(",", "").Length > "2,147,483,647".Replace(",", "").Length Then
+        If p_InVal.Replace(",", "").Length > c_MaxIntVal.Replace(",", "").Length Then
             ' Checking the digit count before CLng keeps very long input from reaching the
             ' conversion. "99999999999" (11 digits) returns True at once. "2,147,483,648" has 10
             ' digits and is caught by the value test instead.
@@ -172,7 +172,7 @@ Public Class StringClass
 
         work_Long = CLng(p_InVal)
 
-        If work_Long > CInt("2,147,483,647") Then
+        If work_Long > CInt(c_MaxIntVal) Then
             Return True
         End If
 
@@ -311,20 +311,20 @@ Public Class StringClass
     'メモ：
     '######################################################################################
     Public Function ClipboardStringGet(Optional ByVal p_Unit As String = "") As String
-        Dim IDataObject As IDataObject
+        Dim ClipData As IDataObject
         Dim Rtn_Str As String
         Dim Common As CommonClass
 
         Try
 
-            IDataObject = Clipboard.GetDataObject()
+            ClipData = Clipboard.GetDataObject()
             Rtn_Str = ""
 
-            If IDataObject IsNot Nothing AndAlso IDataObject.GetDataPresent(DataFormats.Text) Then
+            If ClipData IsNot Nothing AndAlso ClipData.GetDataPresent(DataFormats.Text) Then
 
                 ' Every CRLF is removed, so a path copied with a trailing line break still matches
                 ' the existence checks.
-                Rtn_Str = CStr(IDataObject.GetData(DataFormats.UnicodeText)).Replace(vbCrLf, "")
+                Rtn_Str = CStr(ClipData.GetData(DataFormats.UnicodeText)).Replace(vbCrLf, "")
 
                 '「File」「Dir」の場合の制御を加える
                 Select Case p_Unit
@@ -430,23 +430,20 @@ Public Class StringClass
     Public Function TextReverse(ByVal p_RevText As String) As String
         Dim Common As New CommonClass
         Dim idx As Integer
-        Dim Rtn_str As String
         Dim Rtn_sb As New System.Text.StringBuilder
 
         idx = 0
-        Rtn_str = ""
 
         For idx = p_RevText.Length - 1 To 0 Step -1
 
             'テキストの終端から順にセットする
             Rtn_sb.Append(p_RevText.Substring(idx, 1))
             NothingStrSet(g_MainStatusBarMSG(1), "⇒ テキスト反転中")
-            Common.InterruptProc(5000)
+            Common.InterruptProc(c_StandardWaitTime)
 
         Next
-        Rtn_str = Rtn_sb.ToString
 
-        Return Rtn_str
+        Return Rtn_sb.ToString
 
     End Function
 
@@ -668,7 +665,7 @@ Public Class StringClass
                 ' "".
                 work.Append(vbCrLf)
                 NothingStrSet(g_MainStatusBarMSG(1), "⇒ テキスト強制改行中")
-                Common.InterruptProc(5000)
+                Common.InterruptProc(c_StandardWaitTime)
             Loop
 
             Return work.ToString
@@ -686,7 +683,7 @@ Public Class StringClass
             work.Append(vbCrLf)
             i += p_Num
             NothingStrSet(g_MainStatusBarMSG(1), "⇒ テキスト強制改行中")
-            Common.InterruptProc(5000)
+            Common.InterruptProc(c_StandardWaitTime)
 
         Loop
 
@@ -1053,22 +1050,22 @@ Public Class StringClass
         Dim h_Idx As Integer                        '変数：第二引数の文字列のインデックス
         Dim p_Idx As Integer                        '変数：第二引数の文字列の比較開始位置
         Dim hit As Boolean                          '変数：比較されたものがあるか
-        Dim sparse As Integer                       '変数：行の長さ（バイト）の最長
+        Dim max_Bytes As Integer                    '変数：行の長さ（バイト）の最長
         Dim short_FLG As Boolean                    '変数：比較元の行が既定の文字数より短いか
 
         Dim Str1_Len As Integer = TextLineSeparate(p_Str1)
-        Dim Str1() As String = New String(Str1_Len) {}
+        Dim Str1() As String
         ' Keeps this call's array reference. The next TextLineSeparate call builds a new array for
         ' g_TextLine, so Str1 is not changed by it.
         Str1 = g_TextLine                           'グローバル変数への依存を避ける
         Dim g_Offset As Integer
 
         Dim Str2_Len As Integer = TextLineSeparate(p_Str2)
-        Dim Str2() As String = New String(Str2_Len) {}
+        Dim Str2() As String
         Str2 = g_TextLine                           'グローバル変数への依存を避ける
         Dim h_Offset As Integer
 
-        Dim new_Str As String() = New String() {"【○】", "【×】", "【　】", "|⇔|"}  '0:一致 1:不一致 2:補充 3:枠
+        Dim mark_Str As String() = New String() {"【○】", "【×】", "【　】", "|⇔|"}  '0:一致 1:不一致 2:補充 3:枠
         Dim hikaku_sb As System.Text.StringBuilder              '１行分の比較結果
         Dim kekka_sb As System.Text.StringBuilder               '比較結果全体
 
@@ -1081,7 +1078,7 @@ Public Class StringClass
         ' p_LineMaxBytes is the widest left column in Shift-JIS bytes, marker included. "【○】"
         ' alone is 6 bytes, so it is at least 6. A left line "abc" gives 9. The separator is not
         ' counted.
-        sparse = ByteNumber(new_Str(0))             '基のバイト長を設定
+        max_Bytes = ByteNumber(mark_Str(0))         '基のバイト長を設定
         kekka_sb = New System.Text.StringBuilder
         g_Offset = Str1_Len
         h_Offset = Str2_Len
@@ -1092,13 +1089,13 @@ Public Class StringClass
         End If
 
         '罫線がテキスト中に含まれない様に調整
-        Do While p_Str1.IndexOf(new_Str(3), 0) >= 0 _
-            Or p_Str2.IndexOf(new_Str(3), 0) >= 0
+        Do While p_Str1.IndexOf(mark_Str(3), 0) >= 0 _
+            Or p_Str2.IndexOf(mark_Str(3), 0) >= 0
 
             ' Wraps the separator in more bars until neither text contains it, so each output row
             ' splits into two columns at one unique place. For example, "|⇔|" becomes "||⇔||". The
             ' final separator is handed back through p_Delimiter.
-            new_Str(3) = "|" & new_Str(3) & "|"
+            mark_Str(3) = "|" & mark_Str(3) & "|"
 
         Loop
 
@@ -1143,50 +1140,50 @@ Public Class StringClass
                 End If
 
                 'h_Idxの文字列にg_Idxの文字列がなかった
-                hikaku_sb.Append(new_Str(2))
-                hikaku_sb.Append(new_Str(3))    '罫線
-                hikaku_sb.Append(new_Str(1))
+                hikaku_sb.Append(mark_Str(2))
+                hikaku_sb.Append(mark_Str(3))   '罫線
+                hikaku_sb.Append(mark_Str(1))
                 hikaku_sb.Append(Str2(h_Idx))
                 hikaku_sb.Append(vbCrLf)
-                Common.InterruptProc(5000)
+                Common.InterruptProc(c_StandardWaitTime)
 
             Next
 
             If hit = True Then
                 kekka_sb.Append(hikaku_sb.ToString)
-                kekka_sb.Append(new_Str(0))        '合った印を付加
+                kekka_sb.Append(mark_Str(0))       '合った印を付加
                 kekka_sb.Append(Str1(g_Idx))
-                kekka_sb.Append(new_Str(3))
-                kekka_sb.Append(new_Str(0))
+                kekka_sb.Append(mark_Str(3))
+                kekka_sb.Append(mark_Str(0))
                 kekka_sb.Append(Str2(h_Idx))
                 kekka_sb.Append(vbCrLf)
             Else
-                kekka_sb.Append(new_Str(1))        '合わなかった印を付加
+                kekka_sb.Append(mark_Str(1))       '合わなかった印を付加
                 kekka_sb.Append(Str1(g_Idx))
-                kekka_sb.Append(new_Str(3))
-                kekka_sb.Append(new_Str(2))
+                kekka_sb.Append(mark_Str(3))
+                kekka_sb.Append(mark_Str(2))
                 kekka_sb.Append(vbCrLf)
             End If
 
             '比較元の行の最長のバイト数を求める
             If g_Idx <= g_Offset AndAlso _
-                sparse < ByteNumber(Str1(g_Idx) & new_Str(0)) Then
-                sparse = ByteNumber(Str1(g_Idx) & new_Str(0))
+                max_Bytes < ByteNumber(Str1(g_Idx) & mark_Str(0)) Then
+                max_Bytes = ByteNumber(Str1(g_Idx) & mark_Str(0))
             End If
 
         Next
 
         For h_Idx = p_Idx To h_Offset
-            kekka_sb.Append(new_Str(2))            '不足データを最後に付加
-            kekka_sb.Append(new_Str(3))
-            kekka_sb.Append(new_Str(1))
+            kekka_sb.Append(mark_Str(2))           '不足データを最後に付加
+            kekka_sb.Append(mark_Str(3))
+            kekka_sb.Append(mark_Str(1))
             kekka_sb.Append(Str2(h_Idx))
             kekka_sb.Append(vbCrLf)
-            Common.InterruptProc(5000)
+            Common.InterruptProc(c_StandardWaitTime)
         Next
 
-        p_Delimiter = new_Str(3)                    '引数に罫線を出力
-        p_LineMaxBytes = sparse                     '引数に行を整える為の幅（行中の文字列のバイト長）
+        p_Delimiter = mark_Str(3)                   '引数に罫線を出力
+        p_LineMaxBytes = max_Bytes                  '引数に行を整える為の幅（行中の文字列のバイト長）
         Return kekka_sb.ToString
 
     End Function
@@ -1219,7 +1216,6 @@ Public Class StringClass
 
         '全行ループ
         For line = 0 To Rnum
-            Split_Text = Nothing
             Split_Text = Split(g_TextLine(line), p_Delimiter)
 
             '行内にある要素の数ループ
@@ -1253,7 +1249,7 @@ Public Class StringClass
                     work_str.Append(p_Delimiter)
                 End If
                 NothingStrSet(g_MainStatusBarMSG(1), "⇒ 文字間隔調整中")
-                Common.InterruptProc(5000)
+                Common.InterruptProc(c_StandardWaitTime)
             Next
             '最終行以外は改行を付加
             If line < Rnum Then
@@ -1742,7 +1738,7 @@ Public Class StringClass
         '　　１．設問：抽出する文字列は何か？
         '　　２．設問：何桁目から検索しますか？
         '　　３．設問：検索開始位置を固定
-        Dim Rtn_String() As String = New String() {"対象となる文字列を入力して下さい", _
+        Dim Question_Msg() As String = New String() {"対象となる文字列を入力して下さい", _
                                                    "何桁目から検索しますか？", _
                                                    "検索開始位置を固定"}
         Dim Msg() As String = New String() {"抽出　【含む】", "抽出　【含まない】"}
@@ -1752,14 +1748,14 @@ Public Class StringClass
         ' that hit or lines that miss are kept.
         If p_ExistsFLG = False Then
             '含まない行を抽出
-            If Common.StrInputBox(Kakushu_Msg(1) & Rtn_String(0), Msg(1), Rt_String, "", False, True, False, "", _
+            If Common.StrInputBox(Kakushu_Msg(1) & Question_Msg(0), Msg(1), Rt_String, "", False, True, False, "", _
                                   Nothing, 0, True, OrChar, True, AndChar, True, False, "", False) Then
                 ' TextLineStrHitJudge takes True to mean "ignore case", so the stored setting is
                 ' inverted here.
                 BigSmallCheck_Flg = Not g_BigSmallCheck
 
-                If Not Common.IntInputBox(Rtn_String(1), Msg(1), Start_Pos, "1 桁目から", False, True, Nothing, 1, _
-                                          False, "", False, "", False, True, Rtn_String(2), False) Then
+                If Not Common.IntInputBox(Question_Msg(1), Msg(1), Start_Pos, "1 桁目から", False, True, Nothing, 1, _
+                                          False, "", False, "", False, True, Question_Msg(2), False) Then
                     Exit Sub
                 End If
 
@@ -1809,13 +1805,13 @@ Public Class StringClass
 
         ElseIf p_ExistsFLG = True Then
             '含む行を抽出
-            If Common.StrInputBox(Kakushu_Msg(0) & Rtn_String(0), Msg(0), Rt_String, "", False, True, False, "", _
+            If Common.StrInputBox(Kakushu_Msg(0) & Question_Msg(0), Msg(0), Rt_String, "", False, True, False, "", _
                                   Nothing, 0, True, OrChar, True, AndChar, True, False, "", False) Then
 
                 BigSmallCheck_Flg = Not g_BigSmallCheck
 
-                If Not Common.IntInputBox(Rtn_String(1), Msg(0), Start_Pos, "1 桁目から", False, True, Nothing, 1, _
-                                          False, "", False, "", False, True, Rtn_String(2), False) Then
+                If Not Common.IntInputBox(Question_Msg(1), Msg(0), Start_Pos, "1 桁目から", False, True, Nothing, 1, _
+                                          False, "", False, "", False, True, Question_Msg(2), False) Then
                     Exit Sub
                 End If
 
@@ -1903,7 +1899,6 @@ Public Class StringClass
     Public Sub LeftRightParts(ByVal p_Str As String, ByVal p_Num As Integer, _
         Optional ByRef p_LStr As String = "", Optional ByRef p_RStr As String = "")
         Dim Count As Integer = 0
-        Dim wNumStr As String = ""
         Dim wLen As Integer = 0
         Dim Ltext_sb As New System.Text.StringBuilder
         Dim Rtext_sb As New System.Text.StringBuilder
@@ -1921,7 +1916,7 @@ Public Class StringClass
                     ' ByteSubString never returns more than p_Num bytes. "あいう" with 3 bytes splits
                     ' into "あ" and "いう". A line narrower than p_Num goes entirely to the left
                     ' side.
-                    wNumStr = ByteSubString(g_TextLine(Count), p_Num, wLen)
+                    ByteSubString(g_TextLine(Count), p_Num, wLen)
                     Ltext_sb.Append(g_TextLine(Count).Substring(0, wLen))
                     Rtext_sb.Append(g_TextLine(Count).Substring(wLen))
 
@@ -1978,7 +1973,6 @@ Public Class StringClass
                               Optional ByRef p_LStr As String = "", Optional ByRef p_RStr As String = "")
 
         Dim Count As Integer = 0
-        Dim wNumStr As String = ""
         Dim wLen As Integer = 0
         Dim Ltext_sb As New System.Text.StringBuilder
         Dim Rtext_sb As New System.Text.StringBuilder
@@ -1993,7 +1987,7 @@ Public Class StringClass
                 If ByteNumber(g_TextLine(Count)) >= p_Num Then
 
                     'ByteSubString(TextReverse(g_TextLine(Count)), p_Num) ⇒ 右端の指定バイト数の文字列
-                    wNumStr = ByteSubString(TextReverse(g_TextLine(Count)), p_Num, wLen)
+                    ByteSubString(TextReverse(g_TextLine(Count)), p_Num, wLen)
                     ' Reversing the line lets ByteSubString count from the right, and wLen is the
                     ' number of characters taken from the end. "abあ" with 2 bytes splits into "ab"
                     ' and "あ". A short line goes entirely to the right side.
