@@ -75,11 +75,11 @@ Partial Public Class MainForm
 		Dim ListObj As ListForm
 		Dim iPos As Integer
 		Dim Ret As System.Windows.Forms.DialogResult
-		Dim lCnt As Integer
+		Dim iCommaPos As Integer
 		
 		cnt = 0
 		iPos = 0
-		lCnt = 0
+		iCommaPos = 0
 		
 		' インスタンス作成後、初期化
 		ListObj = New ListForm
@@ -111,15 +111,15 @@ Partial Public Class MainForm
 			g_UndoCtrl = 1
 			' 文字列以降にも文字数が存在するため、カンマ位置を
 			' 検索し、切り取る
-			lCnt = g_ListStr.LastIndexOf(",")
+			iCommaPos = g_ListStr.LastIndexOf(",")
 			' Each list entry is memo text followed by a comma and a caret position. The text
-			' itself may contain commas, so the last comma is the split point. For "a,b,12", lCnt
+			' itself may contain commas, so the last comma is the split point. For "a,b,12", iCommaPos
 			' is 3, iPos becomes 12 through the implicit conversion allowed by Option Strict Off,
 			' and the memo gets "a,b". A tail that is not a number raises InvalidCastException.
-			iPos = g_ListStr.Substring(lCnt + 1)
+			iPos = g_ListStr.Substring(iCommaPos + 1)
 			' The Text assignment stays between g_UndoCtrl = 1 and the reset below, so the flag is
 			' set only while the restored text is written.
-			MemoBox.Text = g_ListStr.Substring(0, lCnt)
+			MemoBox.Text = g_ListStr.Substring(0, iCommaPos)
 			g_UndoCtrl = 0
 			' g_UndoIndex is reset to 0 after every restore.
 			g_UndoIndex = 0
@@ -198,21 +198,17 @@ Partial Public Class MainForm
 		'******************************************************
 		Dim comm As New CommonClass
 		Dim ret As Integer
-		Dim bRet As Boolean
-		Dim sChar As String
 		Dim strObj As New StringClass
 		
-		sChar = ""
 		ret = 0
-		bRet = comm.IntInputBox("何" & g_Unit(g_JumpFLG) & "目まで選択しますか？", "選択位置確認", ret, "", False, True, Nothing, 0, False, "", False, "", False, False, "", False)
-		If bRet = False Then Exit Sub
+		If comm.IntInputBox("何" & g_Unit(g_JumpFLG) & "目まで選択しますか？", "選択位置確認", ret, "", False, True, Nothing, 0, False, "", False, "", False, False, "", False) = False Then Exit Sub
 		If ret > 0 Then
 			' The input is 1-based and becomes a 0-based offset.
 			ret = ret - 1
 			If g_JumpFLG = 0 Then
-				' In mode 0 the position goes through ByteSubString and is not clamped here. sChar
-				' is not read afterwards.
-				sChar = strObj.ByteSubString(MemoBox.Text, ret, ret)
+				' In mode 0 the position goes through ByteSubString and is not clamped here; only
+				' the length it writes back into ret is used.
+				strObj.ByteSubString(MemoBox.Text, ret, ret)
 			Else
 				If ret > MemoBox.Text.Length Then
 					' In the other mode the offset is clamped to the text length.
@@ -893,35 +889,35 @@ Partial Public Class MainForm
 		'                               :   オブジェクト
 		'******************************************************
 		Dim comm As New CommonClass
-		Dim cnt As Integer
+		Dim iTargetWndw As Integer
 		Dim msg As String
-		Dim byteBuf As Boolean
+		Dim bFormatResult As Boolean
 		Dim iNowjumpFLG As Integer
-		Dim msg2 As String
-		Dim count, jCount As Integer
-		Dim iLength As Integer
+		Dim sDelimiter As String
+		Dim iCompareLen, iLineMaxBytes As Integer
+		Dim iStartPos As Integer
 		Dim strObj As New StringClass
 		
-		cnt = 0
+		iTargetWndw = 0
 		msg = ""
-		byteBuf = False
+		bFormatResult = False
 		iNowjumpFLG = 0
-		msg2 = ""
-		count = 0
-		jCount = 0
-		iLength = 0
+		sDelimiter = ""
+		iCompareLen = 0
+		iLineMaxBytes = 0
+		iStartPos = 0
 		
 		If comm.IntInputBox("比較先は何面ですか？" & vbCrLf & vbCrLf _
 							& strObj.FreeWindowGet(g_Index) & vbCrLf & vbCrLf _
 							& "※比較元と先のテキストに対し、事前に条件改行を行うと" _
-							& "比較結果が見易くなります", "比較", cnt, "", False, True, Nothing, 0, False, "", False, "", False, False, "", False) = False Then Exit Sub
+							& "比較結果が見易くなります", "比較", iTargetWndw, "", False, True, Nothing, 0, False, "", False, "", False, False, "", False) = False Then Exit Sub
 		' Only pages 1 to 10 other than the current page g_Index are accepted, and g_Text is
 		' indexed by that page number.
-		If cnt >= 1 And cnt <= 10 And cnt <> g_Index Then
+		If iTargetWndw >= 1 And iTargetWndw <= c_MaxWndws And iTargetWndw <> g_Index Then
 			' 面選択に間違いがない場合、比較元と先が異なる場合に処理
 			' を続行
 			' まず同一内容かどうかをチェックする
-			If MemoBox.Text = g_Text(cnt) Then
+			If MemoBox.Text = g_Text(iTargetWndw) Then
 				comm.InfoMsgOut("完全に同一内容です", "めもめも４")
 			Else
 				' ユーザに比較範囲を設定
@@ -931,39 +927,39 @@ Partial Public Class MainForm
 				If comm.IntInputBox("何文字以上の行を比較対象にしますか？" _
 									& vbCrLf & vbCrLf & vbCrLf _
 									& "※ここで指定する文字数を増やす程、同一行と認識する" _
-									& "基準が厳しくなります", "比較", count, "1 文字以上", False, True, Nothing, 1, False, "", False, "", False, False, "", False) = False Then Exit Sub
+									& "基準が厳しくなります", "比較", iCompareLen, "1 文字以上", False, True, Nothing, 1, False, "", False, "", False, False, "", False) = False Then Exit Sub
 				
-				If comm.IntInputBox("何桁目から比較しますか？", "比較", iLength, "1 桁目から", False, True, Nothing, 2, False, "", False, "", False, True, "比較結果を整形", True) = False Then Exit Sub
+				If comm.IntInputBox("何桁目から比較しますか？", "比較", iStartPos, "1 桁目から", False, True, Nothing, 2, False, "", False, "", False, True, "比較結果を整形", True) = False Then Exit Sub
 				
 				' g_WideUseCheck is read only after the second box, the one offered with the
 				' 比較結果を整形 option. It decides both whether DelimiterInterval runs and which label
 				' ends the report.
-				byteBuf = g_WideUseCheck
+				bFormatResult = g_WideUseCheck
 				' Lock and unlock are paired. Every path between them has to reach the unlock
 				' below.
 				Call comm.MainFormLockOnOff(True)
 				
-				msg = strObj.TextCompare(MemoBox.Text, g_Text(cnt), msg2, jCount, count, iLength)
-				msg = "=== 第 " & g_Index & " 面 ===" & msg2 & "=== 第 " & cnt & " 面 ===" & vbCrLf & msg
+				msg = strObj.TextCompare(MemoBox.Text, g_Text(iTargetWndw), sDelimiter, iLineMaxBytes, iCompareLen, iStartPos)
+				msg = "=== 第 " & g_Index & " 面 ===" & sDelimiter & "=== 第 " & iTargetWndw & " 面 ===" & vbCrLf & msg
 				
-				If byteBuf = True Then
-					' jCount from TextCompare is raised to at least 20 before it goes to
+				If bFormatResult = True Then
+					' iLineMaxBytes from TextCompare is raised to at least 20 before it goes to
 					' DelimiterInterval. DelimiterInterval then runs with the unit flag at 0, and
 					' the previous flag is restored right after.
-					If jCount < 20 Then
-						jCount = 20
+					If iLineMaxBytes < 20 Then
+						iLineMaxBytes = 20
 					End If
 					iNowjumpFLG = g_JumpFLG
 					g_JumpFLG = 0
-					msg = strObj.DelimiterInterval(msg, msg2, jCount, " ")
+					msg = strObj.DelimiterInterval(msg, sDelimiter, iLineMaxBytes, " ")
 					g_JumpFLG = iNowjumpFLG
 				End If
 				
 				' Format "#,0" groups thousands, so 1234 gives "1,234".
-				msg = msg & vbCrLf & "***** 比較条件 ＜比較対象行：" & Format(count, "#,0") _
-					& " 文字以上＞＜比較開始：" & Format(iLength, "#,0") & " 桁目から＞"
+				msg = msg & vbCrLf & "***** 比較条件 ＜比較対象行：" & Format(iCompareLen, "#,0") _
+					& " 文字以上＞＜比較開始：" & Format(iStartPos, "#,0") & " 桁目から＞"
 				
-				If byteBuf = True Then
+				If bFormatResult = True Then
 					msg = msg & "＜比較結果：整形する＞"
 				Else
 					msg = msg & "＜比較結果：整形しない＞"
@@ -1035,19 +1031,19 @@ Partial Public Class MainForm
 		'                               :   オブジェクト
 		'******************************************************
 		Dim comm As New CommonClass
-		Dim iLine, iDmy As Integer
+		Dim iLine, iLineLen As Integer
 		
 		iLine = 0
-		iDmy = 0
+		iLineLen = 0
 		
 		If comm.IntInputBox("ジャンプする行番号は？", "指定行へ", iLine, "", False, True, Nothing, 0, False, "", False, "", False, False, "", False) = False Then Exit Sub
 		
 		' ユーザは行番号を１から入力するが、Visual Basic では内部
 		' 的に零番目から判断するため、−１して利用している
 		iLine = iLine - 1
-		' Arguments are evaluated left to right, so iDmy is read as the length only after
+		' Arguments are evaluated left to right, so iLineLen is read as the length only after
 		' CursorStartPos has run. The line number is passed on without a range check here.
-		comm.CursorMove(comm.CursorStartPos(MemoBox.Text, iLine, iDmy), iDmy, True)
+		comm.CursorMove(comm.CursorStartPos(MemoBox.Text, iLine, iLineLen), iLineLen, True)
 		
 	End Sub
 	
@@ -1067,21 +1063,21 @@ Partial Public Class MainForm
 		'                               :   オブジェクト
 		'******************************************************
 		Dim comm As New CommonClass
-		Dim ret, oldret As Integer
+		Dim ret, iCharPos As Integer
 		Dim MemoChar As String
 		Dim strObj As New StringClass
 		
 		MemoChar = MemoBox.Text
 		ret = 0
-		oldret = 0
+		iCharPos = 0
 		If comm.IntInputBox("何" & g_Unit(g_JumpFLG) & "目にジャンプしますか？", g_Unit(g_JumpFLG) & "数指定移動", ret, "", False, True, Nothing, 0, False, "", False, "", False, False, "", False) = False Then Exit Sub
 		If ret > 0 Then
 			ret = ret - 1
 			If g_JumpFLG = 0 Then
-				' In mode 0 the offset used for the move is whatever oldret holds after
-				' ByteSubString. MemoChar is not read again.
-				MemoChar = strObj.ByteSubString(MemoChar, ret, oldret)
-				ret = oldret
+				' In mode 0 the offset used for the move is whatever iCharPos holds after
+				' ByteSubString; the text it returns is not used.
+				strObj.ByteSubString(MemoChar, ret, iCharPos)
+				ret = iCharPos
 			Else
 				If ret > MemoChar.Length Then
 					' With 10 characters, an input of 25 gives offset 24, which is clamped to 10,

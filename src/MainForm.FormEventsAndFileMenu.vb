@@ -42,7 +42,7 @@ Partial Public Class MainForm
             '======== 全ファイル情報の初期化
             g_Index = 1
             ' Slots 0 to 10 are cleared. Pages use indexes 1 to 10, and g_Index starts at page 1.
-            For wCntr = 0 To 10
+            For wCntr = 0 To c_MaxWndws
                 g_FName(wCntr) = ""
                 g_Text(wCntr) = ""
                 g_TxtChg(wCntr) = FLG_OFF
@@ -265,7 +265,6 @@ Partial Public Class MainForm
 
     ' アクティブではなくなった時の処理
     Private Sub MainForm_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Deactivate
-        Dim objCommon As New CommonClass
 
         ' ステータスバーの表示をクリア
         MainStatusBar.Text = ""
@@ -321,10 +320,10 @@ Partial Public Class MainForm
         ElseIf sender Is RePartReadBeforeMenu Then
             ' Right(…, 125) keeps the tail of the part-read text, so the end of a long file name
             ' still shows. Shorter text is shown whole.
-            MainStatusBar.Text = Strings.Right(cls_Com.TextPartReadInfoSet(1, g_PartReadFileName, 0, 0), 125)       '2015.09.01
+            MainStatusBar.Text = Strings.Right(cls_Com.TextPartReadInfoSet(1, g_PartReadFileName, 0, 0), c_StatusBarLength)       '2015.09.01
 
         ElseIf sender Is RePartReadAfterMenu Then
-            MainStatusBar.Text = Strings.Right(cls_Com.TextPartReadInfoSet(1, g_PartReadFileName, 0, 0), 125)       '2015.09.01
+            MainStatusBar.Text = Strings.Right(cls_Com.TextPartReadInfoSet(1, g_PartReadFileName, 0, 0), c_StatusBarLength)       '2015.09.01
 
         ElseIf sender Is RePartReadClearMenu Then
             MainStatusBar.Text = "部分読込情報をクリア"
@@ -886,7 +885,7 @@ Partial Public Class MainForm
     ' 印刷時にページプレビューを表示する
     Private Sub PreViewMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PreViewMenu.Click
         Dim cls_Common As New CommonClass
-        Dim subForm As Windows.Forms.DialogResult = Windows.Forms.DialogResult.None
+        Dim ret_SubForm As Windows.Forms.DialogResult = Windows.Forms.DialogResult.None
         Dim cls_Str As New StringClass
         Dim frmPreView As New PreviewForm
         ' Mono's preview leaves its own controller in the document; it is put back after each
@@ -895,7 +894,7 @@ Partial Public Class MainForm
         Try
             ' The preview loop repeats only on Retry, which reopens page setup and then the
             ' preview. OK prints and ends the loop. Any other result just ends it.
-            While subForm = DialogResult.None
+            While ret_SubForm = DialogResult.None
 
                 '---------- テキストの行区切りを配列に格納
                 g_PrintLine = cls_Str.TextLineSeparate(MemoBox.Text)
@@ -907,11 +906,11 @@ Partial Public Class MainForm
                 frmPreView.PrintPreviewControl.Document = PrintDocument
 
                 ' 印刷プレビューダイアログの表示
-                subForm = frmPreView.ShowDialog(Me)
+                ret_SubForm = frmPreView.ShowDialog(Me)
                 frmPreView.Dispose()
                 PrintDocument.PrintController = l_PrintController
 
-                Select Case subForm
+                Select Case ret_SubForm
 
                     Case DialogResult.OK    ' 印刷実行
                         ' PrintMenu_Click asks for confirmation again and rebuilds the line array
@@ -919,7 +918,7 @@ Partial Public Class MainForm
                         PrintMenu_Click(sender, e)
 
                     Case DialogResult.Retry    ' 印刷設定に戻る
-                        subForm = DialogResult.None
+                        ret_SubForm = DialogResult.None
                         PageSetMenu_Click(sender, e)
                 End Select
             End While

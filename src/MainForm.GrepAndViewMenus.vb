@@ -32,7 +32,7 @@ Partial Public Class MainForm
 		Dim l_SaveDir As String() = {"", ""}
 		Dim l_ResultFileIndex As Integer = 0
 		Dim l_SearchFolderAry() As String = Nothing
-		Dim l_SearchFolderPart As String()
+		Dim l_FileTypeAry As String()
 		Dim l_index As Integer = 0
 
 		l_FileSearch.AllObjectInitSetting()
@@ -71,7 +71,7 @@ Partial Public Class MainForm
 				' The type list is trimmed of the first character of field 5 and then split on the
 				' whole of field 5. With the delimiter "," the text ",txt,vb," becomes {"txt",
 				' "vb"}.
-				l_SearchFolderPart = Split(g_GrepFileSearchFormInfo(4).Trim(CChar(g_GrepFileSearchFormInfo(5))), g_GrepFileSearchFormInfo(5))
+				l_FileTypeAry = Split(g_GrepFileSearchFormInfo(4).Trim(CChar(g_GrepFileSearchFormInfo(5))), g_GrepFileSearchFormInfo(5))
 
 				'プロパティを表示するチェック
 				If g_GrepFileSearchFormInfo(11) = "Yes" Then
@@ -101,9 +101,9 @@ Partial Public Class MainForm
 				' Only "No" selects include mode; any other value excludes the listed types. The
 				' restore step ticks the checkbox only for "Yes".
 				If g_GrepFileSearchFormInfo(12) = "No" Then
-					l_HitFileList = l_IOClass.FileListAppointExtnsionGet(l_AllFileList, l_SearchFolderPart)
+					l_HitFileList = l_IOClass.FileListAppointExtnsionGet(l_AllFileList, l_FileTypeAry)
 				Else
-					l_HitFileList = l_IOClass.FileListAppointNotExtnsionGet(l_AllFileList, l_SearchFolderPart)
+					l_HitFileList = l_IOClass.FileListAppointNotExtnsionGet(l_AllFileList, l_FileTypeAry)
 
 					l_msg2 = " を含まない"
 
@@ -170,7 +170,7 @@ Partial Public Class MainForm
 					l_StrClass.NothingStrSet(g_MainStatusBarMSG(1), "⇒ ファイル一覧出力中")
 
 					'処理中断メッセージ表示＆チェック
-					l_CmnClass.InterruptProc(5000)
+					l_CmnClass.InterruptProc(c_StandardWaitTime)
 
 					' Declining the prompt clears g_TranCancelFLG and goes on with the next file.
 					' Confirming sets the backup flag and leaves the loop.
@@ -243,8 +243,8 @@ Partial Public Class MainForm
 		Dim l_HitCount As Integer = 0
 		Dim l_SearchCount As Integer = 0
 		Dim l_CharPosition As Integer = 0
-        Dim l_Folder As String = ""
-        Dim l_SearcherName As String = ""
+        Dim l_SearchOrWords As String = ""
+        Dim l_SearchAndWords As String = ""
 		Dim l_SearchWordChkFLG As Boolean = False
         Dim l_msg2 As String = " を含む"
         Dim l_FirstHitFLG As Boolean = False
@@ -252,7 +252,7 @@ Partial Public Class MainForm
 		Dim l_ResultFileIndex As Integer = 0
 		Dim l_SearchFolderAry() As String = Nothing
         Dim l_index As Integer = 0
-		Dim l_SearchFolderPart() As String
+		Dim l_FileTypeAry() As String
 		Dim l_Delimiter As String()
 
 		l_Delimiter = {":", "-"}
@@ -288,11 +288,11 @@ Partial Public Class MainForm
 				l_SearchFolder = l_SearchFolderAry(l_index)
 				l_ResultCopyFolder = g_GrepFileSearchFormInfo(3)
 
-				l_SearchFolderPart = Split(g_GrepFileSearchFormInfo(4).Trim(CChar(g_GrepFileSearchFormInfo(5))), g_GrepFileSearchFormInfo(5))
+				l_FileTypeAry = Split(g_GrepFileSearchFormInfo(4).Trim(CChar(g_GrepFileSearchFormInfo(5))), g_GrepFileSearchFormInfo(5))
 
 				l_SearchWords = g_GrepFileSearchFormInfo(6)
-				l_Folder = g_GrepFileSearchFormInfo(7)
-				l_SearcherName = g_GrepFileSearchFormInfo(8)
+				l_SearchOrWords = g_GrepFileSearchFormInfo(7)
+				l_SearchAndWords = g_GrepFileSearchFormInfo(8)
 
 				' CInt throws if field 9 is not numeric.
 				l_CharPosition = CInt(g_GrepFileSearchFormInfo(9))
@@ -334,9 +334,9 @@ Partial Public Class MainForm
 				l_IOClass.GetAllFiles(l_SearchFolder, "*.*", g_SubFolderFLG, l_AllFileList)
 
 				If g_GrepFileSearchFormInfo(12) = "No" Then
-					l_HitFileList = l_IOClass.FileListAppointExtnsionGet(l_AllFileList, l_SearchFolderPart)
+					l_HitFileList = l_IOClass.FileListAppointExtnsionGet(l_AllFileList, l_FileTypeAry)
 				Else
-					l_HitFileList = l_IOClass.FileListAppointNotExtnsionGet(l_AllFileList, l_SearchFolderPart)
+					l_HitFileList = l_IOClass.FileListAppointNotExtnsionGet(l_AllFileList, l_FileTypeAry)
 
 					l_msg2 = " を含まない"
 
@@ -345,7 +345,7 @@ Partial Public Class MainForm
 				For Each l_File In l_HitFileList
 
                     '検索した文字列がヒットした場合、
-                    If l_IOClass.FileInSearch(l_File, l_SearchWords, l_ResultInfo, l_CharPosition, l_Folder, l_SearcherName, l_SearchWordChkFLG, l_FirstHitFLG) = True Then
+                    If l_IOClass.FileInSearch(l_File, l_SearchWords, l_ResultInfo, l_CharPosition, l_SearchOrWords, l_SearchAndWords, l_SearchWordChkFLG, l_FirstHitFLG) = True Then
 
 						'20.1.1 複数サーチ結果をテキストファイルに保存する機能を追加 2012/7/27
 						If g_MaxTextSize > 0 And l_HitFileInfo.ToString <> vbNullString Then
@@ -408,7 +408,7 @@ Partial Public Class MainForm
 					l_CmnClass.ProgressStateDisp(l_SearchCount, l_HitFileList.Count)
 
 					'処理中断メッセージ表示＆チェック
-					l_CmnClass.InterruptProc(5000)
+					l_CmnClass.InterruptProc(c_StandardWaitTime)
 
                     If g_TranCancelFLG Then
 

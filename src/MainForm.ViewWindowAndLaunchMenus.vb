@@ -27,7 +27,6 @@ Partial Public Class MainForm
             ReDim Preserve g_ListText(intI)
             g_ListText(intI) = g_FormatHistory(intI)
         Next
-        'ListFormへの配線
         g_ListIndex = 0
 
         res = ObjX.ShowDialog(Me)
@@ -66,11 +65,10 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub SubToolBarDispOnOffMenu_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SubToolBarDispOnOffMenu.Click
-        Dim tmpLocTx As Point = MemoBox.Location
         ' The state is read from MemoBox's top edge, not from the menu check: a top equal to the
         ' main toolbar plus the tab control means the sub toolbar is hidden. Any other offset
         ' counts as shown, so layout code elsewhere must keep these sums exact.
-        If (tmpLocTx.Y = MainToolBar.Size.Height + MemoTabControl.Size.Height) Then
+        If (MemoBox.Location.Y = MainToolBar.Size.Height + MemoTabControl.Size.Height) Then
             SubToolBarDispOnOffMenu.Checked = True
             SubToolBar1.Visible = True
             MemoTabControl.Location = New Point(0, MainToolBar.Size.Height + SubToolBar1.Size.Height)
@@ -201,7 +199,6 @@ Partial Public Class MainForm
 
     End Sub
 
-    'ListForm投入箇所(2024.5.16)
     Private Sub AllWindowMenu_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles AllWindowMenu.Click
         Dim ClsA As New CommonClass
         'テキストボックスのテキストの内容を入れ替える
@@ -222,7 +219,6 @@ Partial Public Class MainForm
                 g_ListText(intI) = g_Text(intI)
             End If
         Next
-        'ListFormへの配線
         g_ListIndex = g_Index - 1
 
         Dim res As DialogResult
@@ -250,8 +246,8 @@ Partial Public Class MainForm
         TmpIndx = g_Index
 
         If ClsA.IntInputBox("何面と入れ替えますか？" & vbCrLf & vbCrLf & StrC.FreeWindowGet(g_Index), "面入替", IndexOrg, "", False, False, Nothing, 0, False, "", False, "", False, False, "", False) Then
-            ' The page range is fixed at 1 to 10 here, not taken from the size of g_Text.
-            If IndexOrg >= 1 And IndexOrg <= 10 Then
+            ' The page range is 1 to c_MaxWndws (10), the pages g_Text holds.
+            If IndexOrg >= 1 And IndexOrg <= c_MaxWndws Then
                 If IndexOrg <> TmpIndx Then
                     ' Switching to the other page and back comes before any array is read, because
                     ' the swap below moves only g_Text, g_Cursor, g_TxtChg and g_FName, so the
@@ -300,7 +296,7 @@ Partial Public Class MainForm
         BeforeIndex = g_Index - 1
 
         ' Moving back from page 1 wraps to 10; the next-page handler wraps 10 to 1.
-        If BeforeIndex < 1 Then BeforeIndex = 10
+        If BeforeIndex < 1 Then BeforeIndex = c_MaxWndws
 
         Call ClsA.WndwChange(BeforeIndex)
 
@@ -313,7 +309,7 @@ Partial Public Class MainForm
 
         AfterIndex = g_Index + 1
 
-        If AfterIndex > 10 Then AfterIndex = 1
+        If AfterIndex > c_MaxWndws Then AfterIndex = 1
 
         Call ClsA.WndwChange(AfterIndex)
 
@@ -361,16 +357,16 @@ Partial Public Class MainForm
     'CurFile()の手前に表示(2003.6.28)
     Private Sub CurAddressMenu_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CurAddressMenu.Click, CMCurAddressMenu.Click
         Dim ClsA As New CommonClass
-        Dim LineCount As Integer = 0
-        Dim CharOfLine As Integer = 0
+        Dim ColumnNo As Integer = 0
+        Dim LineNo As Integer = 0
 
-        Call ClsA.CursorPositionGet(MemoBox.Text, MemoBox.SelectionStart, LineCount, CharOfLine, 0)
+        Call ClsA.CursorPositionGet(MemoBox.Text, MemoBox.SelectionStart, ColumnNo, LineNo, 0)
 
         Try
-            ' g_TextLine is indexed by the value CursorPositionGet writes into CharOfLine, and the
+            ' g_TextLine is indexed by the value CursorPositionGet writes into LineNo, and the
             ' trimmed line is passed on without an existence check.
-            If Trim(g_TextLine(CharOfLine)) <> "" Then
-                ClsA.ShellStart(Trim(g_TextLine(CharOfLine)))
+            If Trim(g_TextLine(LineNo)) <> "" Then
+                ClsA.ShellStart(Trim(g_TextLine(LineNo)))
             End If
         Catch exp As Exception
             ClsA.CriticalMsgOut("【例外】関連付け起動" & vbCrLf & vbCrLf & "<例外ＭＳＧ>" & exp.Message, "例外処理")
@@ -395,17 +391,17 @@ Partial Public Class MainForm
     'WebMenu_Click()の手前に表示(2003.6.28)
     Private Sub CurWebMenu_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CurWebMenu.Click, CMCurWebMenu.Click
         Dim ClsA As New CommonClass
-        Dim LineCount As Integer = 0
-        Dim CharOfLine As Integer = 0
+        Dim ColumnNo As Integer = 0
+        Dim LineNo As Integer = 0
 
         'カーソル行の文字列を渡してWeb参照
         Try
-            Call ClsA.CursorPositionGet(MemoBox.Text, MemoBox.SelectionStart, LineCount, CharOfLine, 0)
+            Call ClsA.CursorPositionGet(MemoBox.Text, MemoBox.SelectionStart, ColumnNo, LineNo, 0)
             ' A blank cursor line opens the home address instead.
-            If Trim(g_TextLine(CharOfLine)) = "" Then
+            If Trim(g_TextLine(LineNo)) = "" Then
                 Call WebHomeMenu_Click(sender, e)
             Else
-                Call ClsA.WebNewWindowOpen(Trim(g_TextLine(CharOfLine)))   'Ver.1.0.0
+                Call ClsA.WebNewWindowOpen(Trim(g_TextLine(LineNo)))   'Ver.1.0.0
             End If
         Catch exp As Exception
             ClsA.CriticalMsgOut("【例外】Ｗｅｂ起動" & vbCrLf & vbCrLf & "※必要なＤＬＬの確認をして下さい" & vbCrLf & vbCrLf & "<例外ＭＳＧ>" & exp.Message, "例外処理")
@@ -490,26 +486,26 @@ Partial Public Class MainForm
     Private Sub CurMemo2Menu_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CurMemo2Menu.Click, CMCurMemo2Menu.Click
         Dim ClsA As New CommonClass
         Dim strParam() As String
-        Dim LineCount, CharOfLine As Integer
+        Dim ColumnNo, LineNo As Integer
         Dim ClsS As New SetupClass
 
-        LineCount = 0
-        CharOfLine = 0
+        ColumnNo = 0
+        LineNo = 0
         strParam = Nothing
 
         Call ClsS.SetUpSave()
 
-        Call ClsA.CursorPositionGet(MemoBox.Text, MemoBox.SelectionStart, LineCount, CharOfLine, 0)
+        Call ClsA.CursorPositionGet(MemoBox.Text, MemoBox.SelectionStart, ColumnNo, LineNo, 0)
 
         Try
             ' A blank cursor line opens a new copy only when the flag is 1; at 0 nothing happens.
-            If Trim(g_TextLine(CharOfLine)) = "" Then
+            If Trim(g_TextLine(LineNo)) = "" Then
                 If g_Memo2DoOpenFLG = 1 Then
                     Call NewMemo2Menu_Click(sender, e)
                 End If
             Else
                 ' The line is trimmed before the split, so leading spaces do not reach the path.
-                strParam = Split(Trim(g_TextLine(CharOfLine)), " >> ")
+                strParam = Split(Trim(g_TextLine(LineNo)), " >> ")
                 If UBound(strParam) > 0 Then
                     If g_Memo2DoOpenFLG = 0 Then
                         If Not ClsA.FreeWndwJudge(True) Then
