@@ -14,7 +14,7 @@ Partial Public Class MainForm
         Dim s_Input As String
         Dim r_FLG As Boolean
         Dim s_NewFileName As String
-        Dim i_FileSize As Integer
+        Dim i_DivideSize As Integer
         Dim l_FileSeek As Long
         Dim i_NewFileSerial As Integer
         Dim l_BinarySeek As Long
@@ -22,7 +22,7 @@ Partial Public Class MainForm
 
         s_TargetFileName = ""
         s_Input = ""
-        i_FileSize = 0
+        i_DivideSize = 0
         l_FileSeek = 1
         s_BinaryString = ""
         i_NewFileSerial = 0
@@ -43,7 +43,7 @@ Partial Public Class MainForm
                 Exit Sub
             End If
 
-            If com.IntInputBox("分割サイズは何バイト？" & ControlChars.CrLf & ControlChars.CrLf & "※" & Format(FileLen(s_Input), "#,0") & " バイトまで指定可", "ファイル分割", i_FileSize, Format(FileLen(s_Input), "#,0") & " バイト", False, True, Nothing, 0, False, "", False, "", False, False, "", False) = False Then
+            If com.IntInputBox("分割サイズは何バイト？" & ControlChars.CrLf & ControlChars.CrLf & "※" & Format(FileLen(s_Input), "#,0") & " バイトまで指定可", "ファイル分割", i_DivideSize, Format(FileLen(s_Input), "#,0") & " バイト", False, True, Nothing, 0, False, "", False, "", False, False, "", False) = False Then
                 Exit Sub
             End If
 
@@ -58,9 +58,9 @@ Partial Public Class MainForm
             com.MainFormLockOnOff(True)
 
             Do While l_FileSeek <= FileLen(s_Input)
-                l_BinarySeek = l_FileSeek + i_FileSize - 1
+                l_BinarySeek = l_FileSeek + i_DivideSize - 1
                 g_MainStatusBarMSG(0) = "｛ファイル分割中｝" & Format(l_FileSeek, "#,0") & " of " & Format(FileLen(s_Input), "#,0") & " バイト処理..." & com.ProgressStateDisp(l_FileSeek, FileLen(s_Input))
-                If i_FileSize < 1 _
+                If i_DivideSize < 1 _
                 Or st.MaxIntegerCheck(l_BinarySeek) = True Then
                     com.ErrorMsgOut("指定サイズが不正です", "めもめも４")
                     r_FLG = True
@@ -69,11 +69,11 @@ Partial Public Class MainForm
 
                 s_BinaryString = fl.BinaryPartRead(s_Input, l_FileSeek, l_BinarySeek)
                 fl.BinarySave(s_Input & "_MM4_" & Format(i_NewFileSerial, "000000"), s_BinaryString, False)
-                l_FileSeek = l_FileSeek + i_FileSize
+                l_FileSeek = l_FileSeek + i_DivideSize
                 i_NewFileSerial = i_NewFileSerial + 1
 
                 'コマンドキャンセルチェック
-                com.InterruptProc(5000)
+                com.InterruptProc(c_StandardWaitTime)
                 If g_TranCancelFLG = True Then
                     If com.TwoSelectBox("ファイル分割処理を中断しますか？", "めもめも４") = True Then
                         r_FLG = True
@@ -106,7 +106,7 @@ Partial Public Class MainForm
         Dim s_NewFileName As String
         Dim i_NewFileSerial As Integer
         Dim s_OldSerialString As String
-        Dim f_finalflg As Boolean
+        Dim r_AppendFLG As Boolean
         Dim i_fileCNT As Integer
         Dim st As New StringClass
 
@@ -116,7 +116,7 @@ Partial Public Class MainForm
         i_NewFileSerial = 0
         s_OldSerialString = ""
         r_FLG = False
-        f_finalflg = False
+        r_AppendFLG = False
         i_fileCNT = 0
 
         'クリップボードの取得
@@ -141,21 +141,21 @@ Partial Public Class MainForm
 
             Do While IO.File.Exists(s_Input)
                 If i_NewFileSerial = 0 Then
-                    f_finalflg = False
+                    r_AppendFLG = False
                 Else
-                    f_finalflg = True
+                    r_AppendFLG = True
                 End If
                 g_MainStatusBarMSG(0) = "｛ファイル結合中｝" & Format(i_NewFileSerial + 1, "#,0") & " of " & Format(i_fileCNT, "#,0") & " ファイル処理..." & com.ProgressStateDisp(i_NewFileSerial + 1, i_fileCNT)
 
                 s_NewFileName = st.RightStrReplace(s_Input, s_OldSerialString, "_MM4_Unite")
-                fl.BinarySave(s_NewFileName, fl.BinaryRead(s_Input, True), f_finalflg)
+                fl.BinarySave(s_NewFileName, fl.BinaryRead(s_Input, True), r_AppendFLG)
 
                 i_NewFileSerial = i_NewFileSerial + 1
                 s_OldSerialString = "_MM4_" & Format(i_NewFileSerial, "000000")
                 s_Input = st.RightStrReplace(s_NewFileName, "_MM4_Unite", s_OldSerialString)
 
                 'コマンドキャンセルチェック
-                com.InterruptProc(5000)
+                com.InterruptProc(c_StandardWaitTime)
                 If g_TranCancelFLG = True Then
                     If com.TwoSelectBox("ファイル結合処理を中断しますか？", "めもめも４") = True Then
                         r_FLG = True
@@ -184,8 +184,8 @@ Partial Public Class MainForm
         Dim st As New StringClass
         Dim fl As New FileIOClass
         Dim i As Integer
-        Dim bs As String
-        Dim bk As String
+        Dim destdir As String
+        Dim basename As String
         Dim ext As String
         Dim re As Boolean
         Dim TxtLine As Integer
@@ -197,11 +197,11 @@ Partial Public Class MainForm
 
         i = 0
         TxtLine = 0
-        bs = ""
+        destdir = ""
         re = True
         okCNT = 0
         ngCNT = 0
-        bk = ""
+        basename = ""
         ext = ""
         fixext = True
         sb = New System.Text.StringBuilder
@@ -211,13 +211,13 @@ Partial Public Class MainForm
             Exit Sub
         End If
 
-        If com.StrInputBox("ファイルコピー先フォルダを設定して下さい", "ファイルコピー", bs, "", False, True, True, "", Nothing, 0, False, "", False, "", False, True, "同一ファイル名上書き確認", re) = False Then
+        If com.StrInputBox("ファイルコピー先フォルダを設定して下さい", "ファイルコピー", destdir, "", False, True, True, "", Nothing, 0, False, "", False, "", False, True, "同一ファイル名上書き確認", re) = False Then
             Exit Sub
         Else
             re = g_WideUseCheck
-            If IO.Directory.Exists(bs) = True Then
-                If bs.Substring(bs.Length - 1, 1) <> IO.Path.DirectorySeparatorChar Then
-                    bs = bs & IO.Path.DirectorySeparatorChar
+            If IO.Directory.Exists(destdir) = True Then
+                If destdir.Substring(destdir.Length - 1, 1) <> IO.Path.DirectorySeparatorChar Then
+                    destdir = destdir & IO.Path.DirectorySeparatorChar
                 End If
             Else
                 com.ErrorMsgOut("存在しないフォルダです", "めもめも４")
@@ -227,26 +227,26 @@ Partial Public Class MainForm
 
         TxtLine = st.TextLineSeparate(MemoBox.SelectedText)
         If com.StrInputBox("ベースファイル名を付与し、自動採番してファイルコピーする場合は" & ControlChars.CrLf & "ベースファイル名を設定して下さい" & ControlChars.CrLf & ControlChars.CrLf & "＜補足説明＞" & ControlChars.CrLf & "・一括リネームをせず、そのままのファイル名でコピーする場合はキャンセル押下", _
-"ベースファイル名設定", bk, "", False, True, False, "", Nothing, 1, False, "", False, "", False, True, "ファイル拡張子を継承", fixext) = True Then
+"ベースファイル名設定", basename, "", False, True, False, "", Nothing, 1, False, "", False, "", False, True, "ファイル拡張子を継承", fixext) = True Then
             fixext = g_WideUseCheck
         Else
-            bk = ""
+            basename = ""
         End If
 
         For i = 0 To TxtLine
             If IO.File.Exists(g_TextLine(i)) = True Then
-                If bs = st.FolderPathGet(g_TextLine(i)) Then
+                If destdir = st.FolderPathGet(g_TextLine(i)) Then
                     ngCNT = ngCNT + 1
-                    sb.Append("［ＮＧ］ " & ControlChars.Tab & g_TextLine(i) & ControlChars.Tab & st.FolderPathGet(g_TextLine(i)) & ControlChars.Tab & bs & ControlChars.CrLf)
+                    sb.Append("［ＮＧ］ " & ControlChars.Tab & g_TextLine(i) & ControlChars.Tab & st.FolderPathGet(g_TextLine(i)) & ControlChars.Tab & destdir & ControlChars.CrLf)
                     GoTo skip
-                ElseIf bk = "" Then
+                ElseIf basename = "" Then
                     'ベースファイル名がない場合は原ファイル名を設定
-                    If fl.ResultFileCopy(g_TextLine(i), st.FolderPathGet(g_TextLine(i)), bs, re, "") = True Then
+                    If fl.ResultFileCopy(g_TextLine(i), st.FolderPathGet(g_TextLine(i)), destdir, re, "") = True Then
                         okCNT = okCNT + 1
-                        sb.Append("［ＯＫ］ " & ControlChars.Tab & g_TextLine(i) & ControlChars.Tab & st.FolderPathGet(g_TextLine(i)) & ControlChars.Tab & bs & ControlChars.CrLf)
+                        sb.Append("［ＯＫ］ " & ControlChars.Tab & g_TextLine(i) & ControlChars.Tab & st.FolderPathGet(g_TextLine(i)) & ControlChars.Tab & destdir & ControlChars.CrLf)
                     Else
                         ngCNT = ngCNT + 1
-                        sb.Append("［ＮＧ］ " & ControlChars.Tab & g_TextLine(i) & ControlChars.Tab & st.FolderPathGet(g_TextLine(i)) & ControlChars.Tab & bs & ControlChars.CrLf)
+                        sb.Append("［ＮＧ］ " & ControlChars.Tab & g_TextLine(i) & ControlChars.Tab & st.FolderPathGet(g_TextLine(i)) & ControlChars.Tab & destdir & ControlChars.CrLf)
                     End If
                     GoTo skip
                 End If
@@ -256,14 +256,14 @@ Partial Public Class MainForm
                 Else
                     ext = ""
                 End If
-                wk = CStr(i + 1).PadLeft(CStr(TxtLine + 1).Length, "0"c) & "_" & bk & ext
+                wk = CStr(i + 1).PadLeft(CStr(TxtLine + 1).Length, "0"c) & "_" & basename & ext
 
-                If fl.ResultFileCopy(g_TextLine(i), st.FolderPathGet(g_TextLine(i)), bs, re, wk) = True Then
+                If fl.ResultFileCopy(g_TextLine(i), st.FolderPathGet(g_TextLine(i)), destdir, re, wk) = True Then
                     okCNT = okCNT + 1
-                    sb.Append("［ＯＫ］ " & ControlChars.Tab & g_TextLine(i) & ControlChars.Tab & st.FolderPathGet(g_TextLine(i)) & ControlChars.Tab & bs & ControlChars.Tab & wk & ControlChars.CrLf)
+                    sb.Append("［ＯＫ］ " & ControlChars.Tab & g_TextLine(i) & ControlChars.Tab & st.FolderPathGet(g_TextLine(i)) & ControlChars.Tab & destdir & ControlChars.Tab & wk & ControlChars.CrLf)
                 Else
                     ngCNT = ngCNT + 1
-                    sb.Append("［ＮＧ］ " & ControlChars.Tab & g_TextLine(i) & ControlChars.Tab & st.FolderPathGet(g_TextLine(i)) & ControlChars.Tab & bs & ControlChars.Tab & wk & ControlChars.CrLf)
+                    sb.Append("［ＮＧ］ " & ControlChars.Tab & g_TextLine(i) & ControlChars.Tab & st.FolderPathGet(g_TextLine(i)) & ControlChars.Tab & destdir & ControlChars.Tab & wk & ControlChars.CrLf)
                 End If
 
             ElseIf g_TextLine(i) <> "" Then
@@ -384,7 +384,6 @@ skip:
                         If send(i).Length = 1 Then
                             SendKeys.Flush()
                         Else
-                            timeSTR = Nothing
                             timeSTR = Microsoft.VisualBasic.Split(send(i).Substring(1), ";")
                             If UBound(timeSTR, 1) = 0 Then
                                 Windows.Forms.Application.DoEvents()
@@ -495,14 +494,14 @@ skip:
     End Sub
 
     Private Sub LockMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LockMenu.Click
-        Dim Tracer As New CommonClass
+        Dim com As New CommonClass
 
         If NoCloseMenu.Checked = True Then
-            Tracer.ErrorMsgOut("終了不可の解除を行って下さい", "めもめも４")
+            com.ErrorMsgOut("終了不可の解除を行って下さい", "めもめも４")
             Exit Sub
         End If
         If NoSaveMenu.Checked = True Then
-            Tracer.ErrorMsgOut("保存禁止の解除を行って下さい", "めもめも４")
+            com.ErrorMsgOut("保存禁止の解除を行って下さい", "めもめも４")
             Exit Sub
         End If
 
@@ -510,20 +509,20 @@ skip:
     End Sub
 
     Private Sub NoCloseMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NoCloseMenu.Click
-        Dim Tracer As New CommonClass
+        Dim com As New CommonClass
 
         If LockMenu.Checked = True Then
-            Tracer.ErrorMsgOut("鍵の解除を行って下さい", "めもめも４")
+            com.ErrorMsgOut("鍵の解除を行って下さい", "めもめも４")
             Exit Sub
         End If
         SecurityLock(1)
     End Sub
 
     Private Sub NoSaveMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NoSaveMenu.Click
-        Dim Tracer As New CommonClass
+        Dim com As New CommonClass
 
         If LockMenu.Checked = True Then
-            Tracer.ErrorMsgOut("鍵の解除を行って下さい", "めもめも４")
+            com.ErrorMsgOut("鍵の解除を行って下さい", "めもめも４")
             Exit Sub
         End If
         OverwriteMenu.Enabled = NoSaveMenu.Checked
@@ -536,21 +535,21 @@ skip:
         BinSaveMenu.Enabled = NoSaveMenu.Checked
         NoSaveMenu.Checked = Not NoSaveMenu.Checked
         If NoSaveMenu.Checked = True Then
-            Tracer.InfoMsgOut("保存禁止を設定しました", "めもめも４")
+            com.InfoMsgOut("保存禁止を設定しました", "めもめも４")
         Else
-            Tracer.InfoMsgOut("保存禁止を解除しました", "めもめも４")
+            com.InfoMsgOut("保存禁止を解除しました", "めもめも４")
         End If
     End Sub
 
     Private Sub NoEditHistoryMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NoEditHistoryMenu.Click
-        Dim Tracer As New CommonClass
+        Dim com As New CommonClass
 
         NoEditHistoryMenu.Checked = Not NoEditHistoryMenu.Checked
         g_NoEditHistoryFLG = NoEditHistoryMenu.Checked
         If NoEditHistoryMenu.Checked = True Then
-            Tracer.InfoMsgOut("編集履歴なしを設定しました", "めもめも４")
+            com.InfoMsgOut("編集履歴なしを設定しました", "めもめも４")
         Else
-            Tracer.InfoMsgOut("編集履歴なしを解除しました", "めもめも４")
+            com.InfoMsgOut("編集履歴なしを解除しました", "めもめも４")
         End If
     End Sub
 
@@ -648,8 +647,8 @@ skip:
         MainStatusBar.Text = ""
 
         g_RectangleFLG = False
-        If g_TxtChg(g_Index) = 0 And g_StsCtrl = 0 Then
-            g_TxtChg(g_Index) = 1
+        If g_TxtChg(g_Index) = FLG_OFF And g_StsCtrl = FLG_OFF Then
+            g_TxtChg(g_Index) = FLG_ON
             com.MainFormTitle()
             com.StatusDecide()
             If g_MaxTextSize > 0 Then

@@ -25,8 +25,8 @@ Partial Public Class MainForm
         Dim l_i As Integer = 0              'ループカウンタ
         Dim l_Length As Integer = 0         '行数の桁数
         Dim l_File_Length As Integer = 0    '行数　０～
-        Dim l_LineStart As Integer
-        Dim l_LineEnd As Integer
+        Dim l_CurColumn As Integer
+        Dim l_CurLine As Integer
         Dim l_Content As New System.Text.StringBuilder
 
         '行の追加・削除をする際は行番号の解除をしてもらう
@@ -37,9 +37,9 @@ Partial Public Class MainForm
             l_Common.ErrorMsgOut("行の追加・削除をする際は行番号の解除をして下さい", "注意事項")
         End If
 
-        ' l_LineEnd and l_File_Length are read after this call as outputs. l_File_Length is the
+        ' l_CurLine and l_File_Length are read after this call as outputs. l_File_Length is the
         ' zero-based index of the last line, so it is one less than the line count.
-        l_Common.CursorPositionGet(MemoBox.Text, MemoBox.SelectionStart, l_LineStart, l_LineEnd, l_File_Length)
+        l_Common.CursorPositionGet(MemoBox.Text, MemoBox.SelectionStart, l_CurColumn, l_CurLine, l_File_Length)
 
         ' Digit width of the line count. For example, 120 lines give l_File_Length 119, then 120,
         ' so the width is 3.
@@ -69,7 +69,7 @@ Partial Public Class MainForm
         l_Common.MemoBoxUpdate(l_Content.ToString, 0)
 
         ' 行番号の更新が行われるとテキストボックスが再描写され、カーソル位置が変わるので戻す
-        l_Common.CursorMove(l_Common.CursorStartPos(MemoBox.Text, l_LineEnd, 0), 0, False)
+        l_Common.CursorMove(l_Common.CursorStartPos(MemoBox.Text, l_CurLine, 0), 0, False)
 
     End Sub
 
@@ -232,22 +232,19 @@ Partial Public Class MainForm
     '----------------------------------------------------------------------------------------------------
     Private Sub UndoRedo(ByVal p_SwitchFLG As Integer)
         Dim l_Common As New CommonClass         '共通
-        Dim l_Pos As Integer                    'カーソル位置
-        Dim l_idx As Integer                    'カウンタ
+        Dim l_EndSlot As Integer                '履歴の終端（最初の空きスロット）
         Dim l_found As Integer = 0              '取得した","のindex
         Dim l_CursorPos As Integer = 0          'カーソル位置
-        Dim l_StrContent As String = ""         '文字列
 
         ' インデックスの移動当たっての事前チェック
-        l_idx = 1
-        For l_Pos = l_idx To UBound(g_UndoPage)
-            If g_UndoPage(l_Pos) = "" Then
+        For l_EndSlot = 1 To UBound(g_UndoPage)
+            If g_UndoPage(l_EndSlot) = "" Then
                 Exit For
             End If
         Next
 
         ' インデックスの移動
-        If p_SwitchFLG = 0 Then                     'やり直し
+        If p_SwitchFLG = FLG_OFF Then               '取り消し
             ' 最後の履歴データの次の次（1つ前から最初に戻る）に戻る場合
             If g_UndoIndex = 0 And MemoBox.Text <> "" Then
                 ' From 0, with text present, this skips one entry. So from 0 with slots 1 to 3
@@ -256,16 +253,16 @@ Partial Public Class MainForm
             Else
                 g_UndoIndex = g_UndoIndex + 1
             End If
-            ' With l_Pos 4, the index may reach 4, an empty slot that loads nothing. The next
-            ' step, to 5, is clamped back to 4 and returns. With every slot filled, l_Pos is one
+            ' With l_EndSlot 4, the index may reach 4, an empty slot that loads nothing. The next
+            ' step, to 5, is clamped back to 4 and returns. With every slot filled, l_EndSlot is one
             ' past the last slot, and the index stops at the last slot.
-            If g_UndoIndex > l_Pos Or g_UndoIndex > UBound(g_UndoPage) Then
-                g_UndoIndex = Math.Min(l_Pos, UBound(g_UndoPage))
+            If g_UndoIndex > l_EndSlot Or g_UndoIndex > UBound(g_UndoPage) Then
+                g_UndoIndex = Math.Min(l_EndSlot, UBound(g_UndoPage))
                 Exit Sub
             End If
-        Else                                        '取り消し
+        Else                                        'やり直し
             ' 最初の履歴データに戻る場合
-            If g_UndoIndex = l_Pos And MemoBox.Text <> "" Then
+            If g_UndoIndex = l_EndSlot And MemoBox.Text <> "" Then
                 ' At the empty end slot, this steps back two. From 4 it lands on 2.
                 g_UndoIndex = g_UndoIndex - 2
             Else
@@ -288,8 +285,7 @@ Partial Public Class MainForm
             ' after the last comma must parse as an Integer, or CType throws.
             l_found = g_UndoPage(g_UndoIndex).LastIndexOf(",")
             l_CursorPos = CType(g_UndoPage(g_UndoIndex).Substring(l_found + 1), Integer)
-            l_StrContent = g_UndoPage(g_UndoIndex).Substring(0, l_found)
-            MemoBox.Text = l_StrContent
+            MemoBox.Text = g_UndoPage(g_UndoIndex).Substring(0, l_found)
             g_UndoCtrl = 0
             l_Common.CursorMove(l_CursorPos, 0, False)
             l_Common.EffectDecide()
@@ -311,20 +307,20 @@ Partial Public Class MainForm
         'タブ変更
         '-------------------------------------------------
         '　ファイラで選択時 切り捨てタブNoの決定
-        If g_Index >= 10 Then
+        If g_Index >= c_MaxWndws Then
             ' Tabs are numbered 1 to 10. The next tab after the current one is used, wrapping from
             ' 10 back to 1. From tab 4, tab 5 is used.
             l_FNameSub = 1                      'カレントが10番目なら1番目のタブは上書き切り捨て
         Else
             l_FNameSub = g_Index + 1            'カレントの次のタブを上書き切り捨て
         End If
-        If g_FName(l_FNameSub) = "" And g_TxtChg(l_FNameSub) = 0 Then
+        If g_FName(l_FNameSub) = "" And g_TxtChg(l_FNameSub) = FLG_OFF Then
             '上書き切り捨てタブが未使用なら　何もしない
         Else
             ' If the next tab has a name or unsaved changes, the first unused tab is taken
             ' instead. When all ten tabs are in use, the next tab is reused.
-            For l_idx = 1 To 10
-                If g_FName(l_idx) = "" And g_TxtChg(l_idx) = 0 Then
+            For l_idx = 1 To c_MaxWndws
+                If g_FName(l_idx) = "" And g_TxtChg(l_idx) = FLG_OFF Then
                     '全てファイル名を持つなら　未使用のタブに切り替え
                     l_FNameSub = l_idx
                     Exit For
@@ -335,7 +331,7 @@ Partial Public Class MainForm
 
         ' Set after the switch through g_Index. Clearing it means any unsaved changes in a reused
         ' tab are dropped without a prompt.
-        g_TxtChg(g_Index) = 0           '保存確認しない（ウィンドウ切替時に保存の確認はしない）
+        g_TxtChg(g_Index) = FLG_OFF           '保存確認しない（ウィンドウ切替時に保存の確認はしない）
         g_FName(g_Index) = p_FileInfo(0)
         ' Always read as Shift-JIS.
         TextFileOpen("Shift-JIS")

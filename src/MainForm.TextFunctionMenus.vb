@@ -97,13 +97,13 @@ Partial Public Class MainForm
         Dim VBCommon As New CommonClass
         Dim T As String = MemoBox.SelectedText
         Dim R As String = "@"
-        Dim Sha As Integer = 0
+        Dim SelectNum As Integer = 0
 
         If VBCommon.IntInputBox("統一する改行コードは？（番号を入力して下さい）" & vbCrLf & vbCrLf _
                              & "　【１】ＣＲ" & vbCrLf _
                              & "　【２】ＬＦ" & vbCrLf _
-                             & "　【３】ＣＲＬＦ", "改行コード統一", Sha) Then
-            If Sha >= 1 And Sha <= 3 Then
+                             & "　【３】ＣＲＬＦ", "改行コード統一", SelectNum) Then
+            If SelectNum >= 1 And SelectNum <= 3 Then
                 Do Until T.IndexOf(R, 0) < 0
                     R = " " & R & " "
                 Loop
@@ -111,7 +111,7 @@ Partial Public Class MainForm
                 T = T.Replace(vbCr, R)
                 T = T.Replace(vbLf, R)
 
-                Select Case Sha
+                Select Case SelectNum
                     Case 1
                         T = T.Replace(R, vbCr)
                     Case 2
@@ -133,14 +133,14 @@ Partial Public Class MainForm
         Dim VBCommon As New CommonClass
         ' Read half-width, as .NET Framework's Int and CDec read full-width digits under a Japanese culture (Mono's do not).
         Dim A As String = StrConv(MemoBox.SelectedText, VbStrConv.Narrow)
-        Dim Sha As Integer = 0
+        Dim SelectNum As Integer = 0
 
         If VBCommon.IntInputBox("進数変換の内容は？（番号を入力して下さい）" & vbCrLf & vbCrLf _
                              & "　【１】１０進数 ⇒ １６進数" & vbCrLf _
-                             & "　【２】１６進数 ⇒ １０進数", "進数変換", Sha) Then
-            If Sha >= 1 And Sha <= 2 Then
+                             & "　【２】１６進数 ⇒ １０進数", "進数変換", SelectNum) Then
+            If SelectNum >= 1 And SelectNum <= 2 Then
                 Try
-                    Select Case Sha
+                    Select Case SelectNum
                         Case 1
                             A = Hex(Int(A))
                         Case 2
@@ -162,20 +162,20 @@ Partial Public Class MainForm
     Private Sub CompRetMenu_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CompRetMenu.Click, CMCompRetMenu.Click
         Dim VBCommon As New CommonClass
         Dim StringCommon As New StringClass
-        Dim Sha As Integer = 0
-        Dim Be As String = ""
+        Dim RetWidth As Integer = 0
+        Dim ResultStr As String = ""
 
         If MemoBox.SelectionLength <= 0 Then Exit Sub
 
-        If VBCommon.IntInputBox("何" & g_Unit(g_JumpFLG) & "で強制改行しますか？", "強制改行確認", Sha) Then
-            If Sha <= 0 Then
+        If VBCommon.IntInputBox("何" & g_Unit(g_JumpFLG) & "で強制改行しますか？", "強制改行確認", RetWidth) Then
+            If RetWidth <= 0 Then
                 Call VBCommon.ErrorMsgOut("１以上を入力して下さい", "めもめも４")
                 Exit Sub
             End If
             Call VBCommon.MainFormLockOnOff(True)
-            Be = StringCommon.CarriageReturn(MemoBox.SelectedText, Sha)
+            ResultStr = StringCommon.CarriageReturn(MemoBox.SelectedText, RetWidth)
             Call VBCommon.MainFormLockOnOff(False)
-            Call VBCommon.MemoBoxUpdate(Be, 1)
+            Call VBCommon.MemoBoxUpdate(ResultStr, 1)
         End If
         Call VBCommon.EffectDecide()
     End Sub
@@ -185,30 +185,30 @@ Partial Public Class MainForm
         Dim VBCommon As New CommonClass
         Dim StringCommon As New StringClass
         Dim Index As Integer = 0
-        Dim Sha As Integer = 0
+        Dim RetWidth As Integer = 0
         Dim TextMax As Integer
         Dim StrBuilder As New System.Text.StringBuilder
 
         If MemoBox.SelectionLength <= 0 Then Exit Sub
 
         TextMax = StringCommon.TextLineSeparate(MemoBox.SelectedText)
-        If VBCommon.IntInputBox("改行対象となる行は、何" & g_Unit(g_JumpFLG) & "を超過している場合ですか？", "条件改行確認", Sha) Then
-            If Sha <= 0 Then
+        If VBCommon.IntInputBox("改行対象となる行は、何" & g_Unit(g_JumpFLG) & "を超過している場合ですか？", "条件改行確認", RetWidth) Then
+            If RetWidth <= 0 Then
                 Call VBCommon.ErrorMsgOut("１以上を入力して下さい", "めもめも４")
                 Exit Sub
             End If
             Call VBCommon.MainFormLockOnOff(True)
             For Index = 0 To TextMax
                 If g_JumpFLG = 0 Then
-                    If StringCommon.ByteNumber(g_TextLine(Index), "Shift-JIS") > Sha Then
-                        StrBuilder.Append(StringCommon.CarriageReturn(g_TextLine(Index), Sha))
+                    If StringCommon.ByteNumber(g_TextLine(Index), "Shift-JIS") > RetWidth Then
+                        StrBuilder.Append(StringCommon.CarriageReturn(g_TextLine(Index), RetWidth))
                     Else
                         StrBuilder.Append(g_TextLine(Index))
                         StrBuilder.Append(vbCrLf)
                     End If
                 Else
-                    If g_TextLine(Index).Length > Sha Then
-                        StrBuilder.Append(StringCommon.CarriageReturn(g_TextLine(Index), Sha))
+                    If g_TextLine(Index).Length > RetWidth Then
+                        StrBuilder.Append(StringCommon.CarriageReturn(g_TextLine(Index), RetWidth))
                     Else
                         StrBuilder.Append(g_TextLine(Index))
                         StrBuilder.Append(vbCrLf)
@@ -225,32 +225,32 @@ Partial Public Class MainForm
     Private Sub IntervalMenu_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles IntervalMenu.Click, CMIntervalMenu.Click
         Dim VBCommon As New CommonClass
         Dim Delim As String = ""
-        Dim Say As Integer = 0
+        Dim IntervalWidth As Integer = 0
         Dim Target As String = ""
         Dim TargetNum As Integer = 0
         Dim Start As Integer = 0
         Dim StartRet As Integer = 0
-        Dim Be As String
+        Dim SelText As String
         Dim StringCommon As New StringClass
         Dim J As Integer
         Dim Start_Delim As Integer()
 
         If MemoBox.SelectionLength <= 0 Then Exit Sub
 
-        Be = MemoBox.SelectedText
+        SelText = MemoBox.SelectedText
 
         If VBCommon.StrInputBox("文字の等間隔調整をする際の区切り文字は？", "デリミタ文字確認", Delim, "，") Then
-            If Be.IndexOf(Delim, 0) < 0 Then
+            If SelText.IndexOf(Delim, 0) < 0 Then
                 Call VBCommon.ErrorMsgOut("区切り文字が存在しません", "めもめも４")
                 Exit Sub
             End If
             If VBCommon.IntInputBox("何" & g_Unit(g_JumpFLG) & "間隔に調整しますか？" & vbCrLf & vbCrLf _
-                                 & "※自動調整をする場合は０を入力", "文字間隔確認", Say) Then
+                                 & "※自動調整をする場合は０を入力", "文字間隔確認", IntervalWidth) Then
 
-                If Say < 0 Then
+                If IntervalWidth < 0 Then
                     Call VBCommon.ErrorMsgOut("０以上を入力して下さい", "めもめも４")
                     Exit Sub
-                ElseIf Say = 0 Then
+                ElseIf IntervalWidth = 0 Then
                     ReDim Start_Delim(0 To 2)
                     Start_Delim(0) = 0
                     Start_Delim(1) = 0
@@ -258,8 +258,8 @@ Partial Public Class MainForm
                     TargetNum = 1
                     J = g_JumpFLG
                     Do While Start_Delim(0) >= 0
-                        Start_Delim(1) = Be.IndexOf(Delim, Start)
-                        Start_Delim(2) = Be.IndexOf(vbCrLf, Start)
+                        Start_Delim(1) = SelText.IndexOf(Delim, Start)
+                        Start_Delim(2) = SelText.IndexOf(vbCrLf, Start)
                         If Start_Delim(1) >= 0 And Start_Delim(2) >= 0 Then
                             If Start_Delim(1) < Start_Delim(2) Then
                                 StartRet = 1
@@ -275,12 +275,12 @@ Partial Public Class MainForm
                         End If
                         Start_Delim(0) = Start_Delim(StartRet)
                         If Start_Delim(0) >= 0 Then
-                            If TargetNum < StringCommon.ByteNumber(Be.Substring(Start, Start_Delim(0) - Start), "Shift-JIS") Then
-                                TargetNum = StringCommon.ByteNumber(Be.Substring(Start, Start_Delim(0) - Start), "Shift-JIS")
+                            If TargetNum < StringCommon.ByteNumber(SelText.Substring(Start, Start_Delim(0) - Start), "Shift-JIS") Then
+                                TargetNum = StringCommon.ByteNumber(SelText.Substring(Start, Start_Delim(0) - Start), "Shift-JIS")
                             End If
                         Else
-                            If TargetNum < StringCommon.ByteNumber(Be.Substring(Start), "Shift-JIS") Then
-                                TargetNum = StringCommon.ByteNumber(Be.Substring(Start), "Shift-JIS")
+                            If TargetNum < StringCommon.ByteNumber(SelText.Substring(Start), "Shift-JIS") Then
+                                TargetNum = StringCommon.ByteNumber(SelText.Substring(Start), "Shift-JIS")
                             End If
                         End If
 
@@ -291,13 +291,13 @@ Partial Public Class MainForm
                         End If
                     Loop
                     g_JumpFLG = 0
-                    Call VBCommon.MemoBoxUpdate(StringCommon.DelimiterInterval(Be, Delim, TargetNum, " "), 1)
+                    Call VBCommon.MemoBoxUpdate(StringCommon.DelimiterInterval(SelText, Delim, TargetNum, " "), 1)
                     g_JumpFLG = J
                 Else
                     If Not VBCommon.StrInputBox("間隔を調整する文字は？", "調整文字確認", Target, "　") Then
                         Exit Sub
                     End If
-                    Call VBCommon.MemoBoxUpdate(StringCommon.DelimiterInterval(Be, Delim, Say, Target), 1)
+                    Call VBCommon.MemoBoxUpdate(StringCommon.DelimiterInterval(SelText, Delim, IntervalWidth, Target), 1)
                 End If
             End If
         End If
@@ -307,14 +307,14 @@ Partial Public Class MainForm
     Private Sub TxtRvsMenu_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtRvsMenu.Click, CMTxtRvsMenu.Click
         Dim VBCommon As New CommonClass
         Dim StringCommon As New StringClass
-        Dim Be As String = ""
+        Dim ResultStr As String = ""
 
         If MemoBox.SelectionLength <= 0 Then Exit Sub
 
         Call VBCommon.MainFormLockOnOff(True)
-        Be = StringCommon.TextReverse(MemoBox.SelectedText)
+        ResultStr = StringCommon.TextReverse(MemoBox.SelectedText)
         Call VBCommon.MainFormLockOnOff(False)
-        Call VBCommon.MemoBoxUpdate(Be, 1)
+        Call VBCommon.MemoBoxUpdate(ResultStr, 1)
         Call VBCommon.EffectDecide()
     End Sub
 #End Region
@@ -472,9 +472,8 @@ Partial Public Class MainForm
     Private Sub DateMenu_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DateMenu.Click, CMDateMenu.Click
         Dim VBCommon As New CommonClass
         Dim Inst As String = ""
-        Dim Today As Date = Now
 
-        If VBCommon.StrInputBox("↓　現在の日時は　↓", "挿入　【現在日時】", Inst, Today.ToString, True) Then
+        If VBCommon.StrInputBox("↓　現在の日時は　↓", "挿入　【現在日時】", Inst, Now.ToString, True) Then
             Call VBCommon.MemoBoxUpdate(Inst, 1)
         End If
     End Sub
@@ -632,7 +631,7 @@ Partial Public Class MainForm
         End If
         Call VBCommon.MemoBoxUpdate(C, 1)
         Call VBCommon.EffectDecide()
-        MainStatusBar.Text = Microsoft.VisualBasic.Right(VBCommon.PastTimeGet(False), 125)
+        MainStatusBar.Text = Microsoft.VisualBasic.Right(VBCommon.PastTimeGet(False), c_StatusBarLength)
     End Sub
 
     Private Sub DecodeMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DecodeMenu.Click
@@ -666,7 +665,7 @@ Partial Public Class MainForm
             VBCommon.CriticalMsgOut("【例外】復号化" & vbCrLf & vbCrLf & "<例外ＭＳＧ>" & ex.Message, "例外処理")
         End Try
         Call VBCommon.EffectDecide()
-        MainStatusBar.Text = Microsoft.VisualBasic.Right(VBCommon.PastTimeGet(False), 125)
+        MainStatusBar.Text = Microsoft.VisualBasic.Right(VBCommon.PastTimeGet(False), c_StatusBarLength)
     End Sub
 #End Region
 #End Region

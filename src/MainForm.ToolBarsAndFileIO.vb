@@ -31,9 +31,9 @@ Partial Public Class MainForm
     Activate()
     If UBound(l_FileName) > 0 Then
       '空き面の数を算出
-      For l_Do = 1 To 10
+      For l_Do = 1 To c_MaxWndws
         ' A pane counts as free only when it has no file name and no unsaved change.
-        If g_FName(l_Do) = "" And g_TxtChg(l_Do) = 0 Then
+        If g_FName(l_Do) = "" And g_TxtChg(l_Do) = FLG_OFF Then
           l_TabNum += 1
         End If
       Next l_Do
@@ -42,8 +42,8 @@ Partial Public Class MainForm
       ' Example: 3 files give UBound 2 and need at least 3 free panes.
       If UBound(l_FileName) < l_TabNum Then
         For Each l_CurFileName In l_FileName
-          For l_Do = 1 To 10
-            If g_FName(l_Do) = "" And g_TxtChg(l_Do) = 0 Then
+          For l_Do = 1 To c_MaxWndws
+            If g_FName(l_Do) = "" And g_TxtChg(l_Do) = FLG_OFF Then
               l_GenericClass.WndwChange(l_Do)
               Exit For
             End If
@@ -320,7 +320,7 @@ Partial Public Class MainForm
     l_GenericClass.UndoPageClear()
     MemoBox.Text = ""
     l_GenericClass.CursorMove(0, 0, True) 'TabON時にせずだとタイトルが正しく設定されない
-    g_TxtChg(g_Index) = 0
+    g_TxtChg(g_Index) = FLG_OFF
     l_GenericClass.MainFormTitle()
     l_GenericClass.StatusDecide()
   End Sub
@@ -337,19 +337,19 @@ Partial Public Class MainForm
     Dim l_LastStrAddress As Integer
     Dim l_LastEndAddress As Integer
     Dim l_LastFileName As String
-    Dim l_DoLoop As Boolean
+    Dim l_PartReadFLG As Boolean
     Dim l_Address() As Integer
     Dim l_StringObj As String
     Dim l_ReadText As String
     Dim l_UseFLG As Boolean
     Dim l_TargetNo As Integer
     Dim l_TextBuilder As System.Text.StringBuilder
-    Dim l_MKeyFileName As String
+    Dim l_TempFileName As String
     Dim l_CRLFOutMsg() As String
     Dim l_ChgMsg As Boolean
     Dim l_ChgCRLFMsg As String
 
-    If g_TxtChg(g_Index) = 1 Then
+    If g_TxtChg(g_Index) = FLG_ON Then
       If l_GenericClass.TwoSelectBox("編集中のテキストは不要ですか？", "めもめも４") = True Then
         TextFileNew()
       Else
@@ -379,9 +379,9 @@ Partial Public Class MainForm
     l_LastStrAddress = 0
     l_LastEndAddress = 0
     l_LastFileName = ""
-    l_DoLoop = False
+    l_PartReadFLG = False
     l_CRLFOutMsg = New String() {"・改行コードの補正を行いました（ＣＲＬＦ）"}
-    l_MKeyFileName = ""
+    l_TempFileName = ""
 
     '複数行封じ込め対策（バックアップ重複時にオフセットずれて複数の空行が挿入される問題への対策)
     g_Text(g_Index) = ""
@@ -402,15 +402,15 @@ Partial Public Class MainForm
         ' Reopening the last part-read file skips the yes/no question and offers the previous
         ' range as defaults. Any other file defaults to 1 to g_MaxTextSize.
         If g_FName(g_Index) = l_LastFileName Then
-          l_DoLoop = True
+          l_PartReadFLG = True
         Else
           l_LastStrAddress = 1
           l_LastEndAddress = g_MaxTextSize
 
-          l_DoLoop = l_GenericClass.TwoSelectBox("警告サイズ（" & Format(g_MaxTextSize, "#,0") & " バイト）以上ですが、" & vbCrLf & l_StringObj & "として部分読込しますか？", "めもめも４")
+          l_PartReadFLG = l_GenericClass.TwoSelectBox("警告サイズ（" & Format(g_MaxTextSize, "#,0") & " バイト）以上ですが、" & vbCrLf & l_StringObj & "として部分読込しますか？", "めもめも４")
         End If
 
-        If l_DoLoop = True Then
+        If l_PartReadFLG = True Then
           If l_GenericClass.IntInputBox("何バイト目から部分読込しますか？" & vbCrLf & vbCrLf & _
                                         "※開始：1 ～ " & Format(FileLen(g_FName(g_Index)), "#,0") & " バイトまで指定可" & vbCrLf & vbCrLf & _
                                         "【ファイル】" & g_FName(g_Index), _
@@ -474,12 +474,12 @@ Partial Public Class MainForm
       Else
         ' The text is read from the temporary file named by TempFileNameMake, which is deleted
         ' once read.
-        l_MKeyFileName = l_FileIOClass.TempFileNameMake(True, g_FName(g_Index))
-        Dim l_TextFile As New StreamReader(l_MKeyFileName, System.Text.Encoding.GetEncoding(p_Encoding))
+        l_TempFileName = l_FileIOClass.TempFileNameMake(True, g_FName(g_Index))
+        Dim l_TextFile As New StreamReader(l_TempFileName, System.Text.Encoding.GetEncoding(p_Encoding))
         MemoBox.Text = "" 'フォントチェンジ対策
         l_ReadText = l_TextFile.ReadToEnd()
         l_TextFile.Close()
-        System.IO.File.Delete(l_MKeyFileName)
+        System.IO.File.Delete(l_TempFileName)
       End If
 
       'テキストファイルの場合のみ改行コードチェック／変換を行う
@@ -580,7 +580,7 @@ Partial Public Class MainForm
 
     l_GenericClass.CursorMove(0, 0, True)
     If l_ChgMsg = False Then
-      g_TxtChg(g_Index) = 0
+      g_TxtChg(g_Index) = FLG_OFF
     End If
     l_GenericClass.MainFormTitle()
     l_GenericClass.StatusDecide()
@@ -609,7 +609,7 @@ Partial Public Class MainForm
         l_writer.Write(MemoBox.Text)
       End Using
       ' Only a completed write clears the change flag. Title and status refresh either way.
-      g_TxtChg(g_Index) = 0
+      g_TxtChg(g_Index) = FLG_OFF
 
     Catch ex As Exception
       l_GenericClass.CriticalMsgOut("【例外】テキストファイル保存" & vbCrLf & vbCrLf & "<例外ＭＳＧ>" & ex.Message, "例外処理")
@@ -630,7 +630,7 @@ Partial Public Class MainForm
     l_FileIOClass = New FileIOClass
     l_UseFLG = False
 
-    If g_TxtChg(g_Index) = 1 Then
+    If g_TxtChg(g_Index) = FLG_ON Then
       If l_GenericClass.TwoSelectBox("編集中のテキストは不要ですか？", "めもめも４") = True Then
         TextFileNew()
       Else
@@ -659,7 +659,7 @@ Partial Public Class MainForm
       TextFileNew()
     End If
     l_GenericClass.CursorMove(0, 0, True)
-    g_TxtChg(g_Index) = 0
+    g_TxtChg(g_Index) = FLG_OFF
     l_GenericClass.MainFormTitle()
     l_GenericClass.StatusDecide()
   End Sub
@@ -673,7 +673,7 @@ Partial Public Class MainForm
     Dim l_SetupClass As New SetupClass
 
     ' p_Val returns 1 only when Close was called.
-    p_Val = 0
+    p_Val = FLG_OFF
 
     l_TextChk = 0
 
@@ -684,24 +684,24 @@ Partial Public Class MainForm
     End If
 
     ' Summed over all ten panes, so any non-zero total means some pane has unsaved text.
-    For l_Do = 1 To 10
+    For l_Do = 1 To c_MaxWndws
       l_TextChk += g_TxtChg(l_Do)
     Next l_Do
 
     If l_TextChk = 0 Then
       Me.Close() '終了時タイトル再表示対策（システム提供処理）
-      p_Val = 1
+      p_Val = FLG_ON
     Else
       If l_GenericClass.TwoSelectBox("編集中のテキストがありますが、" & vbCrLf & "終了して宜しいですか？", "めもめも４") = True Then
         Me.Close()
-        p_Val = 1
+        p_Val = FLG_ON
       End If
     End If
 
     ' Settings are written only after closing was accepted and only while g_ErrFLG is False.
     ' With saving off, the ini file is deleted instead. g_CurrntDir is joined to the file name
     ' with no separator added.
-    If p_Val = 1 And g_ErrFLG = False Then
+    If p_Val = FLG_ON And g_ErrFLG = False Then
       If g_SetupSaveFLG = True Then
         l_SetupClass.SetUpSave()
       Else
@@ -719,13 +719,13 @@ Partial Public Class MainForm
     Dim l_CBText As String
     Dim l_readText() As String
     Dim l_LastLength As Integer
-    Dim l_PasteText() As String
+    Dim l_RightLines() As String
     Dim l_StrAddress As Integer
     Dim l_EndAddress As Integer
     Dim l_Address As Integer
-    Dim l_SrcLine As Integer
-    Dim l_DestLine As Integer
-    Dim l_LR() As String
+    Dim l_OutLastLine As Integer
+    Dim l_CBLine As Integer
+    Dim l_LeftLines() As String
     Dim l_LeftStr As String
     Dim l_RightStr As String
     Dim l_OutText As System.Text.StringBuilder
@@ -741,8 +741,8 @@ Partial Public Class MainForm
       l_Address = 0
       l_StrAddress = 0
       l_LastLength = 0
-      l_SrcLine = 0
-      l_DestLine = 0
+      l_OutLastLine = 0
+      l_CBLine = 0
 
       l_iData = Clipboard.GetDataObject()
 
@@ -752,15 +752,14 @@ Partial Public Class MainForm
       l_OutText = New System.Text.StringBuilder
       l_LeftStr = ""
       l_RightStr = ""
-      l_PasteText = Nothing
-      l_LR = Nothing
+      l_RightLines = Nothing
+      l_LeftLines = Nothing
 
       'クリップボードにテキストデータがある場合
       If l_iData IsNot Nothing AndAlso l_iData.GetDataPresent(DataFormats.Text) Then
         '文字列の取得
         l_CBText = CType(l_iData.GetData(DataFormats.UnicodeText), String)
         l_LastLength = l_StringClass.TextLineSeparate(l_CBText)
-        ReDim l_readText(l_LastLength)
         ' l_readText takes the clipboard lines from g_TextLine right after TextLineSeparate.
         ' From CursorPositionGet on, g_TextLine is read as the memo's lines, so this step must
         ' come first.
@@ -774,9 +773,9 @@ Partial Public Class MainForm
         ' plus the clipboard's last line. Example: a 5-line memo (last index 4), the cursor on
         ' index 3 and 4 clipboard lines (last index 3) give 3 + 3 = 6, so 7 lines are built.
         If l_EndAddress > l_LastLength + l_Address Then
-          l_SrcLine = l_EndAddress
+          l_OutLastLine = l_EndAddress
         Else
-          l_SrcLine = l_LastLength + l_Address
+          l_OutLastLine = l_LastLength + l_Address
         End If
 
         Select Case p_SwitchFLG
@@ -787,18 +786,18 @@ Partial Public Class MainForm
               l_StrAddress = l_StringClass.ByteNumber(g_TextLine(l_Address).Substring(0, l_StrAddress), "Shift-JIS")
             End If
             l_StringClass.LeftRightParts(MemoBox.Text, l_StrAddress, l_LeftStr, l_RightStr)
-            l_LR = Split(l_LeftStr, vbNewLine, -1)
-            l_PasteText = Split(l_RightStr, vbNewLine, -1)
+            l_LeftLines = Split(l_LeftStr, vbNewLine, -1)
+            l_RightLines = Split(l_RightStr, vbNewLine, -1)
         End Select
 
-        For l_Do = 0 To l_SrcLine
+        For l_Do = 0 To l_OutLastLine
           Select Case p_SwitchFLG
             ' From the cursor line on, mode 0 puts each clipboard line before the memo line and
             ' mode 1 puts it after. Past the memo's end, only clipboard lines remain.
             Case 0
-              If l_DestLine <= l_LastLength And l_Do >= l_Address Then
-                l_OutText.Append(l_readText(l_DestLine))
-                l_DestLine += 1
+              If l_CBLine <= l_LastLength And l_Do >= l_Address Then
+                l_OutText.Append(l_readText(l_CBLine))
+                l_CBLine += 1
               End If
               If l_Do <= l_EndAddress Then
                 l_OutText.Append(g_TextLine(l_Do))
@@ -807,27 +806,27 @@ Partial Public Class MainForm
               If l_Do <= l_EndAddress Then
                 l_OutText.Append(g_TextLine(l_Do))
               End If
-              If l_DestLine <= l_LastLength And l_Do >= l_Address Then
-                l_OutText.Append(l_readText(l_DestLine))
-                l_DestLine += 1
+              If l_CBLine <= l_LastLength And l_Do >= l_Address Then
+                l_OutText.Append(l_readText(l_CBLine))
+                l_CBLine += 1
               End If
             ' Pieces with the same index are joined in this order: left-part line, clipboard
             ' line (from the cursor line on), right-part line.
             Case 2
-              If l_Do <= UBound(l_LR) Then
-                l_OutText.Append(l_LR(l_Do))
+              If l_Do <= UBound(l_LeftLines) Then
+                l_OutText.Append(l_LeftLines(l_Do))
               End If
-              If l_DestLine <= l_LastLength And l_Do >= l_Address Then
-                l_OutText.Append(l_readText(l_DestLine))
-                l_DestLine += 1
+              If l_CBLine <= l_LastLength And l_Do >= l_Address Then
+                l_OutText.Append(l_readText(l_CBLine))
+                l_CBLine += 1
               End If
-              If l_Do <= UBound(l_PasteText) Then
-                l_OutText.Append(l_PasteText(l_Do))
+              If l_Do <= UBound(l_RightLines) Then
+                l_OutText.Append(l_RightLines(l_Do))
               End If
           End Select
 
           ' vbCrLf goes only between lines, so no trailing line break is added.
-          If l_Do < l_SrcLine Then
+          If l_Do < l_OutLastLine Then
             l_OutText.Append(vbCrLf)
           End If
         Next l_Do
