@@ -5,12 +5,11 @@ Public Class BrowserForm
     Dim f_ResizeFLG As Boolean = True          'サイズ変更中フラグ（初期設定ＯＮ）
     Dim f_BrowserFormWidth As Integer = 600    'ブラウザー初期起動サイズ
     ''' <summary>
-    ''' Holds the index of the last tab, not the count. It is 0 with one tab and -1 while tabs are
-    ''' being rebuilt.
+    ''' Holds the index of the last tab. It is 0 with one tab and -1 while tabs are being rebuilt.
     ''' </summary>
-    Dim f_TabCount As Integer = 0           'タブ枚数
+    Dim f_LastTabIndex As Integer = 0           '最終タブ番号
     ''' <summary>
-    ''' Index matches tab index, so the array length is always f_TabCount + 1. SelectedIndexChanged
+    ''' Index matches tab index, so the array length is always f_LastTabIndex + 1. SelectedIndexChanged
     ''' navigates from this array, so it must be grown before a new tab is selected.
     ''' </summary>
     Dim f_TabUrlInfo(0) As String           'タブ側で記録しておくURL情報（タブ閉じる動作時に二重読込がおきない様にする）
@@ -24,7 +23,7 @@ Public Class BrowserForm
 #Region "フォームロード"
 
     ''' <summary>
-    ''' f_TabCount is 0 here, so the first tab is named "Web1", and its URL is stored before
+    ''' f_LastTabIndex is 0 here, so the first tab is named "Web1", and its URL is stored before
     ''' navigating.
     ''' </summary>
     Private Sub BrowserForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -38,12 +37,12 @@ Public Class BrowserForm
         AddHandler WebBrowser.VisibleChanged, AddressOf WebBrowser_VisibleChanged
         '
         'タイトル
-        Me.WebTabControl.SelectedTab.Text = fc_TabName & f_TabCount + 1        'Selectedタブをあわせて書き換える
+        Me.WebTabControl.SelectedTab.Text = fc_TabName & f_LastTabIndex + 1        'Selectedタブをあわせて書き換える
         '
         'WEBブラウザーホーム画面表示
         '
         'タブ側で記録
-        f_TabUrlInfo(f_TabCount) = g_WebAddress
+        f_TabUrlInfo(f_LastTabIndex) = g_WebAddress
         'ＵＲＬ遷移
         WebBrowser.Navigate(g_WebAddress)
         '
@@ -67,25 +66,25 @@ Public Class BrowserForm
     ''' </summary>
     Private Sub BrowserForm_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Resize
         '
-        Dim l_NewTabWidth As Integer
-        Dim l_ClientMinimumHeight As Integer
+        Dim l_BorderWidth As Integer
+        Dim l_MinimumWindowHeight As Integer
         '
         'ウィンドウサイズ制御
-        l_NewTabWidth = SystemInformation.FrameBorderSize.Width * 2
-        l_ClientMinimumHeight = SystemInformation.MinimumWindowSize.Height
+        l_BorderWidth = SystemInformation.FrameBorderSize.Width * 2
+        l_MinimumWindowHeight = SystemInformation.MinimumWindowSize.Height
         '
         'タブコントロール
-        Me.WebTabControl.Size = New System.Drawing.Size(Size.Width - l_NewTabWidth, WebTabControl.Size.Height)
+        Me.WebTabControl.Size = New System.Drawing.Size(Size.Width - l_BorderWidth, WebTabControl.Size.Height)
         'ブラウザ本体
-        Me.WebBrowser.Size = New System.Drawing.Size(Size.Width - l_NewTabWidth, Size.Height - (l_ClientMinimumHeight + WebBrowser.Location.Y))
+        Me.WebBrowser.Size = New System.Drawing.Size(Size.Width - l_BorderWidth, Size.Height - (l_MinimumWindowHeight + WebBrowser.Location.Y))
         '
         '本体移動ボタン
         If Size.Width > f_BrowserFormWidth Then
             '最大時
-            Me.ChangeButton.Location = New System.Drawing.Point(Size.Width - (l_NewTabWidth + ChangeButton.Size.Width), 0)
+            Me.ChangeButton.Location = New System.Drawing.Point(Size.Width - (l_BorderWidth + ChangeButton.Size.Width), 0)
         Else
             '非最大時
-            Me.ChangeButton.Location = New System.Drawing.Point(f_BrowserFormWidth - (l_NewTabWidth + ChangeButton.Size.Width), 0)
+            Me.ChangeButton.Location = New System.Drawing.Point(f_BrowserFormWidth - (l_BorderWidth + ChangeButton.Size.Width), 0)
         End If
 
     End Sub
@@ -196,11 +195,9 @@ Public Class BrowserForm
         '
         Dim l_OutputString As String = ""
         Dim l_CommonClass As New CommonClass
-        ' A local copy is used, so the dialog never changes f_NoMoveNewOpen.
-        Dim l_NoMoveNewOpen As Boolean = f_NoMoveNewOpen
         '
         'ユーザーに入力をさせる
-        If l_CommonClass.StrInputBox("新しいタブで開きたいＵＲＬを入力して下さい", "新しいタブで開く", l_OutputString, g_WebHomeAddress, False, True, False, "", Me, , , , , , False, True, "新しいウィンドウで開く", l_NoMoveNewOpen) Then
+        If l_CommonClass.StrInputBox("新しいタブで開きたいＵＲＬを入力して下さい", "新しいタブで開く", l_OutputString, g_WebHomeAddress, False, True, False, "", Me, , , , , , False, True, "新しいウィンドウで開く", f_NoMoveNewOpen) Then
             If g_WideUseCheck Then
                 '
                 '新しいウィンドウ
@@ -226,16 +223,16 @@ Public Class BrowserForm
         Dim l_CommonClass As New CommonClass
         Dim i As Integer = 0
         Dim l_TabCount As Integer = WebTabControl.TabCount
-        Dim l_LibIN As String = ""
-        Dim l_LibINSplit As String = "/"
+        Dim l_CloseTabNo As String = ""
+        Dim l_OrChar As String = "/"
         Dim l_Split() As String
-        Dim l_DebCount As Boolean
+        Dim l_CloseTabFLG As Boolean
         Dim intBuff As Integer = 0
         Dim l_TabUrlBuff() As String
         '
-        If l_CommonClass.StrInputBox("何番のタブ（Web）を閉じますか？" & vbCrLf & vbCrLf & "＜補足説明＞" & vbCrLf & "・ＯＲ条件指定で複数タブを閉じる事が可能" & vbCrLf & "・開いている最大タブ数より大きい数字を入力すると全てのタブを閉じる事が可能", "指定タブを閉じる", l_LibIN, (WebTabControl.SelectedIndex + 1), False, True, False, "", Me, 0, True, l_LibINSplit) Then
+        If l_CommonClass.StrInputBox("何番のタブ（Web）を閉じますか？" & vbCrLf & vbCrLf & "＜補足説明＞" & vbCrLf & "・ＯＲ条件指定で複数タブを閉じる事が可能" & vbCrLf & "・開いている最大タブ数より大きい数字を入力すると全てのタブを閉じる事が可能", "指定タブを閉じる", l_CloseTabNo, (WebTabControl.SelectedIndex + 1), False, True, False, "", Me, 0, True, l_OrChar) Then
             'タブ配列登録（重複対応のため）
-            l_Split = Split(l_LibIN, l_LibINSplit)
+            l_Split = Split(l_CloseTabNo, l_OrChar)
             'チェック体制・・
             For i = 0 To UBound(l_Split)
                 '数値判定
@@ -244,13 +241,13 @@ Public Class BrowserForm
                         l_CommonClass.ErrorMsgOut("１以上を入力して下さい", "めもめも４")
                         Exit Sub
                     Else
-                        ' f_TabCount + 1 is the number of open tabs, so with 3 tabs an entry of 5
+                        ' f_LastTabIndex + 1 is the number of open tabs, so with 3 tabs an entry of 5
                         ' offers to close all. If accepted, the list is replaced with 1, 2, 3.
-                        If CInt(l_Split(i)) > f_TabCount + 1 Then
+                        If CInt(l_Split(i)) > f_LastTabIndex + 1 Then
                             '全部
                             If l_CommonClass.TwoSelectBox("全てのタブを閉じますか？", "めもめも４") Then
                                 Erase l_Split
-                                For intBuff = 1 To f_TabCount + 1
+                                For intBuff = 1 To f_LastTabIndex + 1
                                     ReDim Preserve l_Split(intBuff - 1)
                                     l_Split(intBuff - 1) = intBuff
                                 Next
@@ -270,7 +267,7 @@ Public Class BrowserForm
             NewTabMoveCheck.Checked = True
             ' Set to -1 so the first NewTabWebOpen raises it to 0, and the first restored tab
             ' becomes index 0, "Web1".
-            f_TabCount = -1
+            f_LastTabIndex = -1
             '
             'タブ記録削除
             l_TabUrlBuff = f_TabUrlInfo
@@ -289,23 +286,23 @@ Public Class BrowserForm
             For intBuff = 0 To UBound(l_TabUrlBuff)
 
                 'チェックフラグ初期化
-                l_DebCount = False
+                l_CloseTabFLG = False
                 ' Tab numbers are 1-based, while intBuff is the 0-based old index.
                 For i = 0 To UBound(l_Split)
                     If CInt(l_Split(i)) = intBuff + 1 Then
-                        l_DebCount = True
+                        l_CloseTabFLG = True
                         Exit For
                     End If
                 Next
                 '
-                If Not l_DebCount Then
+                If Not l_CloseTabFLG Then
                     '設置
                     NewTabWebOpen(l_TabUrlBuff(intBuff))
                 End If
             Next
             '
             'タブが全て削除された時
-            If f_TabCount < 0 Then
+            If f_LastTabIndex < 0 Then
                 ' If nothing was restored, either close the form or reopen the home page, so that
                 ' SelectedTab is never missing afterwards.
                 If l_CommonClass.TwoSelectBox("ブラウザを閉じますか？", "めもめも４") Then
@@ -325,7 +322,7 @@ Public Class BrowserForm
     ''' Bound to Click, not CheckedChanged, so setting Checked in code does not open the
     ''' confirmation dialog.
     ''' </summary>
-    Private Sub NewTabMoveCheck_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewTabMoveCheck.Click
+    Private Sub NewTabMoveCheck_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewTabMoveCheck.Click
         '
         Dim l_CommonClass As New CommonClass
         '
@@ -443,20 +440,20 @@ Public Class BrowserForm
         'タブ増やす
         WebTabControl.TabPages.Add(l_TabPage)
         ' Incremented before ReDim so the array grows to the new last index.
-        f_TabCount = f_TabCount + 1
+        f_LastTabIndex = f_LastTabIndex + 1
 
         'タブ記録を増やす
-        ReDim Preserve f_TabUrlInfo(f_TabCount)
+        ReDim Preserve f_TabUrlInfo(f_LastTabIndex)
         'タブを記録しておく
-        f_TabUrlInfo(f_TabCount) = p_TargetUrl
+        f_TabUrlInfo(f_LastTabIndex) = p_TargetUrl
         '指定ＵＲＬを読み込む
         If NewTabMoveCheck.Checked Then
             With WebTabControl
                 '新しいタブに移動TRUEの時
                 'タブを現在作ったタブ表示にする
-                .SelectedIndex = f_TabCount
+                .SelectedIndex = f_LastTabIndex
                 'そのタブタイトル
-                .SelectedTab.Text = fc_TabName & f_TabCount + 1
+                .SelectedTab.Text = fc_TabName & f_LastTabIndex + 1
                 'そのタブカーソルを当てた時の反応
                 If g_ScrnTitleSize = 0 Then
                     .SelectedTab.ToolTipText = p_TargetUrl
@@ -472,7 +469,7 @@ Public Class BrowserForm
         Else
             ' The tab is only labelled here. The browser keeps its current page, and the stored
             ' URL loads when the tab is later selected.
-            With WebTabControl.TabPages.Item(f_TabCount)
+            With WebTabControl.TabPages.Item(f_LastTabIndex)
                 '新しいタブに移動FALSEの時
                 'そのタブカーソルを当てた時の反応
                 If g_ScrnTitleSize = 0 Then
@@ -481,7 +478,7 @@ Public Class BrowserForm
                     .ToolTipText = "⇒" & Microsoft.VisualBasic.Right(p_TargetUrl, g_ScrnTitleSize)
                 End If
                 'タイトル
-                .Text = fc_TabName & f_TabCount + 1
+                .Text = fc_TabName & f_LastTabIndex + 1
             End With
             '
         End If

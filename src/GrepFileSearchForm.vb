@@ -46,8 +46,6 @@ Public Class GrepFileSearchForm
     Private Sub GrepFileSearchForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) _
                 Handles MyBase.Load
 
-        Dim o_String As New StringClass
-
         ' Index 0 holds the search type name, so the title becomes that name followed by "条件入力".
         Me.Text = g_GrepFileSearchFormInfo(0) & "条件入力"
 
@@ -776,7 +774,7 @@ Public Class GrepFileSearchForm
                 ' Capping at 2,147,483,647, which is Integer.MaxValue, keeps the CInt below inside
                 ' the Integer range.
                 If o_String.MaxIntegerCheck(g_GrepFileSearchFormInfo(9)) = True Then
-                    g_GrepFileSearchFormInfo(9) = "2,147,483,647"
+                    g_GrepFileSearchFormInfo(9) = c_MaxIntVal
                 End If
 
                 ' The capped value is filtered again, like user input, before IsNumeric and CInt.

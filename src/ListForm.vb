@@ -25,8 +25,6 @@ Public Class ListForm
 
         Dim wkComClass As New CommonClass   '共通処理クラス
         Dim wkAddMojiNo As Integer '文字列増加分
-        Dim wkLocation As Point     'ロケーション
-        Dim wkSize As System.Drawing.Size   'サイズ
 
         wkAddMojiNo = 0   '文字列増加分を初期化
 
@@ -146,7 +144,7 @@ Public Class ListForm
             If g_SourceForm = "MainForm.AllWindowMenu" Then    '全面指定リストの場合
                 ' "* " marks a page with unsaved changes. Two spaces keep unchanged pages aligned.
                 ' Numbers are zero-padded to the width of f_ListMax, so 10 pages give "01".
-                If g_TxtChg(wkNo) = 1 Then  'テキストの内容が変更されているか
+                If g_TxtChg(wkNo) = FLG_ON Then  'テキストの内容が変更されているか
                     wkPageNo = "* " & wkNo.ToString.PadLeft(f_ListMax.ToString.Length, "0") & fc_Delimiter  '最大桁数に合わせて0を先頭につける
                 Else
                     wkPageNo = "  " & wkNo.ToString.PadLeft(f_ListMax.ToString.Length, "0") & fc_Delimiter   '最大桁数に合わせて0を先頭につける
@@ -294,8 +292,6 @@ Public Class ListForm
         Dim wkBigSmallCheck As Boolean = False
         Dim wkBuff As String
 
-        Dim wkStrClass As New StringClass   'バイト数取得等用
-
         ' Search starts at the selected row itself and runs forward to the last entry without
         ' wrapping. Repeating it without moving the selection finds the same row again.
         wkIndex = TextList.SelectedIndex + 1
@@ -426,7 +422,7 @@ Public Class ListForm
                               ByVal e As System.EventArgs) Handles AllButton.Click
 
         ' Checks all ten boxes unless all ten are already checked, in which case all are cleared.
-        If CountCheckBoxOnOff(True) < 10 Then
+        If CountCheckBoxOnOff(True) < c_MaxWndws Then
             Call CheckBoxSetOnOff(True)
         Else
             Call CheckBoxSetOnOff(False)
@@ -454,7 +450,7 @@ Public Class ListForm
                 ' and a new file is started.
                 If wkComClass.TwoSelectBox("選択した面をクリアしますか？", "めもめも４") Then
                     '10面から１面
-                    For wkNo = 10 To 1 Step -1
+                    For wkNo = c_MaxWndws To 1 Step -1
                         'チェックされていれば
                         If wkSelectNumbers(wkNo) = 1 Then
                             ' Set only while clearing one page.
@@ -657,7 +653,7 @@ Public Class ListForm
         ' directly, so callers test p_HitNo(1) to p_HitNo(10).
         p_HitNo = Nothing              'ゼロに初期化
         '１０面にしたので配列が０−９では短い
-        ReDim p_HitNo(10)
+        ReDim p_HitNo(c_MaxWndws)
 
         For Each wkControl In ListCheckPanel.Controls
             If TypeOf wkControl Is CheckBox Then

@@ -96,7 +96,7 @@ Public Class OptionForm
         Me.WebHomeBox.Text = Start.g_WebHomeAddress
 
         'サブツールバーデフォルト発生時
-        If Start.g_SubToolBarFLG = 0 Then
+        If Start.g_SubToolBarFLG = FLG_OFF Then
 
             'サブツールバー無チェックボックスセット
             Me.NoSubToolRadio.Checked = True
@@ -452,13 +452,13 @@ Public Class OptionForm
 
             'サブツールバー無印発生時
             'サブツールバー表示設定
-            Start.g_SubToolBarFLG = 0
+            Start.g_SubToolBarFLG = FLG_OFF
 
         ElseIf Me.YesSubToolRadio.Checked Then
 
             'サブツールバー有
             'サブツールバー表示設定
-            Start.g_SubToolBarFLG = 1
+            Start.g_SubToolBarFLG = FLG_ON
 
 
         End If
@@ -904,7 +904,7 @@ Public Class OptionForm
     '' </summary>
     '' <param name="sender"></param>
     '' <param name="e"></param>
-    Private Sub TextPartReadCheck_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextPartReadCheck.Click
+    Private Sub TextPartReadCheck_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextPartReadCheck.Click
 
         ' This handler is wired to Click, not CheckedChanged. Setting Checked in OptionForm_Load
         ' therefore shows no message. It runs after the click has already changed the state, so
@@ -1008,7 +1008,7 @@ Public Class OptionForm
 
             '2,147,483,647を超える場合
             '2,147,483,647を代入
-            Me.MaxSizeBox.Text = "2,147,483,647"
+            Me.MaxSizeBox.Text = c_MaxIntVal
 
         Else
 
@@ -1054,7 +1054,7 @@ Public Class OptionForm
 
             '2,147,483,647を超える場合
             '2,147,483,647を代入
-            Me.ScrnTitleSizeBox.Text = "2,147,483,647"
+            Me.ScrnTitleSizeBox.Text = c_MaxIntVal
 
         Else
 
@@ -1099,7 +1099,7 @@ Public Class OptionForm
 
             '2,147,483,647を超える場合
             '2,147,483,647を代入
-            Me.FromTargetLineBox.Text = "2,147,483,647"
+            Me.FromTargetLineBox.Text = c_MaxIntVal
 
         Else
 
@@ -1143,7 +1143,7 @@ Public Class OptionForm
 
             '2,147,483,647を超える場合
             '2,147,483,647を代入
-            Me.ToTargetLineBox.Text = "2,147,483,647"
+            Me.ToTargetLineBox.Text = c_MaxIntVal
 
         Else
 

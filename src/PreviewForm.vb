@@ -19,9 +19,9 @@ Public Class PreviewForm
 
     Private Sub PreviewForm_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Resize
         Dim borderWidth As Integer = SystemInformation.FrameBorderSize.Width * 2
-        Dim height As Integer = SystemInformation.MinimumWindowSize.Height
-        ' Height leaves room for the window frame and the toolbar row above the preview.
-        PrintPreviewControl.Size = New Size(Me.Size.Width - borderWidth, Me.Size.Height - (height + PrintPreviewControl.Location.Y))
+        Dim minWindowHeight As Integer = SystemInformation.MinimumWindowSize.Height
+        ' minWindowHeight leaves room for the window frame and the toolbar row above the preview.
+        PrintPreviewControl.Size = New Size(Me.Size.Width - borderWidth, Me.Size.Height - (minWindowHeight + PrintPreviewControl.Location.Y))
         ' Below 550 wide the page box stays put so it cannot slide over the page-count label
         ' ending at x 455.
         If Me.Size.Width > 550 Then

@@ -90,7 +90,7 @@ Public Class SearchForm
 
             ' CInt rounds a fraction, so "2.5" becomes 2. A value beyond the Integer range is taken
             ' as the nearest Integer, so a huge count jumps as far as the text goes.
-            p_POS = Int(CInt(Math.Max(Math.Min(CDbl(SearchCombo.Text), Integer.MaxValue), Integer.MinValue)))
+            p_POS = CInt(Math.Max(Math.Min(CDbl(SearchCombo.Text), Integer.MaxValue), Integer.MinValue))
 
             If HeadRadio.Checked Then
                 CursorJump(0, p_POS)
@@ -220,10 +220,9 @@ Public Class SearchForm
 
     Private Sub RepFullButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles RepFullButton.Click
         Dim p_CommonClass As New CommonClass()
-        Dim p_StringClass As New StringClass()
 
-        Dim p_Flg As Boolean, p_POS() As Integer = {0, 0, 0}, p_Count As Integer = 0
-        Dim p_IrekaeText As String, p_Sb As System.Text.StringBuilder, p_WORK As String
+        Dim p_POS() As Integer = {0, 0, 0}, p_Count As Integer = 0
+        Dim p_IrekaeText As String, p_Sb As System.Text.StringBuilder
         Dim p_SearchText As String = Start.SearchForm1.SearchCombo.Text
 
         Dim p_SeekPos As Integer = 0, p_InterruptFLG As Boolean = False
@@ -371,7 +370,7 @@ Public Class SearchForm
                         End If
 
                         Start.g_MainStatusBarMSG(0) = "｛文字列一括置換中｝" & p_CommonClass.ProgressStateDisp(p_SeekPos, Start.MainForm1.MemoBox.Text.Length)
-                        p_CommonClass.InterruptProc(5000)
+                        p_CommonClass.InterruptProc(c_StandardWaitTime)
 
                         If Start.g_TranCancelFLG = True Then
 
