@@ -21,7 +21,7 @@ Public Class CommonClass
     ''' </summary>
     Sub GlobalInit()
         'めもめもグローバル変数初期化
-        G_FName(g_Index) = "" : G_Text(g_Index) = "" : G_Cursor(g_Index) = 0
+        g_FName(g_Index) = "" : g_Text(g_Index) = "" : g_Cursor(g_Index) = 0
     End Sub
 
     ''' <summary>
@@ -115,24 +115,24 @@ Public Class CommonClass
             Dim Millisecond As Integer = Math.Floor(Environment.TickCount / 100) * 100
             If Millisecond Mod p_mSecond = 0 Then
                 'ステータス経過時間表示
-                If G_MainStatusBarMSG(0) = "" Then
+                If g_MainStatusBarMSG(0) = "" Then
                     ' The timer start is stored inside the status text as "PastTimer", Chr(0),
                     ' start tick, Chr(0), message. The first call fixes the start time.
                     ' MainFormLockOnOff resets the array, so the next locked task starts a new
                     ' timer.
-                    G_MainStatusBarMSG(0) = "PastTimer" & Chr(0) & PastTimeGet(True) & Chr(0) & " 経過...　" & G_MainStatusBarMSG(1)
+                    g_MainStatusBarMSG(0) = "PastTimer" & Chr(0) & PastTimeGet(True) & Chr(0) & " 経過...　" & g_MainStatusBarMSG(1)
                 End If
 
-                Dim MsgSplit() As String = Split(G_MainStatusBarMSG(0), Chr(0))
+                Dim MsgSplit() As String = Split(g_MainStatusBarMSG(0), Chr(0))
                 If UBound(MsgSplit) >= 2 Then
                     '処理中断選択
-                    If G_TranCancelFLG = True Then
+                    If g_TranCancelFLG = True Then
                         ' End stops the process at once. Declining only resets the cancel flag,
                         ' and processing continues.
                         If TwoSelectBox("現在の処理を中断し、めもめも４を終了しますか？") = True Then
                             End
                         Else
-                            G_TranCancelFLG = False
+                            g_TranCancelFLG = False
                         End If
                     End If
 
@@ -274,7 +274,7 @@ Public Class CommonClass
         ' Pages are 1 to 10; index 0 is not checked. A page counts as free only with no file name
         ' and no unsaved change.
         For i = 1 To c_MaxWndws
-            If G_FName(i) = "" And G_TxtChg(i) = FLG_OFF Then
+            If g_FName(i) = "" And g_TxtChg(i) = FLG_OFF Then
                 JudgeFLG = True
                 Exit For
             End If
@@ -454,7 +454,7 @@ Public Class CommonClass
         Dim SearchLoop As Integer = 0
         Dim TopFLG As Boolean = MainForm1.TopMost
 
-        G_Text(g_Index) = MainForm1.MemoBox.Text
+        g_Text(g_Index) = MainForm1.MemoBox.Text
         If g_SrchFLG = False Then
             MainForm1.AddOwnedForm(SearchForm1)
             ' The search form is owned and shown only once; later calls just make it visible
@@ -771,13 +771,13 @@ Public Class CommonClass
         EffectDecide()
     End Sub
 
-    Sub WebNewWindowOpen(ByVal P_URLStr As String)
+    Sub WebNewWindowOpen(ByVal p_URLStr As String)
         'WEBブラウザを起動
         '起動時にWEBサイトのアドレスを引き渡す
         Dim BrowserForm1 As New BrowserForm
         ' Each call creates a new browser form. The address is handed over only through
-        ' G_WebAddress.
-        G_WebAddress = P_URLStr
+        ' g_WebAddress.
+        g_WebAddress = p_URLStr
         BrowserForm1.Show()
     End Sub
 
@@ -801,12 +801,12 @@ Public Class CommonClass
         If g_SrchFLG = True Then SearchForm1.Visible = False
 
         'ステータスバー表示初期化
-        G_MainStatusBarMSG = PGMVAL
+        g_MainStatusBarMSG = PGMVAL
         ' Resetting the status array to two empty strings drops any stored timer start, and both
         ' cancel flags are cleared.
         MainForm1.MainStatusBar.Text = ""
         'フォーム関係状態変数初期化
-        G_TranCancelFLGBK = False : g_TranCancelFLG = False
+        g_TranCancelFLGBK = False : g_TranCancelFLG = False
         'メイン画面をアクティブ化
         MainForm1.Activate()
     End Sub
@@ -845,7 +845,7 @@ Public Class CommonClass
     End Function
 
     ''' <summary>
-    ''' Values reach InputForm only through the G_Input globals and G_Or/G_And fields. The owner is
+    ''' Values reach InputForm only through the g_Input globals and g_Or/g_And fields. The owner is
     ''' p_FormObj, or MainForm1 when it is Nothing. On success p_InputInt, p_OrChar and p_AndChar
     ''' are written back, and the raw entered text goes to the history. On cancel or non-numeric
     ''' input they keep their old values and the function returns False.
@@ -876,25 +876,25 @@ Public Class CommonClass
                     f_InputForm.InputLabel.ForeColor = Color.White
             End Select
 
-            G_InputMsg = p_InputMsg : G_InputTitle = p_InputTitle : G_InputStr = p_InitStr
-            G_ReadOnlyFLG = p_ReadonlyFLG : G_OrBoxVisible = p_OrBoxVisible : G_OrChar = p_OrChar
-            G_AndBoxVisible = p_AndBoxVisible : G_AndChar = p_AndChar
-            G_BigSmallVisible = p_BigSmallVisible : G_WideUseVisible = p_WideUseVisible
+            g_InputMsg = p_InputMsg : g_InputTitle = p_InputTitle : g_InputStr = p_InitStr
+            g_ReadOnlyFLG = p_ReadonlyFLG : g_OrBoxVisible = p_OrBoxVisible : g_OrChar = p_OrChar
+            g_AndBoxVisible = p_AndBoxVisible : g_AndChar = p_AndChar
+            g_BigSmallVisible = p_BigSmallVisible : g_WideUseVisible = p_WideUseVisible
             If p_FormObj Is Nothing Then
                 Select Case f_InputForm.ShowDialog(MainForm1)
                     Case DialogResult.OK
-                        InputStrBK = G_InputStr
-                        G_InputStr = BKString.NotNumberExcept(G_InputStr)
+                        InputStrBK = g_InputStr
+                        g_InputStr = BKString.NotNumberExcept(g_InputStr)
                         ' When MaxIntegerCheck is True the text becomes Int32.MaxValue written with
                         ' commas. It then goes through NotNumberExcept again before IsNumeric.
-                        If BKString.MaxIntegerCheck(G_InputStr) = True Then
-                            G_InputStr = c_MaxIntVal
+                        If BKString.MaxIntegerCheck(g_InputStr) = True Then
+                            g_InputStr = c_MaxIntVal
                         End If
-                        G_InputStr = BKString.NotNumberExcept(G_InputStr)
-                        If IsNumeric(G_InputStr) Then
-                            p_OrChar = G_OrChar : p_AndChar = G_AndChar
-                            p_InputInt = Int(G_InputStr)
-                            If p_HistoryFLG = True Then BKString.TextHistoryControl(InputStrBK, G_InputHistory)
+                        g_InputStr = BKString.NotNumberExcept(g_InputStr)
+                        If IsNumeric(g_InputStr) Then
+                            p_OrChar = g_OrChar : p_AndChar = g_AndChar
+                            p_InputInt = Int(g_InputStr)
+                            If p_HistoryFLG = True Then BKString.TextHistoryControl(InputStrBK, g_InputHistory)
                             Return True
                         Else
                             ' After this message control falls out of the Select, and the function
@@ -907,16 +907,16 @@ Public Class CommonClass
             Else
                 Select Case f_InputForm.ShowDialog(p_FormObj)
                     Case DialogResult.OK
-                        InputStrBK = G_InputStr
-                        G_InputStr = BKString.NotNumberExcept(G_InputStr)
-                        If BKString.MaxIntegerCheck(G_InputStr) = True Then
-                            G_InputStr = c_MaxIntVal
+                        InputStrBK = g_InputStr
+                        g_InputStr = BKString.NotNumberExcept(g_InputStr)
+                        If BKString.MaxIntegerCheck(g_InputStr) = True Then
+                            g_InputStr = c_MaxIntVal
                         End If
-                        G_InputStr = BKString.NotNumberExcept(G_InputStr)
-                        If IsNumeric(G_InputStr) Then
-                            p_OrChar = G_OrChar : p_AndChar = G_AndChar
-                            p_InputInt = Int(G_InputStr)
-                            If p_HistoryFLG = True Then BKString.TextHistoryControl(InputStrBK, G_InputHistory)
+                        g_InputStr = BKString.NotNumberExcept(g_InputStr)
+                        If IsNumeric(g_InputStr) Then
+                            p_OrChar = g_OrChar : p_AndChar = g_AndChar
+                            p_InputInt = Int(g_InputStr)
+                            If p_HistoryFLG = True Then BKString.TextHistoryControl(InputStrBK, g_InputHistory)
                             Return True
                         Else
                             ErrorMsgOut("数値を入力して下さい")
@@ -957,15 +957,15 @@ Public Class CommonClass
                 Case Else
                     f_InputForm.InputLabel.ForeColor = Color.White
             End Select
-            G_InputMsg = p_InputMsg : G_InputTitle = p_InputTitle : G_InputStr = p_InitStr
-            G_ReadOnlyFLG = p_ReadonlyFLG : G_OrBoxVisible = p_OrBoxVisible : G_OrChar = p_OrChar
-            G_AndBoxVisible = p_AndBoxVisible : G_AndChar = p_AndChar
-            G_BigSmallVisible = p_BigSmallVisible : G_WideUseVisible = p_WideUseVisible
+            g_InputMsg = p_InputMsg : g_InputTitle = p_InputTitle : g_InputStr = p_InitStr
+            g_ReadOnlyFLG = p_ReadonlyFLG : g_OrBoxVisible = p_OrBoxVisible : g_OrChar = p_OrChar
+            g_AndBoxVisible = p_AndBoxVisible : g_AndChar = p_AndChar
+            g_BigSmallVisible = p_BigSmallVisible : g_WideUseVisible = p_WideUseVisible
             If p_FormObj Is Nothing Then
                 Select Case f_InputForm.ShowDialog(MainForm1)
                     Case DialogResult.OK
-                        p_OrChar = G_OrChar : p_AndChar = G_AndChar : p_InputStr = G_InputStr
-                        If p_HistoryFLG = True Then BKString.TextHistoryControl(G_InputStr, G_InputHistory)
+                        p_OrChar = g_OrChar : p_AndChar = g_AndChar : p_InputStr = g_InputStr
+                        If p_HistoryFLG = True Then BKString.TextHistoryControl(g_InputStr, g_InputHistory)
                         Return True
                     Case Else
                         Return False
@@ -973,8 +973,8 @@ Public Class CommonClass
             Else
                 Select Case f_InputForm.ShowDialog(p_FormObj)
                     Case DialogResult.OK
-                        p_OrChar = G_OrChar : p_AndChar = G_AndChar : p_InputStr = G_InputStr
-                        If p_HistoryFLG = True Then BKString.TextHistoryControl(G_InputStr, G_InputHistory)
+                        p_OrChar = g_OrChar : p_AndChar = g_AndChar : p_InputStr = g_InputStr
+                        If p_HistoryFLG = True Then BKString.TextHistoryControl(g_InputStr, g_InputHistory)
                         Return True
                     Case Else
                         Return False
@@ -1126,9 +1126,7 @@ Public Class CommonClass
         Dim TxtChgBK As Integer
 
         ' The page's changed flag is read before the Text assignment and caret move, then put back
-        ' afterwards. Whatever the change events do, loading a page leaves the flag as it was. VB
-        ' names are case-insensitive, so g_TxtChg and G_TxtChg are the same array, as are
-        ' g_Text/G_Text.
+        ' afterwards. Whatever the change events do, loading a page leaves the flag as it was.
         TxtChgBK = g_TxtChg(g_Index)
         With MainForm1
             '各ウィンドウの状態を表示
@@ -1169,25 +1167,25 @@ Public Class CommonClass
         Dim ChangeMark As String = ""
         Dim i As Integer = 0
 
-        If G_FName(g_Index) <> "" Then
+        If g_FName(g_Index) <> "" Then
             BookMark = "+"
         End If
 
         '未保存状態印
-        If G_TxtChg(g_Index) = FLG_ON Then
+        If g_TxtChg(g_Index) = FLG_ON Then
             ChangeMark = " *"
         End If
 
         With MainForm1
-            If G_FName(g_Index) = "" Then
+            If g_FName(g_Index) = "" Then
                 .Text = "めもめも４ [ " & g_Index & " ]" & ChangeMark
             Else
                 'ファイル名全体を表示
                 If g_ScrnTitleSize = 0 Then
-                    .Text = "めもめも４ [ " & g_Index & " ] (" & G_FName(g_Index) & ")" & ChangeMark
+                    .Text = "めもめも４ [ " & g_Index & " ] (" & g_FName(g_Index) & ")" & ChangeMark
                 Else
                     .Text = "めもめも４ [ " & g_Index & " ] (⇒" & _
-                            Microsoft.VisualBasic.Right(G_FName(g_Index), g_ScrnTitleSize) & ")" & ChangeMark
+                            Microsoft.VisualBasic.Right(g_FName(g_Index), g_ScrnTitleSize) & ")" & ChangeMark
                 End If
             End If
 
@@ -1200,7 +1198,7 @@ Public Class CommonClass
 
             ' An unused page shows its plain title. Otherwise a leading "+" marks a file and a
             ' trailing " *" marks unsaved changes, and the tooltip repeats the window title.
-            If G_FName(g_Index) = "" And ChangeMark = "" Then
+            If g_FName(g_Index) = "" And ChangeMark = "" Then
                 .MemoTabControl.SelectedIndex = g_Index - 1
                 .MemoTabControl.SelectedTab.ToolTipText = ""
                 .MemoTabControl.SelectedTab.Text = StrConv(g_MemoTabTitle(g_Index - 1), VbStrConv.Wide)
@@ -1224,7 +1222,7 @@ Public Class CommonClass
             For WndwLoop = 1 To c_MaxWndws
                 ' Same in-use rule as FreeWndwJudge: a page is checked when it has a file name or
                 ' unsaved change.
-                If G_FName(WndwLoop) <> "" Or G_TxtChg(WndwLoop) = FLG_ON Then
+                If g_FName(WndwLoop) <> "" Or g_TxtChg(WndwLoop) = FLG_ON Then
                     Select Case WndwLoop
                         Case 1
                             .No1Menu.Checked = True
@@ -1268,7 +1266,7 @@ Public Class CommonClass
                     ' The target must be unused (no file name and no unsaved change). It may be
                     ' the current page only when p_SameFLG is True; its whole text is then
                     ' replaced.
-                    If (p_SameFLG = True Or OutIndex <> g_Index) And G_FName(OutIndex) = "" And G_TxtChg(OutIndex) = FLG_OFF Then
+                    If (p_SameFLG = True Or OutIndex <> g_Index) And g_FName(OutIndex) = "" And g_TxtChg(OutIndex) = FLG_OFF Then
                         NextFLG = 1
 
                         WndwChange(OutIndex)
