@@ -2,7 +2,7 @@ Imports System.Reflection
 Imports System.Text
 Imports System.Threading
 
-''' <summary>The File menu's jobs (issue 4): new, open, reopen, partial read, history, save, code and
+''' <summary>The File menu's jobs: new, open, reopen, partial read, history, save, code and
 ''' binary mode, page setup, preview, print, close, the command line and drag and drop.</summary>
 Public Class FileMenuTests
     Private Shared ReadOnly Dir As String = CreateDir()

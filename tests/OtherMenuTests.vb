@@ -1,7 +1,7 @@
 Imports System.Threading
 Imports System.Text
 
-''' <summary>Issue 3: MemoBox events, the Other menu, the tray icon, file operations and key sending.</summary>
+''' <summary>MemoBox events, the Other menu, the tray icon, file operations and key sending.</summary>
 Public Class OtherMenuTests
     Private Shared ReadOnly Dir As String = Path.Combine(Path.GetTempPath(), "memo4-other")
 
@@ -318,7 +318,7 @@ Public Class OtherMenuTests
         End Try
     End Sub
 
-    ''' <summary>Issue 10: after a question of the key sending, the keys that follow reach the window in front.</summary>
+    ''' <summary>After a question of the key sending, the keys that follow reach the window in front.</summary>
     <Fact>
     Public Sub KeySendingTypesAPlainScriptAfterTheStartQuestion()
         Try

@@ -545,7 +545,7 @@ Public Class ViewWindowTests
         Assert.Equal("ウィンドウを常に最前面に表示", Run(Function() Main.MainStatusBar.Text))
     End Sub
 
-    ''' <summary>Issue 11: each dialog opens with its OK (AcceptButton) and Cancel buttons inside its client area.</summary>
+    ''' <summary>Each dialog opens with its OK (AcceptButton) and Cancel buttons inside its client area.</summary>
     <Fact>
     Public Sub DialogsShowTheirOkAndCancelButtonsWhole()
         g_FormatHistory(1) = "ＭＳ ゴシック,9,0,000000,FFFFFF,"
