@@ -193,16 +193,16 @@ Partial Public Class MainForm
     '''   備考      :
     '''=========================================================================================
     Private Sub MainForm_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
-        Dim wCancel As Integer = 0
+        Dim wClosed As Integer = 0
 
         ' g_StsCtrl guards against prompting twice. CloseMenu_Click sets it to FLG_ON before
         ' calling MainFormClose, so a Closing event raised from that path skips its own prompt.
         If g_StsCtrl = FLG_OFF Then
             g_StsCtrl = FLG_ON
-            MainFormClose(wCancel)
-            ' When MainFormClose leaves wCancel at FLG_OFF, the close is stopped. The guard is
+            MainFormClose(wClosed)
+            ' When MainFormClose leaves wClosed at FLG_OFF, the close is stopped. The guard is
             ' released so a later close attempt prompts again.
-            If wCancel = FLG_OFF Then
+            If wClosed = FLG_OFF Then
                 e.Cancel = True
                 g_StsCtrl = FLG_OFF
             Else
@@ -956,14 +956,14 @@ Partial Public Class MainForm
     ' アプリケーションを閉じる
     Private Sub CloseMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CloseMenu.Click
         '---------- アプリケーションを閉じる処理に遷移
-        Dim wCancel As Integer = 0
+        Dim wClosed As Integer = 0
         ' The guard is set first so that the Closing event raised during MainFormClose does not
         ' run MainFormClose a second time.
         g_StsCtrl = FLG_ON
-        MainFormClose(wCancel)
+        MainFormClose(wClosed)
         ' The guard is released only when the close was cancelled, so the next attempt is handled
         ' normally.
-        If wCancel = FLG_OFF Then
+        If wClosed = FLG_OFF Then
             g_StsCtrl = FLG_OFF
         End If
 

@@ -666,18 +666,18 @@ Partial Public Class MainForm
 #End Region
 
 #Region "メイン画面を閉じる"
-  Private Sub MainFormClose(ByRef p_Val As Integer)
+  Private Sub MainFormClose(ByRef p_CloseFLG As Integer)
     Dim l_GenericClass As New CommonClass
     Dim l_Do As Integer
     Dim l_TextChk As Integer
     Dim l_SetupClass As New SetupClass
 
-    ' p_Val returns 1 only when Close was called.
-    p_Val = FLG_OFF
+    ' p_CloseFLG returns 1 only when Close was called.
+    p_CloseFLG = FLG_OFF
 
     l_TextChk = 0
 
-    ' A set lock password blocks closing, and p_Val stays 0.
+    ' A set lock password blocks closing, and p_CloseFLG stays 0.
     If g_LockPassWord <> "" Then
       l_GenericClass.ErrorMsgOut("セキュリティの解除が必要です", "めもめも４")
       Exit Sub
@@ -690,18 +690,18 @@ Partial Public Class MainForm
 
     If l_TextChk = 0 Then
       Me.Close() '終了時タイトル再表示対策（システム提供処理）
-      p_Val = FLG_ON
+      p_CloseFLG = FLG_ON
     Else
       If l_GenericClass.TwoSelectBox("編集中のテキストがありますが、" & vbCrLf & "終了して宜しいですか？", "めもめも４") = True Then
         Me.Close()
-        p_Val = FLG_ON
+        p_CloseFLG = FLG_ON
       End If
     End If
 
     ' Settings are written only after closing was accepted and only while g_ErrFLG is False.
     ' With saving off, the ini file is deleted instead. g_CurrntDir is joined to the file name
     ' with no separator added.
-    If p_Val = FLG_ON And g_ErrFLG = False Then
+    If p_CloseFLG = FLG_ON And g_ErrFLG = False Then
       If g_SetupSaveFLG = True Then
         l_SetupClass.SetUpSave()
       Else
