@@ -613,6 +613,7 @@ Public Class CommonClass
         Dim JudgeText As String
         Dim findText As String
         Dim StrLen As Integer
+        Dim StrBK As New StringClass
 
         JudgeText = MainForm1.MemoBox.Text
         findText = SearchForm1.SearchCombo.Text
@@ -628,8 +629,8 @@ Public Class CommonClass
             findText = findText.Replace("ﾟ", "ﾟ" & Chr(0)) : findText = findText.Replace("ﾞ", "ﾞ" & Chr(0))
             ' A mark joined to its kana keeps its null, a mark left on its own drops it, so
             ' positions still match the memo text.
-            JudgeText = System.Text.RegularExpressions.Regex.Replace(StrConv(JudgeText, VbStrConv.Wide), "([\u3099-\u309C])\x00", "$1")
-            findText = System.Text.RegularExpressions.Regex.Replace(StrConv(findText, VbStrConv.Wide), "([\u3099-\u309C])\x00", "$1")
+            JudgeText = StrBK.WideKeepPosition(JudgeText)
+            findText = StrBK.WideKeepPosition(findText)
         End If
 
         ' FindIndex(0) searches with the Chr(0) markers kept and FindIndex(1) with them removed.
@@ -678,6 +679,7 @@ Public Class CommonClass
         Dim JudgeText As String
         Dim findText As String
         Dim StrLen As Integer
+        Dim StrBK As New StringClass
 
         JudgeText = MainForm1.MemoBox.Text
         findText = SearchForm1.SearchCombo.Text
@@ -693,8 +695,8 @@ Public Class CommonClass
             findText = findText.Replace("ﾟ", "ﾟ" & Chr(0)) : findText = findText.Replace("ﾞ", "ﾞ" & Chr(0))
             ' A mark joined to its kana keeps its null, a mark left on its own drops it, so
             ' positions still match the memo text.
-            JudgeText = System.Text.RegularExpressions.Regex.Replace(StrConv(JudgeText, VbStrConv.Wide), "([\u3099-\u309C])\x00", "$1")
-            findText = System.Text.RegularExpressions.Regex.Replace(StrConv(findText, VbStrConv.Wide), "([\u3099-\u309C])\x00", "$1")
+            JudgeText = StrBK.WideKeepPosition(JudgeText)
+            findText = StrBK.WideKeepPosition(findText)
         End If
 
         ' A negative start is never passed to LastIndexOf, which throws for a negative startIndex.

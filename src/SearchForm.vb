@@ -220,6 +220,7 @@ Public Class SearchForm
 
     Private Sub RepFullButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles RepFullButton.Click
         Dim p_CommonClass As New CommonClass()
+        Dim p_StringClass As New StringClass()
 
         Dim p_POS() As Integer = {0, 0, 0}, p_Count As Integer = 0
         Dim p_IrekaeText As String, p_Sb As System.Text.StringBuilder
@@ -296,8 +297,8 @@ Public Class SearchForm
                     p_SearchText = p_SearchText.Replace("ﾟ", "ﾟ" & vbNullChar)
                     p_SearchText = p_SearchText.Replace("ﾞ", "ﾞ" & vbNullChar)
 
-                    p_IrekaeText = System.Text.RegularExpressions.Regex.Replace(StrConv(p_IrekaeText, VbStrConv.Wide), "([\u3099-\u309C])\x00", "$1")
-                    p_SearchText = System.Text.RegularExpressions.Regex.Replace(StrConv(p_SearchText, VbStrConv.Wide), "([\u3099-\u309C])\x00", "$1")
+                    p_IrekaeText = p_StringClass.WideKeepPosition(p_IrekaeText)
+                    p_SearchText = p_StringClass.WideKeepPosition(p_SearchText)
                 End If
 
                 p_CommonClass.MainFormLockOnOff(True)
